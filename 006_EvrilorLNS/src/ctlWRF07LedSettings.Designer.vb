@@ -1,0 +1,406 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ctlWRF07LedSettings
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.tlp = New System.Windows.Forms.TableLayoutPanel()
+        Me.pnlMonitoringControl = New System.Windows.Forms.Panel()
+        Me.chkMonitoring = New System.Windows.Forms.CheckBox()
+        Me.lblMonitoringControl = New System.Windows.Forms.Label()
+        Me.pnlGeneralSettings = New System.Windows.Forms.Panel()
+        Me.lblGeneralSettings = New System.Windows.Forms.Label()
+        Me.pnlGeneralSettingsControls = New System.Windows.Forms.Panel()
+        Me.cboUCPTledConfig = New System.Windows.Forms.ComboBox()
+        Me.lblUCPTledConfig = New System.Windows.Forms.Label()
+        Me.pnlHeadline = New System.Windows.Forms.Panel()
+        Me.lblHeadline = New System.Windows.Forms.Label()
+        Me.picHeadline = New System.Windows.Forms.PictureBox()
+        Me.pnlMonitoringControlControls = New System.Windows.Forms.Panel()
+        Me.btnnviLED_occ = New System.Windows.Forms.Button()
+        Me.txtnviLED_occ = New System.Windows.Forms.TextBox()
+        Me.lblnviLED_occ = New System.Windows.Forms.Label()
+        Me.lblDeviceStateText = New System.Windows.Forms.Label()
+        Me.lblMgmtModeText = New System.Windows.Forms.Label()
+        Me.lblMgmtMode = New System.Windows.Forms.Label()
+        Me.lblDeviceState = New System.Windows.Forms.Label()
+        Me.picDeviceState = New System.Windows.Forms.PictureBox()
+        Me.picMgmtMode = New System.Windows.Forms.PictureBox()
+        Me.btnnviLED_sw = New System.Windows.Forms.Button()
+        Me.txtnviLED_sw = New System.Windows.Forms.TextBox()
+        Me.lblnviLED_sw = New System.Windows.Forms.Label()
+        Me.btShowButtonInfo = New System.Windows.Forms.Button()
+        Me.tlp.SuspendLayout()
+        Me.pnlMonitoringControl.SuspendLayout()
+        Me.pnlGeneralSettings.SuspendLayout()
+        Me.pnlGeneralSettingsControls.SuspendLayout()
+        Me.pnlHeadline.SuspendLayout()
+        CType(Me.picHeadline, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnlMonitoringControlControls.SuspendLayout()
+        CType(Me.picDeviceState, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picMgmtMode, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'tlp
+        '
+        Me.tlp.BackColor = System.Drawing.Color.White
+        Me.tlp.ColumnCount = 1
+        Me.tlp.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlp.Controls.Add(Me.pnlMonitoringControl, 0, 3)
+        Me.tlp.Controls.Add(Me.pnlGeneralSettings, 0, 1)
+        Me.tlp.Controls.Add(Me.pnlGeneralSettingsControls, 0, 2)
+        Me.tlp.Controls.Add(Me.pnlHeadline, 0, 0)
+        Me.tlp.Controls.Add(Me.pnlMonitoringControlControls, 0, 4)
+        Me.tlp.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tlp.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.tlp.Location = New System.Drawing.Point(0, 0)
+        Me.tlp.Name = "tlp"
+        Me.tlp.RowCount = 5
+        Me.tlp.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 50.0!))
+        Me.tlp.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.tlp.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 149.0!))
+        Me.tlp.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
+        Me.tlp.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 150.0!))
+        Me.tlp.Size = New System.Drawing.Size(561, 470)
+        Me.tlp.TabIndex = 2
+        '
+        'pnlMonitoringControl
+        '
+        Me.pnlMonitoringControl.BackColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(228, Byte), Integer), CType(CType(231, Byte), Integer))
+        Me.pnlMonitoringControl.Controls.Add(Me.chkMonitoring)
+        Me.pnlMonitoringControl.Controls.Add(Me.lblMonitoringControl)
+        Me.pnlMonitoringControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlMonitoringControl.Location = New System.Drawing.Point(3, 228)
+        Me.pnlMonitoringControl.Margin = New System.Windows.Forms.Padding(3, 3, 3, 1)
+        Me.pnlMonitoringControl.Name = "pnlMonitoringControl"
+        Me.pnlMonitoringControl.Padding = New System.Windows.Forms.Padding(0, 0, 0, 1)
+        Me.pnlMonitoringControl.Size = New System.Drawing.Size(555, 22)
+        Me.pnlMonitoringControl.TabIndex = 3
+        '
+        'chkMonitoring
+        '
+        Me.chkMonitoring.AutoSize = True
+        Me.chkMonitoring.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(245, Byte), Integer))
+        Me.chkMonitoring.Location = New System.Drawing.Point(212, 2)
+        Me.chkMonitoring.Name = "chkMonitoring"
+        Me.chkMonitoring.Size = New System.Drawing.Size(84, 17)
+        Me.chkMonitoring.TabIndex = 1
+        Me.chkMonitoring.Text = "+Monitoring"
+        Me.chkMonitoring.UseVisualStyleBackColor = False
+        '
+        'lblMonitoringControl
+        '
+        Me.lblMonitoringControl.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(245, Byte), Integer))
+        Me.lblMonitoringControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblMonitoringControl.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMonitoringControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer))
+        Me.lblMonitoringControl.Location = New System.Drawing.Point(0, 0)
+        Me.lblMonitoringControl.Name = "lblMonitoringControl"
+        Me.lblMonitoringControl.Padding = New System.Windows.Forms.Padding(5, 3, 0, 0)
+        Me.lblMonitoringControl.Size = New System.Drawing.Size(555, 21)
+        Me.lblMonitoringControl.TabIndex = 0
+        Me.lblMonitoringControl.Text = "++Visualisierung"
+        '
+        'pnlGeneralSettings
+        '
+        Me.pnlGeneralSettings.BackColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(228, Byte), Integer), CType(CType(231, Byte), Integer))
+        Me.pnlGeneralSettings.Controls.Add(Me.lblGeneralSettings)
+        Me.pnlGeneralSettings.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlGeneralSettings.Location = New System.Drawing.Point(3, 53)
+        Me.pnlGeneralSettings.Margin = New System.Windows.Forms.Padding(3, 3, 3, 1)
+        Me.pnlGeneralSettings.Name = "pnlGeneralSettings"
+        Me.pnlGeneralSettings.Padding = New System.Windows.Forms.Padding(0, 0, 0, 1)
+        Me.pnlGeneralSettings.Size = New System.Drawing.Size(555, 22)
+        Me.pnlGeneralSettings.TabIndex = 6
+        '
+        'lblGeneralSettings
+        '
+        Me.lblGeneralSettings.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(245, Byte), Integer))
+        Me.lblGeneralSettings.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblGeneralSettings.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblGeneralSettings.ForeColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer))
+        Me.lblGeneralSettings.Location = New System.Drawing.Point(0, 0)
+        Me.lblGeneralSettings.Name = "lblGeneralSettings"
+        Me.lblGeneralSettings.Padding = New System.Windows.Forms.Padding(5, 3, 0, 0)
+        Me.lblGeneralSettings.Size = New System.Drawing.Size(555, 21)
+        Me.lblGeneralSettings.TabIndex = 0
+        Me.lblGeneralSettings.Text = "++Allgemeine LED Parameter"
+        '
+        'pnlGeneralSettingsControls
+        '
+        Me.pnlGeneralSettingsControls.BackColor = System.Drawing.Color.White
+        Me.pnlGeneralSettingsControls.Controls.Add(Me.btShowButtonInfo)
+        Me.pnlGeneralSettingsControls.Controls.Add(Me.cboUCPTledConfig)
+        Me.pnlGeneralSettingsControls.Controls.Add(Me.lblUCPTledConfig)
+        Me.pnlGeneralSettingsControls.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlGeneralSettingsControls.Location = New System.Drawing.Point(7, 76)
+        Me.pnlGeneralSettingsControls.Margin = New System.Windows.Forms.Padding(7, 0, 3, 3)
+        Me.pnlGeneralSettingsControls.Name = "pnlGeneralSettingsControls"
+        Me.pnlGeneralSettingsControls.Size = New System.Drawing.Size(551, 146)
+        Me.pnlGeneralSettingsControls.TabIndex = 0
+        '
+        'cboUCPTledConfig
+        '
+        Me.cboUCPTledConfig.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboUCPTledConfig.FormattingEnabled = True
+        Me.cboUCPTledConfig.Location = New System.Drawing.Point(131, 17)
+        Me.cboUCPTledConfig.Name = "cboUCPTledConfig"
+        Me.cboUCPTledConfig.Size = New System.Drawing.Size(317, 21)
+        Me.cboUCPTledConfig.TabIndex = 7
+        '
+        'lblUCPTledConfig
+        '
+        Me.lblUCPTledConfig.AutoSize = True
+        Me.lblUCPTledConfig.Location = New System.Drawing.Point(8, 20)
+        Me.lblUCPTledConfig.Name = "lblUCPTledConfig"
+        Me.lblUCPTledConfig.Size = New System.Drawing.Size(104, 13)
+        Me.lblUCPTledConfig.TabIndex = 6
+        Me.lblUCPTledConfig.Text = "+LED Konfiguration:"
+        '
+        'pnlHeadline
+        '
+        Me.pnlHeadline.Controls.Add(Me.lblHeadline)
+        Me.pnlHeadline.Controls.Add(Me.picHeadline)
+        Me.pnlHeadline.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlHeadline.Location = New System.Drawing.Point(7, 0)
+        Me.pnlHeadline.Margin = New System.Windows.Forms.Padding(7, 0, 3, 3)
+        Me.pnlHeadline.Name = "pnlHeadline"
+        Me.pnlHeadline.Size = New System.Drawing.Size(551, 47)
+        Me.pnlHeadline.TabIndex = 5
+        '
+        'lblHeadline
+        '
+        Me.lblHeadline.AutoSize = True
+        Me.lblHeadline.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHeadline.ForeColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer), CType(CType(59, Byte), Integer))
+        Me.lblHeadline.Location = New System.Drawing.Point(48, 16)
+        Me.lblHeadline.Name = "lblHeadline"
+        Me.lblHeadline.Size = New System.Drawing.Size(135, 16)
+        Me.lblHeadline.TabIndex = 1
+        Me.lblHeadline.Text = "+LED-Konfiguration"
+        '
+        'picHeadline
+        '
+        Me.picHeadline.Image = My.Resources.Resources.SensorObject
+        Me.picHeadline.Location = New System.Drawing.Point(8, 8)
+        Me.picHeadline.Name = "picHeadline"
+        Me.picHeadline.Size = New System.Drawing.Size(32, 32)
+        Me.picHeadline.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.picHeadline.TabIndex = 0
+        Me.picHeadline.TabStop = False
+        '
+        'pnlMonitoringControlControls
+        '
+        Me.pnlMonitoringControlControls.BackColor = System.Drawing.Color.White
+        Me.pnlMonitoringControlControls.Controls.Add(Me.btnnviLED_occ)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.txtnviLED_occ)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblnviLED_occ)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblDeviceStateText)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblMgmtModeText)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblMgmtMode)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblDeviceState)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.picDeviceState)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.picMgmtMode)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.btnnviLED_sw)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.txtnviLED_sw)
+        Me.pnlMonitoringControlControls.Controls.Add(Me.lblnviLED_sw)
+        Me.pnlMonitoringControlControls.Location = New System.Drawing.Point(7, 251)
+        Me.pnlMonitoringControlControls.Margin = New System.Windows.Forms.Padding(7, 0, 3, 3)
+        Me.pnlMonitoringControlControls.Name = "pnlMonitoringControlControls"
+        Me.pnlMonitoringControlControls.Size = New System.Drawing.Size(551, 216)
+        Me.pnlMonitoringControlControls.TabIndex = 4
+        '
+        'btnnviLED_occ
+        '
+        Me.btnnviLED_occ.Location = New System.Drawing.Point(400, 83)
+        Me.btnnviLED_occ.Name = "btnnviLED_occ"
+        Me.btnnviLED_occ.Size = New System.Drawing.Size(88, 21)
+        Me.btnnviLED_occ.TabIndex = 26
+        Me.btnnviLED_occ.Text = "+Schreiben"
+        Me.btnnviLED_occ.UseVisualStyleBackColor = True
+        '
+        'txtnviLED_occ
+        '
+        Me.txtnviLED_occ.Location = New System.Drawing.Point(208, 83)
+        Me.txtnviLED_occ.Name = "txtnviLED_occ"
+        Me.txtnviLED_occ.Size = New System.Drawing.Size(184, 21)
+        Me.txtnviLED_occ.TabIndex = 25
+        '
+        'lblnviLED_occ
+        '
+        Me.lblnviLED_occ.AutoSize = True
+        Me.lblnviLED_occ.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblnviLED_occ.Location = New System.Drawing.Point(8, 85)
+        Me.lblnviLED_occ.Name = "lblnviLED_occ"
+        Me.lblnviLED_occ.Size = New System.Drawing.Size(73, 13)
+        Me.lblnviLED_occ.TabIndex = 24
+        Me.lblnviLED_occ.Text = "+nviLED_occ:"
+        '
+        'lblDeviceStateText
+        '
+        Me.lblDeviceStateText.AutoSize = True
+        Me.lblDeviceStateText.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeviceStateText.Location = New System.Drawing.Point(240, 34)
+        Me.lblDeviceStateText.Name = "lblDeviceStateText"
+        Me.lblDeviceStateText.Size = New System.Drawing.Size(15, 13)
+        Me.lblDeviceStateText.TabIndex = 3
+        Me.lblDeviceStateText.Text = "+"
+        '
+        'lblMgmtModeText
+        '
+        Me.lblMgmtModeText.AutoSize = True
+        Me.lblMgmtModeText.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMgmtModeText.Location = New System.Drawing.Point(240, 10)
+        Me.lblMgmtModeText.Name = "lblMgmtModeText"
+        Me.lblMgmtModeText.Size = New System.Drawing.Size(15, 13)
+        Me.lblMgmtModeText.TabIndex = 1
+        Me.lblMgmtModeText.Text = "+"
+        '
+        'lblMgmtMode
+        '
+        Me.lblMgmtMode.AutoSize = True
+        Me.lblMgmtMode.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMgmtMode.Location = New System.Drawing.Point(8, 10)
+        Me.lblMgmtMode.Name = "lblMgmtMode"
+        Me.lblMgmtMode.Size = New System.Drawing.Size(99, 13)
+        Me.lblMgmtMode.TabIndex = 0
+        Me.lblMgmtMode.Text = "+Netzwerkzugang:"
+        '
+        'lblDeviceState
+        '
+        Me.lblDeviceState.AutoSize = True
+        Me.lblDeviceState.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeviceState.Location = New System.Drawing.Point(8, 34)
+        Me.lblDeviceState.Name = "lblDeviceState"
+        Me.lblDeviceState.Size = New System.Drawing.Size(82, 13)
+        Me.lblDeviceState.TabIndex = 2
+        Me.lblDeviceState.Text = "+Gerätestatus:"
+        '
+        'picDeviceState
+        '
+        Me.picDeviceState.Image = My.Resources.Resources.Offline_24
+        Me.picDeviceState.Location = New System.Drawing.Point(208, 30)
+        Me.picDeviceState.Name = "picDeviceState"
+        Me.picDeviceState.Size = New System.Drawing.Size(24, 24)
+        Me.picDeviceState.TabIndex = 23
+        Me.picDeviceState.TabStop = False
+        '
+        'picMgmtMode
+        '
+        Me.picMgmtMode.Image = My.Resources.Resources.Offnet_24
+        Me.picMgmtMode.InitialImage = Nothing
+        Me.picMgmtMode.Location = New System.Drawing.Point(208, 6)
+        Me.picMgmtMode.Name = "picMgmtMode"
+        Me.picMgmtMode.Size = New System.Drawing.Size(24, 24)
+        Me.picMgmtMode.TabIndex = 22
+        Me.picMgmtMode.TabStop = False
+        '
+        'btnnviLED_sw
+        '
+        Me.btnnviLED_sw.Location = New System.Drawing.Point(400, 56)
+        Me.btnnviLED_sw.Name = "btnnviLED_sw"
+        Me.btnnviLED_sw.Size = New System.Drawing.Size(88, 21)
+        Me.btnnviLED_sw.TabIndex = 6
+        Me.btnnviLED_sw.Text = "+Schreiben"
+        Me.btnnviLED_sw.UseVisualStyleBackColor = True
+        '
+        'txtnviLED_sw
+        '
+        Me.txtnviLED_sw.Location = New System.Drawing.Point(208, 56)
+        Me.txtnviLED_sw.Name = "txtnviLED_sw"
+        Me.txtnviLED_sw.Size = New System.Drawing.Size(184, 21)
+        Me.txtnviLED_sw.TabIndex = 5
+        '
+        'lblnviLED_sw
+        '
+        Me.lblnviLED_sw.AutoSize = True
+        Me.lblnviLED_sw.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblnviLED_sw.Location = New System.Drawing.Point(8, 58)
+        Me.lblnviLED_sw.Name = "lblnviLED_sw"
+        Me.lblnviLED_sw.Size = New System.Drawing.Size(70, 13)
+        Me.lblnviLED_sw.TabIndex = 4
+        Me.lblnviLED_sw.Text = "+nviLED_sw:"
+        '
+        'btShowButtonInfo
+        '
+        Me.btShowButtonInfo.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.btShowButtonInfo.Location = New System.Drawing.Point(79, 68)
+        Me.btShowButtonInfo.Name = "btShowButtonInfo"
+        Me.btShowButtonInfo.Size = New System.Drawing.Size(369, 45)
+        Me.btShowButtonInfo.TabIndex = 71
+        Me.btShowButtonInfo.Text = "+ INFO: Zeige LED-Zuordnung"
+        Me.btShowButtonInfo.UseVisualStyleBackColor = True
+        '
+        'ctlWRF07LedSettings
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = True
+        Me.AutoScrollMinSize = New System.Drawing.Size(0, 400)
+        Me.BackColor = System.Drawing.Color.White
+        Me.Controls.Add(Me.tlp)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.Name = "ctlWRF07LedSettings"
+        Me.Size = New System.Drawing.Size(561, 470)
+        Me.tlp.ResumeLayout(False)
+        Me.pnlMonitoringControl.ResumeLayout(False)
+        Me.pnlMonitoringControl.PerformLayout()
+        Me.pnlGeneralSettings.ResumeLayout(False)
+        Me.pnlGeneralSettingsControls.ResumeLayout(False)
+        Me.pnlGeneralSettingsControls.PerformLayout()
+        Me.pnlHeadline.ResumeLayout(False)
+        Me.pnlHeadline.PerformLayout()
+        CType(Me.picHeadline, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlMonitoringControlControls.ResumeLayout(False)
+        Me.pnlMonitoringControlControls.PerformLayout()
+        CType(Me.picDeviceState, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picMgmtMode, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents tlp As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlMonitoringControl As System.Windows.Forms.Panel
+    Friend WithEvents chkMonitoring As System.Windows.Forms.CheckBox
+    Friend WithEvents lblMonitoringControl As System.Windows.Forms.Label
+    Friend WithEvents pnlGeneralSettings As System.Windows.Forms.Panel
+    Friend WithEvents lblGeneralSettings As System.Windows.Forms.Label
+    Friend WithEvents pnlGeneralSettingsControls As System.Windows.Forms.Panel
+    Friend WithEvents lblUCPTledConfig As System.Windows.Forms.Label
+    Friend WithEvents pnlHeadline As System.Windows.Forms.Panel
+    Friend WithEvents lblHeadline As System.Windows.Forms.Label
+    Friend WithEvents picHeadline As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlMonitoringControlControls As System.Windows.Forms.Panel
+    Friend WithEvents lblDeviceStateText As System.Windows.Forms.Label
+    Friend WithEvents lblMgmtModeText As System.Windows.Forms.Label
+    Friend WithEvents lblMgmtMode As System.Windows.Forms.Label
+    Friend WithEvents lblDeviceState As System.Windows.Forms.Label
+    Friend WithEvents picDeviceState As System.Windows.Forms.PictureBox
+    Friend WithEvents picMgmtMode As System.Windows.Forms.PictureBox
+    Friend WithEvents btnnviLED_sw As System.Windows.Forms.Button
+    Friend WithEvents txtnviLED_sw As System.Windows.Forms.TextBox
+    Friend WithEvents lblnviLED_sw As System.Windows.Forms.Label
+    Friend WithEvents btnnviLED_occ As System.Windows.Forms.Button
+    Friend WithEvents txtnviLED_occ As System.Windows.Forms.TextBox
+    Friend WithEvents lblnviLED_occ As System.Windows.Forms.Label
+    Friend WithEvents cboUCPTledConfig As System.Windows.Forms.ComboBox
+    Friend WithEvents btShowButtonInfo As System.Windows.Forms.Button
+
+End Class
