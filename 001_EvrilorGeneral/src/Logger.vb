@@ -487,12 +487,14 @@ Public Class Logger
 
             If strArr.Count() > 0 Then
 
+                ' The names hold their time, so sorted by name the newest come last.
+                Array.Sort(strArr)
+
                 For indx = strArr.Count() - 1 To 0 Step -1
 
                     cnt = cnt + 1
 
-                    ' The last N-1 entries in the order GetFiles returns them are kept; the new
-                    ' file makes N. Example: N = 5 and 7 files, so indexes 6 to 3 are kept and 2,
+                    ' The last N-1 entries by name are kept; the new file makes N. Example: N = 5 and 7 files, so indexes 6 to 3 are kept and 2,
                     ' 1, 0 are deleted.
                     If cnt > (mintLogNumber - 1) Then
 
