@@ -424,9 +424,9 @@ Public Class PlugInFrameworkServer
         strHeader = gclsLanguage.Strings("CyneTra.RegistrationForm.Text").Text
 
         Select Case e.RegistrationType
-            Case RegistrationEventArgs.enmLnsPlugInRegistrationType.Com
+            Case RegistrationEventArgs.enmLnsPlugInRegistrationType.LnsPlugInRegistrationCOM
                 Select Case e.RegistrationAction
-                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.Register
+                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.LnsPlugInRegistrationActionRegister
                         If RegisterCOM() = True Then
                             strMessage = gclsLanguage.Strings("CyneTra.RegistrationForm.Message01").Text
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
@@ -436,7 +436,7 @@ Public Class PlugInFrameworkServer
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
                             MessageBox.Show(strMessage, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.Unregister
+                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.LnsPlugInRegistrationActionUnregister
                         If UnregisterCOM() = True Then
                             strMessage = gclsLanguage.Strings("CyneTra.RegistrationForm.Message03").Text
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
@@ -447,9 +447,9 @@ Public Class PlugInFrameworkServer
                             MessageBox.Show(strMessage, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
                 End Select
-            Case RegistrationEventArgs.enmLnsPlugInRegistrationType.Server
+            Case RegistrationEventArgs.enmLnsPlugInRegistrationType.LnsPlugInRegistrationLNS
                 Select Case e.RegistrationAction
-                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.Register
+                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.LnsPlugInRegistrationActionRegister
                         If RegisterPlugIns() > 0 Then
                             strMessage = gclsLanguage.Strings("CyneTra.RegistrationForm.Message05").Text
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
@@ -459,7 +459,7 @@ Public Class PlugInFrameworkServer
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
                             MessageBox.Show(strMessage, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.Unregister
+                    Case RegistrationEventArgs.enmLnsPlugInRegistrationAction.LnsPlugInRegistrationActionUnregister
                         If UnregisterPlugIns() > 0 Then
                             strMessage = gclsLanguage.Strings("CyneTra.RegistrationForm.Message07").Text
                             gclsLogger.WriteLog(strHeader & " | " & strMessage)
