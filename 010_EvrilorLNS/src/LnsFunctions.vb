@@ -280,7 +280,7 @@ Public Class LnsFunctions
                     Return Nothing
                 End If
 
-                RaiseEvent CursorChange(sender:=Me, e:=New Evrilor.General.Basic.CursorEventArgs(CursorEventArgs.enmCursorStatus.Wait))
+                RaiseEvent CursorChange(sender:=Me, e:=New Evrilor.General.Basic.CursorEventArgs(CursorEventArgs.enmCursorStatus.CursorStatusBusy))
 
                 'create xfb-file
                 Dim xifPath As String = mStringFunctions.NormPath(mFileFunctions.GetFSOFileInfo(path).Directory)
@@ -365,7 +365,7 @@ Public Class LnsFunctions
         End With
 
         RaiseEvent DeviceTemplateAdded(sender:=Me, e:=New LnsDeviceTemplateAddedEventArgs(lnsDeviceTemplate, plugInCommand, goon))
-        RaiseEvent CursorChange(sender:=Me, e:=New Evrilor.General.Basic.CursorEventArgs(CursorEventArgs.enmCursorStatus.Release))
+        RaiseEvent CursorChange(sender:=Me, e:=New Evrilor.General.Basic.CursorEventArgs(CursorEventArgs.enmCursorStatus.CursorStatusIdle))
 
         If goon = True Then
             Return lnsDeviceTemplate

@@ -8,7 +8,7 @@ Imports Echelon.LNS
 ''' </summary>
 Public Class LnsComponentAppAddedEventArgs
     Inherits EventArgs
-    Private mcap As Interop.LcaComponentApp
+    Private mcap As Echelon.LNS.Interop.LcaComponentApp
     Private mobjPlugInCommand As Plugin.PluginCommand
     Private mblnAdded As Boolean
 
@@ -16,11 +16,11 @@ Public Class LnsComponentAppAddedEventArgs
     ''' Every property has a public setter, so a handler that changes a value changes it for
     ''' handlers invoked after it on the same event.
     ''' </summary>
-    Public Property ComponentApp() As Interop.LcaComponentApp
+    Public Property ComponentApp() As Echelon.LNS.Interop.LcaComponentApp
         Get
             Return mcap
         End Get
-        Set(ByVal Value As Interop.LcaComponentApp)
+        Set(ByVal Value As Echelon.LNS.Interop.LcaComponentApp)
             mcap = Value
         End Set
     End Property
@@ -53,7 +53,7 @@ Public Class LnsComponentAppAddedEventArgs
     ''' Stores the arguments as given without checking them. A Nothing component app or command
     ''' reaches handlers unchanged.
     ''' </summary>
-    Public Sub New(ByVal componentApp As Interop.LcaComponentApp, _
+    Public Sub New(ByVal componentApp As Echelon.LNS.Interop.LcaComponentApp, _
                    ByVal plugInCommand As Plugin.PluginCommand, _
                    ByVal added As Boolean)
         MyBase.New()
@@ -120,15 +120,15 @@ End Class
 ''' </summary>
 Public Class LnsDeviceTemplateAddedEventArgs
     Inherits EventArgs
-    Private mdvt As Interop.LcaDeviceTemplate
+    Private mdvt As Echelon.LNS.Interop.LcaDeviceTemplate
     Private mobjPlugInCommand As Plugin.PluginCommand
     Private mblnAdded As Boolean
 
-    Public Property DeviceTemplate() As Interop.LcaDeviceTemplate
+    Public Property DeviceTemplate() As Echelon.LNS.Interop.LcaDeviceTemplate
         Get
             Return mdvt
         End Get
-        Set(ByVal Value As Interop.LcaDeviceTemplate)
+        Set(ByVal Value As Echelon.LNS.Interop.LcaDeviceTemplate)
             mdvt = Value
         End Set
     End Property
@@ -154,7 +154,7 @@ Public Class LnsDeviceTemplateAddedEventArgs
         End Set
     End Property
 
-    Public Sub New(ByVal deviceTemplate As Interop.LcaDeviceTemplate, _
+    Public Sub New(ByVal deviceTemplate As Echelon.LNS.Interop.LcaDeviceTemplate, _
                    ByVal plugInCommand As Plugin.PluginCommand, _
                    ByVal added As Boolean)
 

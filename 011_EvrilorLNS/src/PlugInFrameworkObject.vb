@@ -711,7 +711,7 @@ Public Class PlugInFrameworkObject
     ''' </summary>
     Private Sub mobjLnsFunctions_CursorChange(ByVal sender As Object, ByVal e As General.Basic.CursorEventArgs) Handles mobjLnsFunctions.CursorChange
 
-        If e.CursorStatus = General.Basic.CursorEventArgs.enmCursorStatus.Busy Then
+        If e.CursorStatus = General.Basic.CursorEventArgs.enmCursorStatus.CursorStatusBusy Then
             Me.PluginForm.Cursor = Cursors.WaitCursor
         Else
             Me.PluginForm.Cursor = Cursors.Default
