@@ -5,9 +5,6 @@ Imports Echelon.Lns.Smartserver.Configserver.NodeObject
 Partial Friend Class ctlThanosKey
     Inherits UserControl
 
-    ' Ok, Device, wer seid ihr?
-    Public Property Device() As Device
- 
 
 #Region "Device-Read"
     ''' <summary>

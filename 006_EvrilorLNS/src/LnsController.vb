@@ -4,6 +4,7 @@
 ''' mlmo at that moment.
 ''' </summary>
 Public Class LnsController
+    Implements ILNSData
   ''' <summary>
   ''' This field is written only through the LonMarkObject property. Every other getter reads it
   ''' directly.

@@ -54,13 +54,13 @@ Public Class LnsEnOceanID
     End Sub
 
 
-    Sub New(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
+    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
         If Not InitializeObject(AppDevice, DeviceTemplates, Device) Then
         End If
     End Sub
 
 
-    Public Function InitializeObject(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
+    Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
         Dim error_ As Boolean
         Dim DeviceTemplate As DeviceTemplate = Nothing
 

@@ -65,13 +65,13 @@ Public Class LnsLed
     ''' <summary>
     ''' Konstruktor mit Objektinitialisierung
     ''' </summary>
-    Sub New(ByRef AppDevice As Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
+    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
         If Not InitializeObject(AppDevice, Led, ConsecutiveNumber, Device) Then
         End If
     End Sub
 
 
-    Public Function InitializeObject(ByRef AppDevice As Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device) As Boolean
+    Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device) As Boolean
         Dim error_ As Boolean
 
         error_ = False
@@ -193,7 +193,7 @@ Public Class LnsLeds
     ''' <summary>
     ''' Konstruktor mit Objektinitialisierung
     ''' </summary>
-    Sub New(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
+    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
         ' A failure shows a modal message box rather than throwing, so the caller still gets a
         ' collection.
         If Not InitializeObject(AppDevice, DeviceTemplates, Device) Then
@@ -205,7 +205,7 @@ Public Class LnsLeds
     ''' <summary>
     ''' Initialisiert alle Leds-Objekte einer DeviceTemplate
     ''' </summary>
-    Public Function InitializeObject(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
+    Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
         Dim error_ As Boolean
         Dim DeviceTemplate As DeviceTemplate = Nothing
         Dim cnt As Integer = 0

@@ -5,16 +5,16 @@ Imports Echelon.LNS
 
 Public Class LnsLonMarkObject
 
-    Private mlmo As Interop.LcaLonMarkObject = Nothing
+    Private mlmo As Echelon.LNS.Interop.LcaLonMarkObject = Nothing
     Private mintConsecutiveNumber As Integer
     Private mobjDevice As Device
 
 
-    Public Property LonMarkObject() As Interop.LcaLonMarkObject
+    Public Property LonMarkObject() As Echelon.LNS.Interop.LcaLonMarkObject
         Get
             Return mlmo
         End Get
-        Set(ByVal Value As Interop.LcaLonMarkObject)
+        Set(ByVal Value As Echelon.LNS.Interop.LcaLonMarkObject)
             mlmo = Value
         End Set
     End Property
@@ -43,11 +43,11 @@ Public Class LnsLonMarkObject
     ''' recorded before any check, so it is kept even when the lookup fails, and on failure mlmo
     ''' keeps its previous value.
     ''' </summary>
-    Public Function GetObject(ByRef AppDevice As Interop.LcaAppDevice, ByVal LonMarkObject As Evrilor.LNS.LonMarkObject, ByRef Device As Device) As Boolean
-        Dim LcaInterface As Interop.LcaInterface = Nothing
-        Dim LcaLonMarkObjects As Interop.LcaLonMarkObjects = Nothing
+    Public Function GetObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByVal LonMarkObject As Evrilor.LNS.LonMarkObject, ByRef Device As Device) As Boolean
+        Dim LcaInterface As Echelon.LNS.Interop.LcaInterface = Nothing
+        Dim LcaLonMarkObjects As Echelon.LNS.Interop.LcaLonMarkObjects = Nothing
         Dim Exception As System.Exception = Nothing
-        Dim LonMarkObjectDirect As Interop.LcaLonMarkObject = Nothing
+        Dim LonMarkObjectDirect As Echelon.LNS.Interop.LcaLonMarkObject = Nothing
 
 
         Me.Device = Device
@@ -80,6 +80,15 @@ Public Class LnsLonMarkObject
 
     End Function
 
+
+    ''' <summary>
+    ''' The manufacturer id in the device's program id: the 20 bits after its format digit.
+    ''' </summary>
+    Public ReadOnly Property ManufacturerCode() As Integer
+        Get
+            Return Convert.ToInt32(mobjDevice.AppDevice.ProgramId.Replace(":", "").Substring(1, 5), 16)
+        End Get
+    End Property
 
     Public Sub New()
     End Sub

@@ -221,7 +221,7 @@ Public Class LnsMain
     End Sub
 
 
-    Sub New(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
+    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device)
         If Not InitializeObject(AppDevice, DeviceTemplates, Device) Then
         End If
     End Sub
@@ -232,7 +232,7 @@ Public Class LnsMain
     ''' the template for this ProgramId. Each lookup is attempted regardless of earlier
     ''' failures.
     ''' </summary>
-    Public Function InitializeObject(ByRef AppDevice As Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
+    Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
         Dim error_ As Boolean
         Dim DeviceTemplate As DeviceTemplate = Nothing
 

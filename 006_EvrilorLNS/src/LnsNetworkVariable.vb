@@ -145,7 +145,7 @@ Public Class LnsNetworkVariable
 
         'Ok
         Select Case NetworkVariable.DataPointScope
-            Case enmDataPointScope.Application
+            Case enmDataPointScope.AppDevice
                 Try
                     interfc = AppDevice.Interface
                     nvas = interfc.NetworkVariables

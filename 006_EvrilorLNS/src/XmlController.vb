@@ -1,4 +1,4 @@
-Imports echelon = Echelon.LNS.Interop
+Imports Echelon.LNS.Interop
 Imports System.Drawing
 Imports Echelon.LNS.Plugin
 Imports Evrilor.Logger

@@ -195,7 +195,7 @@ Partial Friend Class ctlEvrilorControlSettings
                 ' While a file is being loaded, the pending value stays as the file set it and the
                 ' control does not overwrite it. The change check and the marking still run either
                 ' way.
-                If mfrmMain.LoadFileFlag() Then
+                If mfrmMain.LoadFileFlag Then
                 Else
                     .UCPTpwmCycleTime.FormattedValuePending = Format(CSng(tmpValue), "#0")
                 End If
@@ -204,7 +204,7 @@ Partial Friend Class ctlEvrilorControlSettings
                 Call MarkControl(nudUCPTpwmCycleTime, .UCPTpwmCycleTime.UpdateRequired)
             End If
             If ReadControl(nudSCPTmaxSendTime, .SCPTmaxSendTime.Available, tmpValue) Then
-                If mfrmMain.LoadFileFlag() Then
+                If mfrmMain.LoadFileFlag Then
                 Else
                     .SCPTmaxSendTime.FormattedValuePending = Format(CSng(tmpValue), "###0.0")
                 End If
@@ -214,7 +214,7 @@ Partial Friend Class ctlEvrilorControlSettings
             End If
 
             If ReadControl(cboSCPThvacMode, .SCPThvacMode.Available, tmpValue) Then
-                If mfrmMain.LoadFileFlag() Then
+                If mfrmMain.LoadFileFlag Then
                 Else
                     .SCPThvacMode.FormattedValuePending = SCPThvacModeSelection_to_SCPThvacMode(tmpValue)
                 End If
@@ -223,7 +223,7 @@ Partial Friend Class ctlEvrilorControlSettings
                 Call MarkControl(cboSCPThvacMode, .SCPThvacMode.UpdateRequired)
             End If
             If ReadControl(cboSCPTnumValves, .SCPTnumValves.Available, tmpValue) Then
-                If mfrmMain.LoadFileFlag() Then
+                If mfrmMain.LoadFileFlag Then
                 Else
                     .SCPTnumValves.FormattedValuePending = SCPTnumValvesSelection_to_SCPTnumValves(tmpValue)
                 End If
@@ -232,7 +232,7 @@ Partial Friend Class ctlEvrilorControlSettings
                 Call MarkControl(cboSCPTnumValves, .SCPTnumValves.UpdateRequired)
             End If
             If ReadControl(cboUCPTgeneralCP10, .UCPTgeneralCP1.Available, tmpValue) Then
-                If mfrmMain.LoadFileFlag() Then
+                If mfrmMain.LoadFileFlag Then
                 Else
                     .UCPTgeneralCP1.FormattedValuePending = Integer_to_SNVTstate(CInt(tmpValue))
                 End If
@@ -251,7 +251,7 @@ Partial Friend Class ctlEvrilorControlSettings
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         Dim ctnCategory As Container = Nothing
 
-        ctnCategory = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.TabControlTab)
+        ctnCategory = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(ctnCategory)
 
         With objDevice.Controller
@@ -348,7 +348,7 @@ Partial Friend Class ctlEvrilorControlSettings
         Dim EnableMonitoring As Boolean = False
         ' update device state information
         Select Case mgmtMode
-            Case LnsConstMgmtModes.MgmtModeOnnet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
                 Try
@@ -356,7 +356,7 @@ Partial Friend Class ctlEvrilorControlSettings
                 Catch ex As Exception
 
                 End Try
-                If DeviceState = LnsConstDeviceStates.AppDeviceStateOnline Then
+                If DeviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     EnableMonitoring = True
@@ -365,7 +365,7 @@ Partial Friend Class ctlEvrilorControlSettings
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Offline", True, True)
                 End If
 
-            Case LnsConstMgmtModes.MgmtModeOffnet
+            Case LnsConstMgmtModes.lnsMgmtModeDeferConfigUpdates
                 picMgmtMode.Image = My.Resources.Offnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Offnet", True, True)
 

@@ -310,7 +310,7 @@ Partial Friend Class ctlEvrilorFanSettings
 
         ' One container per call is added under parentContainer. Only available properties get a
         ' parameter.
-        currentContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Physical)
+        currentContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(currentContainer)
 
         With objDevice.Controller
@@ -436,10 +436,10 @@ Partial Friend Class ctlEvrilorFanSettings
         objDeviceState = -1
         blnDeviceOnline = False
 
-        ' Only in management mode None is the device state read. Every other mode shows the device
+        ' Only in management mode on-net is the device state read. Every other mode shows the device
         ' as offline and turns monitoring off.
         Select Case mgmtMode
-            Case Evrilor.LNS.Interop.LnsConstMgmtModes.None
+            Case Evrilor.LNS.Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -447,7 +447,7 @@ Partial Friend Class ctlEvrilorFanSettings
                     objDeviceState = CType(device.AppDevice.State, Evrilor.LNS.Interop.LnsConstDeviceStates)
                 Catch exp As Exception
                 End Try
-                If objDeviceState = Evrilor.LNS.Interop.LnsConstDeviceStates.Online Then
+                If objDeviceState = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     Me.picDeviceState.Image = My.Resources.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     blnDeviceOnline = True

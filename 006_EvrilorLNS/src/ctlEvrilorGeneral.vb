@@ -188,10 +188,10 @@ Partial Friend Class ctlEvrilorGeneral
     ''' when no property is available. Each entry's text is the label, the current control value and
     ''' the property name in brackets.
     ''' </summary>
-    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As LnsParameterCopy.Container)
-        Dim objConfig As LnsParameterCopy.Container = Nothing
+    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
+        Dim objConfig As Container = Nothing
 
-        objConfig = New LnsParameterCopy.Container(rootName, rootName, False, objDevice.NodeObject, LnsParameterCopy.ContainerType.Configuration)
+        objConfig = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objConfig)
 
         Dim nodeObject As LnsNodeObject = objDevice.NodeObject
@@ -199,25 +199,25 @@ Partial Friend Class ctlEvrilorGeneral
             ' Only Available decides here, so a property is listed even when its control holds no
             ' value read from the device.
             If .UCPTspMinValue.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.UCPTspMinValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTspMinValue.Text & " " & CStr(nudUCPTspMinValue.Value) & " [" & CType(.UCPTspMinValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTspMinValue))
+                objConfig.Parameters.Add(New Parameter(CType(.UCPTspMinValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTspMinValue.Text & " " & CStr(nudUCPTspMinValue.Value) & " [" & CType(.UCPTspMinValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTspMinValue))
             End If
             If .UCPTspMaxValue.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.UCPTspMaxValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTspMaxValue.Text & " " & CStr(nudUCPTspMaxValue.Value) & " [" & CType(.UCPTspMaxValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTspMaxValue))
+                objConfig.Parameters.Add(New Parameter(CType(.UCPTspMaxValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTspMaxValue.Text & " " & CStr(nudUCPTspMaxValue.Value) & " [" & CType(.UCPTspMaxValue.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTspMaxValue))
             End If
             If .UCPTfanSpdStages.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.UCPTfanSpdStages.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTfanSpdStages.Text & " " & cboUCPTfanSpdStages.Text & " [" & CType(.UCPTfanSpdStages.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTfanSpdStages))
+                objConfig.Parameters.Add(New Parameter(CType(.UCPTfanSpdStages.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTfanSpdStages.Text & " " & cboUCPTfanSpdStages.Text & " [" & CType(.UCPTfanSpdStages.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTfanSpdStages))
             End If
             If .SCPTbypassTime.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.SCPTbypassTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblSCPTbypassTime.Text & " " & CStr(nudSCPTbypassTime.Value) & " [" & CType(.SCPTbypassTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .SCPTbypassTime))
+                objConfig.Parameters.Add(New Parameter(CType(.SCPTbypassTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblSCPTbypassTime.Text & " " & CStr(nudSCPTbypassTime.Value) & " [" & CType(.SCPTbypassTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .SCPTbypassTime))
             End If
             If .UCPTenoceanRcvTime.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.UCPTenoceanRcvTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTenoceanRcvTm.Text & " " & CStr(nudUCPTenoceanRcvTm.Value) & " [" & CType(.UCPTenoceanRcvTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTenoceanRcvTime))
+                objConfig.Parameters.Add(New Parameter(CType(.UCPTenoceanRcvTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTenoceanRcvTm.Text & " " & CStr(nudUCPTenoceanRcvTm.Value) & " [" & CType(.UCPTenoceanRcvTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTenoceanRcvTime))
             End If
             If .UCPTgeneralCP1.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.UCPTgeneralCP1.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTgeneralCP1.Text & " " & cboUCPTgeneralCP1.Text & " [" & CType(.UCPTgeneralCP1.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTgeneralCP1))
+                objConfig.Parameters.Add(New Parameter(CType(.UCPTgeneralCP1.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblUCPTgeneralCP1.Text & " " & cboUCPTgeneralCP1.Text & " [" & CType(.UCPTgeneralCP1.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .UCPTgeneralCP1))
             End If
             If .SCPTmaxSendTime.Available Then
-                objConfig.Parameters.Add(New LnsParameterCopy.Parameter(CType(.SCPTmaxSendTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblSCPTmaxSendTime.Text & " " & CStr(nudSCPTmaxSendTime.Value) & " [" & CType(.SCPTmaxSendTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .SCPTmaxSendTime))
+                objConfig.Parameters.Add(New Parameter(CType(.SCPTmaxSendTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name, lblSCPTmaxSendTime.Text & " " & CStr(nudSCPTmaxSendTime.Value) & " [" & CType(.SCPTmaxSendTime.ConfigProperty, Echelon.LNS.Interop.ILcaConfigProperty).Name & "]", False, .SCPTmaxSendTime))
             End If
 
         End With

@@ -563,7 +563,7 @@ Friend Class ctlEvrilorHeatSettings
         Dim objContainer As Container = Nothing
 
         ' Each call creates one container, named rootName, and adds it under parentContainer.
-        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Configuration)
+        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
 
         With objDevice.Controller

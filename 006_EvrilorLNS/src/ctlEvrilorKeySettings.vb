@@ -57,7 +57,7 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' committed FormattedValue is shown, otherwise FormattedValuePending. Keep both branches in
     ''' step when a field is added. Nothing happens when objDevice is Nothing.
     ''' </summary>
-    Public Sub UpdateControls(ByRef objDevice As Evrilor.PlugInFramework.Device, _
+    Public Sub UpdateControls(ByRef objDevice As Device, _
                               Optional PendingValue As Boolean = False)
         If Not (objDevice Is Nothing) Then
             With objDevice.NodeObject
@@ -132,7 +132,7 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' objDevice must not be Nothing, since there is no check here as there is in UpdateControls.
     ''' Every property is read from the device before the page is refreshed.
     ''' </summary>
-    Public Sub ReadValues(ByRef objDevice As Evrilor.PlugInFramework.Device)
+    Public Sub ReadValues(ByRef objDevice As Device)
         With objDevice.NodeObject
             .UCPTlongPressTime2.ReadValue()
             .SCPTminSendTime.ReadValue()
@@ -155,7 +155,7 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' its fields read successfully. AndAlso stops at the first failure, so the remaining
     ''' ReadControl calls of that group are skipped.
     ''' </summary>
-    Public Sub WriteValues(ByRef objDevice As Evrilor.PlugInFramework.Device, WhenChangedOnly As Boolean, WhenCheckedOnly As Boolean)
+    Public Sub WriteValues(ByRef objDevice As Device, WhenChangedOnly As Boolean, WhenCheckedOnly As Boolean)
         Dim strText As String = Nothing
         Dim strSetting As String = Nothing
         Dim strRotation As String = Nothing
@@ -260,7 +260,7 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' device. ReadControl only decides whether a row is added; the strings it returns are not used
     ''' here. Each row carries the device name, page headline, section label, field label and value.
     ''' </summary>
-    Public Sub PrintValues(ByRef objDevice As PlugInFramework.Device, ByRef objDeviceInformation As General.DeviceInformation)
+    Public Sub PrintValues(ByRef objDevice As Device, ByRef objDeviceInformation As General.DeviceInformation)
         Dim strText As String = Nothing
         Dim strSetting As String = Nothing
         Dim strRotation As String = Nothing
@@ -331,11 +331,11 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' For long presses that is, for example, the section label followed by "0.5 | 1.0 | 2.0
     ''' [name]".
     ''' </summary>
-    Public Sub CreateParameterCopyEntries(ByRef objDevice As Evrilor.PlugInFramework.Device, rootName As String, ByRef parentContainer As Container)
+    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, rootName As String, ByRef parentContainer As Container)
         Dim refContainer As Container = Nothing
 
         ' Sammelcontainer für alle Einstellungen dieser Parametrierseite innerhalb des Containers des Kanals anlegen
-        refContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.Parameters)
+        refContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         ' The container is added even when no property is available, so it can remain empty.
         parentContainer.Containers.Add(refContainer)
 
@@ -385,7 +385,7 @@ Partial Friend Class ctlEvrilorKeySettings
     ''' pending values are left untouched, so values loaded from a file are not replaced by the
     ''' fields. UpdateRequired is still checked and the fields marked in that case.
     ''' </summary>
-    Public Function TransferValues(ByRef objDevice As Evrilor.PlugInFramework.Device) As Boolean
+    Public Function TransferValues(ByRef objDevice As Device) As Boolean
         Dim strText As String = Nothing
         Dim strSetting As String = Nothing
         Dim strRotation As String = Nothing

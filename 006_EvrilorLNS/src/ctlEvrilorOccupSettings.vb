@@ -190,7 +190,7 @@ Friend Class ctlEvrilorOccupSettings
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         Dim container As Container = Nothing
 
-        container = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Parameters)
+        container = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(container)
 
         With objDevice.Controller
@@ -285,14 +285,14 @@ Friend Class ctlEvrilorOccupSettings
     ''' is online. CreateMonitorSet must run first because mobjLonMarkObject is used here.
     ''' </summary>
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        Dim deviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateUndefined
+        Dim deviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim chkMonitoringEnabled As Boolean = False
 
         Select Case mgmtMode
-            Case LNS.Interop.LnsConstMgmtModes.lnsMgmtModeOnnet
+            Case LNS.Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 
                 picMgmtMode.Image = My.Resources.Onnet_24
-                lblMgmtModeText.Text = GetStringResource(Me, "lblMgmtModeText.Onnet")
+                lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorOccupSettings.lblMgmtModeText.Onnet", True, True)
 
                 ' If the state cannot be read it stays undefined and the device is shown as
                 ' offline.
@@ -301,22 +301,22 @@ Friend Class ctlEvrilorOccupSettings
                 Catch ex As Exception
                 End Try
 
-                If deviceState = LnsConstDeviceStates.lnsStateOnline Then
+                If deviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
-                    lblDeviceStateText.Text = GetStringResource(Me, "lblDeviceStateText.Online")
+                    lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorOccupSettings.lblDeviceStateText.Online", True, True)
                     chkMonitoringEnabled = True
                 Else
                     picDeviceState.Image = My.Resources.Offline_24
-                    lblDeviceStateText.Text = GetStringResource(Me, "lblDeviceStateText.Offline")
+                    lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorOccupSettings.lblDeviceStateText.Offline", True, True)
                 End If
 
-            Case LNS.Interop.LnsConstMgmtModes.lnsMgmtModeOffnet
+            Case LNS.Interop.LnsConstMgmtModes.lnsMgmtModeDeferConfigUpdates
 
                 picMgmtMode.Image = My.Resources.Offnet_24
-                lblMgmtModeText.Text = GetStringResource(Me, "lblMgmtModeText.Offnet")
+                lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorOccupSettings.lblMgmtModeText.Offnet", True, True)
 
                 picDeviceState.Image = My.Resources.Offline_24
-                lblDeviceStateText.Text = GetStringResource(Me, "lblDeviceStateText.Offline")
+                lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorOccupSettings.lblDeviceStateText.Offline", True, True)
 
         End Select
 

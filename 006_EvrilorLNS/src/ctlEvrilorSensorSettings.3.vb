@@ -228,7 +228,7 @@ Partial Friend Class ctlEvrilorSensorSettings
 
 		' rootName is used as both of the first two constructor arguments. The container is
 		' attached to the parent before it is filled.
-		objContainer = New Container(rootName, rootName, False, objLonMarkObject.LonMarkObject, ContainerType.LonMark)
+		objContainer = New Container(rootName, rootName, False, objLonMarkObject.LonMarkObject, ContainerType.LonMarkObject)
 		parentContainer.Containers.Add(objContainer)
 
 		With objLonMarkObject
@@ -358,7 +358,7 @@ Partial Friend Class ctlEvrilorSensorSettings
 		Dim boolDeviceIsOnline As Boolean = False
 
 		Select Case mgmtMode
-			Case LnsConstMgmtModes.EchelonConstCmOnNet
+			Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 				picMgmtMode.Image = My.Resources.Resources.Onnet_24
 				lblMgmtModeText.Text = modDefinitions.GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
 				' Check device state
@@ -366,7 +366,7 @@ Partial Friend Class ctlEvrilorSensorSettings
 					lngLnsState = CType(device.AppDevice.State, LnsConstDeviceStates)
 				Catch ex As Exception
 				End Try
-				If lngLnsState = LnsConstDeviceStates.EchelonConstSoOnline Then
+				If lngLnsState = LnsConstDeviceStates.lnsStateCnfgOnline Then
 					picDeviceState.Image = My.Resources.Resources.Online_24
 					lblDeviceStateText.Text = modDefinitions.GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
 					boolDeviceIsOnline = True

@@ -305,7 +305,7 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         Dim cntDevice As Container = Nothing
         ' The device folder is added to the parent before any parameter goes in, so an empty
         ' folder stays when nothing is available.
-        cntDevice = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.ParameterFolderNetwork)
+        cntDevice = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(cntDevice)
         With objDevice.Controller
             If .SCPTminRnge.Available Then cntDevice.Parameters.Add(New Parameter(CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name, lblSCPTminRnge.Text & " " & CStr(nudSCPTminRnge.Value) & " [" & CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .SCPTminRnge))
@@ -401,11 +401,11 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         ' Monitoring and the write buttons are enabled only when the device is on-net and online.
         ' Every other management mode shows both icons as offline.
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LONMARK_MGMT_MODE_ONNET
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
                 Try : state = CType(CType(device.AppDevice, ILcaAppDevice).State, LnsConstDeviceStates) : Catch ex As Exception : End Try
-                If state = LnsConstDeviceStates.STATE_ONLINE Then
+                If state = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     blnEnable = True

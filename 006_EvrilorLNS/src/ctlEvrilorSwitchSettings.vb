@@ -332,7 +332,7 @@ Friend Class ctlEvrilorSwitchSettings
         Dim enumDeviceState As LnsConstDeviceStates = CType(-1, LnsConstDeviceStates)
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LNS_MM_ONNET
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSwitchSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -342,7 +342,7 @@ Friend Class ctlEvrilorSwitchSettings
                 End Try
 
                 ' Only an online device enables monitoring and the write button.
-                If enumDeviceState = LnsConstDeviceStates.LNS_DS_NODE_ONLINE Then
+                If enumDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     Me.picDeviceState.Image = My.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSwitchSettings.lblDeviceStateText.Online", True, True)
                     blnEnableControls = True

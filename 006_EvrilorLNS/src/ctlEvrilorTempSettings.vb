@@ -506,7 +506,7 @@ Partial Friend Class ctlEvrilorTempSettings
         ok = False
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LnsOnNet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 '* Set the images to show that the device is onnet
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet")
@@ -518,7 +518,7 @@ Partial Friend Class ctlEvrilorTempSettings
                 End Try
 
                 '* We only set ok to true, when the device is onnet and online
-                If (devicestate = LnsConstDeviceStates.LnsOnline) Then
+                If (devicestate = LnsConstDeviceStates.lnsStateCnfgOnline) Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online")
                     ok = True

@@ -466,7 +466,7 @@ Partial Class ctlEvrilorTransmitterSettings
         blnControlEnabled = False
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.CmOnnet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorTransmitterSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -478,7 +478,7 @@ Partial Class ctlEvrilorTransmitterSettings
                 End Try
                 ' A state that could not be read stays -1 and is shown as offline. Controls are
                 ' enabled only for an on-net device in CsCnfgOnline.
-                If (enuDeviceState = LnsConstDeviceStates.CsCnfgOnline) Then
+                If (enuDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline) Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorTransmitterSettings.lblDeviceStateText.Online", True, True)
                     blnControlEnabled = True

@@ -399,7 +399,7 @@ Friend Class ctlEvrilorcoolSettings
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         Dim objContainer As Container = Nothing
 
-        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Node)
+        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
 
         With objDevice.Controller
@@ -522,11 +522,11 @@ Friend Class ctlEvrilorcoolSettings
 
         'set the right images for MgmtMode
         Select Case mgmtMode
-            Case LnsConstMgmtModes.OnNet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
                 Try : deviceState = CType(device.AppDevice.State, LnsConstDeviceStates) : Catch ex As Exception : objException = ex : End Try
-                If deviceState = LnsConstDeviceStates.Enabled Then
+                If deviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     Me.picDeviceState.Image = My.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     online = True

@@ -495,24 +495,24 @@ Friend Class ctlThanosBrarenexDisplay
     ''' Adds one root container to parentContainer, then one entry per available property. The
     ''' container is added even when no property is available.
     ''' </summary>
-    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As LnsPlugInConfiguration.Container)
-        Dim objContainer As LnsPlugInConfiguration.Container = Nothing
+    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
+        Dim objContainer As Container = Nothing
 
-        objContainer = New LnsPlugInConfiguration.Container(rootName, rootName, False, objDevice.NodeObject, LnsPlugInConfiguration.ContainerType.ctRoot)
+        objContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
 
         Dim objNodeObject As LnsNodeObject = objDevice.NodeObject
         ' The description reads "label value [property name]" and uses the control value at the
         ' time of the call, not the device value.
-        If objNodeObject.UCPTbacklightMax.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMax0.Text & " " & CStr(Me.nudUCPTbacklightMax0.Value) & " [" & CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMax))
-        If objNodeObject.UCPTbacklightMin.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMin0.Text & " " & CStr(Me.nudUCPTbacklightMin0.Value) & " [" & CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMin))
-        If objNodeObject.UCPTdisplayTime.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplayTime.Text & " " & CStr(Me.nudUCPTdisplayTime.Value) & " [" & CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplayTime))
-        If objNodeObject.UCPTkeyVolume.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTkeyVolume.Text & " " & CStr(Me.nudUCPTkeyVolume.Value) & " [" & CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTkeyVolume))
+        If objNodeObject.UCPTbacklightMax.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMax0.Text & " " & CStr(Me.nudUCPTbacklightMax0.Value) & " [" & CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMax))
+        If objNodeObject.UCPTbacklightMin.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMin0.Text & " " & CStr(Me.nudUCPTbacklightMin0.Value) & " [" & CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMin))
+        If objNodeObject.UCPTdisplayTime.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplayTime.Text & " " & CStr(Me.nudUCPTdisplayTime.Value) & " [" & CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplayTime))
+        If objNodeObject.UCPTkeyVolume.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTkeyVolume.Text & " " & CStr(Me.nudUCPTkeyVolume.Value) & " [" & CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTkeyVolume))
         ' Only bit 0's label and choice appear in the text, but the entry carries the whole
         ' UCPTdisplConfig0 property. The same applies to UCPTdisplConfig3, whose text uses combo
         ' 38.
-        If objNodeObject.UCPTdisplConfig0.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig00.Text & " " & Me.cboUCPTdisplConfig00.Text & " [" & CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig0))
-        If objNodeObject.UCPTdisplConfig3.Available Then objContainer.Parameters.Add(New LnsPlugInConfiguration.Parameter(CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig38.Text & " " & Me.cboUCPTdisplConfig38.Text & " [" & CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig3))
+        If objNodeObject.UCPTdisplConfig0.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig00.Text & " " & Me.cboUCPTdisplConfig00.Text & " [" & CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig0))
+        If objNodeObject.UCPTdisplConfig3.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig38.Text & " " & Me.cboUCPTdisplConfig38.Text & " [" & CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig3))
 
     End Sub
 

@@ -436,7 +436,7 @@ Partial Class ctlThanosBrarenexKey
 
         ' One container is added per call even when no property is available, so the copy tree can
         ' hold an empty node.
-        container = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.NodeObject)
+        container = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(container)
 
         With objDevice.NodeObject

@@ -402,7 +402,7 @@ Partial Friend Class ctlThanosBrarenexKeySettings
 
         ' The container is added to the parent before it is filled, so the parent holds it even
         ' when no property is available.
-        objContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.Default)
+        objContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
 
         Dim NO As LnsNodeObject = objDevice.NodeObject

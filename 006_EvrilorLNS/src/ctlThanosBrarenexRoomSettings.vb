@@ -476,7 +476,7 @@ Friend Class ctlThanosBrarenexRoomSettings
 
         ' All parameters of this object go into one group named rootName, which is added under the
         ' given parent.
-        mctnParameters = New Container(rootName, rootName, False, objLonMarkObject, ContainerType.Group)
+        mctnParameters = New Container(rootName, rootName, False, objLonMarkObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(mctnParameters)
 
         With objLonMarkObject
@@ -622,7 +622,7 @@ Friend Class ctlThanosBrarenexRoomSettings
         Dim blnOnline As Boolean = False
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LnsConstMgmtModeOnNet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlThanosBrarenexRoomSettings.lblMgmtModeText.Onnet", True, True)
                 Try
@@ -633,7 +633,7 @@ Friend Class ctlThanosBrarenexRoomSettings
 
                 ' Monitoring and writing are enabled only when the device is on-net and its
                 ' application device is online.
-                If dstState = LnsConstDeviceStates.LnsConstDeviceStateOnline Then
+                If dstState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlThanosBrarenexRoomSettings.lblDeviceStateText.Online", True, True)
                     blnOnline = True

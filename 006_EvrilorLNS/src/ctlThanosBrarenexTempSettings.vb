@@ -415,12 +415,12 @@ Friend Class ctlThanosBrarenexTempSettings
     ''' Adds one container named rootName under parentContainer. It lists each available config
     ''' property with its label, current control value and property name.
     ''' </summary>
-    Public Sub CreateParameterCopyEntries(ByRef objDevice As Evrilor.LNS.Device, ByVal rootName As String, ByRef parentContainer As Evrilor.LnsParameterCopy.Container)
+    Public Sub CreateParameterCopyEntries(ByRef objDevice As Evrilor.LNS.Device, ByVal rootName As String, ByRef parentContainer As Container)
 
-        Dim container As Evrilor.LnsParameterCopy.Container = Nothing
+        Dim container As Container = Nothing
         ' The container is added even when none of the properties is available, and then it stays
         ' empty.
-        container = New Evrilor.LnsParameterCopy.Container(rootName, rootName, False, objDevice.Controller, Evrilor.LnsParameterCopy.ContainerType.ExistingObject)
+        container = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(container)
 
         Dim objLonMarkObject As Evrilor.LNS.LnsMain
@@ -428,31 +428,31 @@ Friend Class ctlThanosBrarenexTempSettings
 
         ' Unavailable properties are left out entirely, rather than added as disabled entries.
         If objLonMarkObject.UCPTcleanTime.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTcleanTime.ConfigProperty.Name, lblUCPTcleanTime.Text & " " & nudUCPTcleanTime.Value & " [" & objLonMarkObject.UCPTcleanTime.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTcleanTime))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTcleanTime.ConfigProperty.Name, lblUCPTcleanTime.Text & " " & nudUCPTcleanTime.Value & " [" & objLonMarkObject.UCPTcleanTime.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTcleanTime))
         End If
 
         If objLonMarkObject.UCPTdiConfig0.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig0.ConfigProperty.Name, lblUCPTdiConfigByte0.Text & " " & cboUCPTdiConfigByte0FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig0.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig0))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig0.ConfigProperty.Name, lblUCPTdiConfigByte0.Text & " " & cboUCPTdiConfigByte0FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig0.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig0))
         End If
 
         If objLonMarkObject.UCPTdiConfig1.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig1.ConfigProperty.Name, lblUCPTdiConfigByte1.Text & " " & cboUCPTdiConfigByte1FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig1.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig1))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig1.ConfigProperty.Name, lblUCPTdiConfigByte1.Text & " " & cboUCPTdiConfigByte1FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig1.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig1))
         End If
 
         If objLonMarkObject.UCPTdiConfig2.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig2.ConfigProperty.Name, lblUCPTdiConfigByte2.Text & " " & cboUCPTdiConfigByte2FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig2.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig2))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig2.ConfigProperty.Name, lblUCPTdiConfigByte2.Text & " " & cboUCPTdiConfigByte2FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig2.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig2))
         End If
 
         If objLonMarkObject.UCPTdiConfig3.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig3.ConfigProperty.Name, lblUCPTdiConfigByte3.Text & " " & cboUCPTdiConfigByte3FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig3.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig3))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig3.ConfigProperty.Name, lblUCPTdiConfigByte3.Text & " " & cboUCPTdiConfigByte3FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig3.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig3))
         End If
 
         If objLonMarkObject.UCPTdiConfig4.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig4.ConfigProperty.Name, lblUCPTdiConfigByte4.Text & " " & cboUCPTdiConfigByte4FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig4.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig4))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig4.ConfigProperty.Name, lblUCPTdiConfigByte4.Text & " " & cboUCPTdiConfigByte4FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig4.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig4))
         End If
 
         If objLonMarkObject.UCPTdiConfig5.Available = True Then
-            container.Parameters.Add(New Evrilor.LnsParameterCopy.Parameter(objLonMarkObject.UCPTdiConfig5.ConfigProperty.Name, lblUCPTdiConfigByte5.Text & " " & cboUCPTdiConfigByte5FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig5.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig5))
+            container.Parameters.Add(New Parameter(objLonMarkObject.UCPTdiConfig5.ConfigProperty.Name, lblUCPTdiConfigByte5.Text & " " & cboUCPTdiConfigByte5FunctionGroup.Text & "  [" & objLonMarkObject.UCPTdiConfig5.ConfigProperty.Name & "]", False, objLonMarkObject.UCPTdiConfig5))
         End If
 
         objLonMarkObject = Nothing
@@ -567,7 +567,7 @@ Friend Class ctlThanosBrarenexTempSettings
 
         Select Case mgmtMode
 
-            Case Evrilor.LNS.Interop.LnsConstMgmtModes.LnsOnnet
+            Case Evrilor.LNS.Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlThanosBrarenexTempSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -577,7 +577,7 @@ Friend Class ctlThanosBrarenexTempSettings
 
                 End Try
 
-                If objState = Interop.LnsConstDeviceStates.LnsOnline Then
+                If objState = Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlThanosBrarenexTempSettings.lblDeviceStateText.Online", True, True)
                     boOnline = True

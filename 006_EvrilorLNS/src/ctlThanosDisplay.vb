@@ -641,38 +641,38 @@ Friend Class ctlThanosDisplay
     ''' available property. Properties that are not available are left out entirely. Captions
     ''' combine label text, the current control value and the property name in brackets.
     ''' </summary>
-    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As LnsParameterCopy.Container)
+    Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         With objDevice.NodeObject
-            Dim cThanosDisplay As LnsParameterCopy.Container = Nothing
+            Dim cThanosDisplay As Container = Nothing
             ' The container is added to the parent before its parameters are filled, and it is
             ' added even if no property is available.
-            cThanosDisplay = New LnsParameterCopy.Container(rootName, rootName, False, objDevice.NodeObject, LnsParameterCopy.ContainerType.cntNone)
+            cThanosDisplay = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
             parentContainer.Containers.Add(cThanosDisplay)
 
             If .UCPTbacklightMax.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTbacklightMax.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTbacklightMax.ConfigProperty.Name _
                 , Me.lblUCPTbacklightMax0.Text & " " & (Me.nudUCPTbacklightMax0.Value) & " [" & .UCPTbacklightMax.ConfigProperty.Name & "]" _
                  , False, .UCPTbacklightMax))
             End If
             If .UCPTbacklightMax1.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTbacklightMax1.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTbacklightMax1.ConfigProperty.Name _
                 , Me.lblUCPTbacklightMax1.Text & " " & (Me.nudUCPTbacklightMax1.Value) & " [" & .UCPTbacklightMax1.ConfigProperty.Name & "]" _
                  , False, .UCPTbacklightMax1))
             End If
 
             If .UCPTbacklightMin.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTbacklightMin.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTbacklightMin.ConfigProperty.Name _
                 , Me.lblUCPTbacklightMin0.Text & " " & (Me.nudUCPTbacklightMin0.Value) & " [" & .UCPTbacklightMin.ConfigProperty.Name & "]" _
                  , False, .UCPTbacklightMin))
             End If
             If .UCPTbacklightMin1.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTbacklightMin1.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTbacklightMin1.ConfigProperty.Name _
                 , Me.lblUCPTbacklightMin1.Text & " " & (Me.nudUCPTbacklightMin1.Value) & " [" & .UCPTbacklightMin1.ConfigProperty.Name & "]" _
                  , False, .UCPTbacklightMin1))
             End If
 
             If .UCPTdisplayTime.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTdisplayTime.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTdisplayTime.ConfigProperty.Name _
                 , Me.lblUCPTdisplayTime.Text & " " & (Me.nudUCPTdisplayTime.Value) & " [" & .UCPTdisplayTime.ConfigProperty.Name & "]" _
                  , False, .UCPTdisplayTime))
             End If
@@ -680,7 +680,7 @@ Friend Class ctlThanosDisplay
             ' The time config is copied as one property. Its caption uses the section heading,
             ' because no single control shows its value.
             If .UCPTtimeConfig.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTtimeConfig.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTtimeConfig.ConfigProperty.Name _
                 , Me.lblLCDSettings.Text & " [" & .UCPTtimeConfig.ConfigProperty.Name & "]" _
                  , False, .UCPTtimeConfig))
             End If
@@ -689,19 +689,19 @@ Friend Class ctlThanosDisplay
             ' One copy entry covers the whole display word with all sixteen options. Its caption
             ' shows only the first option's label and selection.
             If .UCPTdisplConfig0.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTdisplConfig0.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTdisplConfig0.ConfigProperty.Name _
                 , Me.lblUCPTdisplConfig00.Text & " " & (Me.cboUCPTdisplConfig00.Text) & " [" & .UCPTdisplConfig0.ConfigProperty.Name & "]" _
                  , False, .UCPTdisplConfig0))
             End If
 
             If .UCPTshowSubMenuDuration.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTshowSubMenuDuration.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTshowSubMenuDuration.ConfigProperty.Name _
                 , Me.lblUCPTshowSubMenuDuration.Text & " " & (Me.nudUCPTshowSubMenuDuration.Value) & " [" & .UCPTshowSubMenuDuration.ConfigProperty.Name & "]" _
                  , False, .UCPTshowSubMenuDuration))
             End If
 
             If .UCPTnrOfSubMenus.Available Then
-                cThanosDisplay.Parameters.Add(New LnsParameterCopy.Parameter(.UCPTnrOfSubMenus.ConfigProperty.Name _
+                cThanosDisplay.Parameters.Add(New Parameter(.UCPTnrOfSubMenus.ConfigProperty.Name _
                 , Me.lblUCPTnrOfSubMenus.Text & " " & (Me.nudUCPTnrOfSubMenus.Value) & " [" & .UCPTnrOfSubMenus.ConfigProperty.Name & "]" _
                  , False, .UCPTnrOfSubMenus))
             End If

@@ -4,11 +4,6 @@ Partial Class ctlThanosKey
     Inherits System.Windows.Forms.UserControl
 
     ''' <summary>
-    ''' <para>Gets or sets LonMark device.</para>
-    ''' </summary>
-    Public Property Device() As Device
-
-    ''' <summary>
     ''' Adds at most fourteen entries to objDeviceInformation.Parameters, one per key, in key order
     ''' 0 to 13. A key's entry is skipped when any of its visible selectors cannot be read. If all
     ''' four selectors of a key are hidden, the entry is still added. Both parameters are ByRef but

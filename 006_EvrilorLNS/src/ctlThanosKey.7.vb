@@ -11,7 +11,7 @@ Partial Friend Class ctlThanosKey
         Dim objContainerTemp As Container = Nothing
         ' The child container takes rootName as both of its names and is tied to the device's
         ' NodeObject.
-        objContainerTemp = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.cmtDevice)
+        objContainerTemp = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
 
         ' The child is added to the parent before any parameter is listed, so a device with no
         ' available entry still leaves an empty child.

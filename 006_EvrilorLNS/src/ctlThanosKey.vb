@@ -61,9 +61,9 @@ Partial Friend Class ctlThanosKey
     Friend WithEvents cboUCPTdiConfigByte2Function As System.Windows.Forms.ComboBox
     Friend WithEvents cboUCPTdiConfigByte2FunctionGroup As System.Windows.Forms.ComboBox
 
-    Private mobjobjDevice As CyneTra.Thanos.Device
+    Private mobjobjDevice As Device
 
-    Private mobjDevice As Evrilor.LNS.CyneTra.Thanos.Device
+    Private mobjDevice As Device
 
     Private mfrmMain As CyneTra.frmMain
 

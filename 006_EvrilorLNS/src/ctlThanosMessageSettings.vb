@@ -317,7 +317,7 @@ Friend Class ctlThanosMessageSettings
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         'Containerobjekt vorbereiten
         Dim objTempContainer As Container = Nothing
-        objTempContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LedValueControl)
+        objTempContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
 
         'Neuen Container in Parameter Copy Kategorie einfügen
         parentContainer.Containers.Add(objTempContainer)
@@ -459,7 +459,7 @@ Friend Class ctlThanosMessageSettings
         Dim binOnline As Boolean = False
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.MGMT_MODE_ONNET
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlThanosMessageSettings.lblMgmtModeText.Onnet", True, True)
                 Try
@@ -468,7 +468,7 @@ Friend Class ctlThanosMessageSettings
                 End Try
                 ' Only DEVICE_STATE_ONLINE counts as online. Every other state shows offline and
                 ' keeps monitoring and writes disabled.
-                If intDeviceState = LnsConstDeviceStates.DEVICE_STATE_ONLINE Then
+                If intDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlThanosMessageSettings.lblDeviceStateText.Online", True, True)
                     binOnline = True

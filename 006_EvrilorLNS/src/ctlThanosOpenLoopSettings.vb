@@ -126,11 +126,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
 
     ' Variables
     Private Shared mstringHelp As String
-    ''' <summary>
-    ''' Because the event is Private, only code inside this class can raise it or attach handlers.
-    ''' Other controls cannot subscribe to it.
-    ''' </summary>
-    Private Event ValueChanged As ValueChangedEventHandler
+    Public Event ValueChanged As ValueChangedEventHandler
 
     Private mobjDevice As Device
     Private mfrmMain As CyneTra.frmMain

@@ -386,7 +386,7 @@ Friend Class ctlWRF07ControlSettings
         Dim ctrRoot As Container = Nothing
         ' Each call adds one container under parentContainer for this device. Calling it twice
         ' adds two containers.
-        ctrRoot = New Container(rootName, rootName, False, CType(objDevice.Controller, ILNSData), ContainerType.LNS)
+        ctrRoot = New Container(rootName, rootName, False, CType(objDevice.Controller, ILNSData), ContainerType.LonMarkObject)
         parentContainer.Containers.Add(ctrRoot)
 
         Dim objLon As LnsController = objDevice.Controller
@@ -544,7 +544,7 @@ Friend Class ctlWRF07ControlSettings
 
         Select Case mgmtMode
 
-            Case LnsConstMgmtModes.MgmtModeOnNet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 
                 picMgmtMode.Image = My.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource( _
@@ -556,7 +556,7 @@ Friend Class ctlWRF07ControlSettings
                 Catch ex As Exception
                 End Try
 
-                If intDevStat = LnsConstDeviceStates.DevStateOnline Then
+                If intDevStat = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource( _
                                                                    "frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", _

@@ -905,7 +905,7 @@ Friend Class ctlWRF07CoolSettings
     New Container( _
     rootName, rootName, False, _
     objDevice.Controller, _
-    ContainerType.lcsDialog)
+    ContainerType.LonMarkObject)
 
     parentContainer.Containers.Add(objContainer)
 
@@ -1110,7 +1110,7 @@ Friend Class ctlWRF07CoolSettings
       ' reports online. In every other case the panel shows offline.
       Select Case mgmtMode
 
-        Case LnsConstMgmtModes.lcmOnline
+        Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 
           picMgmtMode.Image = My.Resources.Onnet_24
           lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet")
@@ -1121,7 +1121,7 @@ Friend Class ctlWRF07CoolSettings
             'probably does not exist
           End Try
 
-          If (intDeviceState = LnsConstDeviceStates.lcdOnline) Then
+          If (intDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline) Then
 
             picDeviceState.Image = My.Resources.Online_24
             lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online")

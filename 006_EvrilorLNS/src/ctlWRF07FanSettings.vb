@@ -231,7 +231,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
         Dim objContainer As Container = Nothing
         ' One Node container per device is added under the parent, even if neither property is
         ' available.
-        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Node)
+        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
         With objDevice.Controller
             If .UCPTfanSpdStages.Available Then
@@ -311,10 +311,10 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
         Return True
     End Function
     Public Sub SetMgmtMode(ByRef objDevice As Device, ByVal mgmtMode As Interop.LnsConstMgmtModes)
-        Dim lngDeviceState As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.INVALID_VALUE
+        Dim lngDeviceState As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim flgEnable As Boolean = False
         Select Case mgmtMode
-            Case Interop.LnsConstMgmtModes.ONNET
+            Case Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07FanSettings.lblMgmtModeText.Onnet", True, True)
                 Try
@@ -326,7 +326,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
                 End Try
                 ' Monitoring and the write buttons are enabled only when the device is on-net and
                 ' online.
-                If lngDeviceState = Interop.LnsConstDeviceStates.ONLINE Then
+                If lngDeviceState = Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07FanSettings.lblDeviceStateText.Online", True, True)
                     flgEnable = True

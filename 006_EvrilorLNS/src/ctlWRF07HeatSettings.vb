@@ -567,7 +567,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
 
         Dim cntType As Container = Nothing
-        cntType = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.clsLonMarkObject)
+        cntType = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(cntType)
         With objDevice.Controller
 
@@ -695,7 +695,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
         ' Any mode other than on-net commissioning shows the device off-net and offline, and
         ' Online stays False.
         Select Case mgmtMode
-            Case Evrilor.LNS.Interop.LnsConstMgmtModes.OnNetCommissioning
+            Case Evrilor.LNS.Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -705,7 +705,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
                 End Try
 
-                If (DeviceState = Evrilor.LNS.Interop.LnsConstDeviceStates.NodeOnline) Then
+                If (DeviceState = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateCnfgOnline) Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     Online = True

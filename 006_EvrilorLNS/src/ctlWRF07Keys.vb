@@ -56,7 +56,7 @@ Partial Friend Class ctlWRF07Keys
             mobjobjDevice = objDevice
             ' A failure building the headline is swallowed, so the label keeps its previous text.
             Try : lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlWRF07Keys.lblHeadline.Text").Text, _
-                    DirectCast(lonMarkObject.LonMarkObject.LonMarkObject, Interop.ILcaLonMarkObject).Name) : Catch ex As Exception : End Try
+                    DirectCast(lonMarkObject.LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name) : Catch ex As Exception : End Try
             ' PendingValue picks the value waiting to be written over the one last read from the
             ' device.
             If PendingValue = False Then
@@ -191,39 +191,39 @@ Partial Friend Class ctlWRF07Keys
         '@ Begin PrintValues
 
         If ReadControl(cboUCPTdiConfig0Byte0Function, lonMarkObject.UCPTdiConfig0.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig0Byte0.Text, cboUCPTdiConfig0Byte0Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig0Byte1Function, lonMarkObject.UCPTdiConfig0.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig0Byte1.Text, cboUCPTdiConfig0Byte1Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig0Byte2Function, lonMarkObject.UCPTdiConfig0.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig0Byte2.Text, cboUCPTdiConfig0Byte2Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig0Byte3Function, lonMarkObject.UCPTdiConfig0.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig0Byte3.Text, cboUCPTdiConfig0Byte3Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig1Byte0Function, lonMarkObject.UCPTdiConfig1.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig1Byte0.Text, cboUCPTdiConfig1Byte0Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig1Byte1Function, lonMarkObject.UCPTdiConfig1.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig1Byte1.Text, cboUCPTdiConfig1Byte1Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig1Byte2Function, lonMarkObject.UCPTdiConfig1.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig1Byte2.Text, cboUCPTdiConfig1Byte2Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig1Byte3Function, lonMarkObject.UCPTdiConfig1.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig1Byte3.Text, cboUCPTdiConfig1Byte3Function.Text))
         End If
         If ReadControl(cboUCPTdiConfig2Byte0Function, lonMarkObject.UCPTdiConfig2.Available, Value0) Then
-            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Interop.ILcaAppDevice).Name, lblHeadline.Text, _
+            objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, _
             lblKeySettings.Text, lblUCPTdiConfig2Byte0.Text, cboUCPTdiConfig2Byte0Function.Text))
         End If
         '@ End PrintValues
@@ -324,7 +324,7 @@ Partial Friend Class ctlWRF07Keys
          ByVal rootName As String, ByRef parentContainer As Container)
         Dim lpcContainer As Container = Nothing
 
-        lpcContainer = New Container(rootName, rootName, False, DirectCast(objDevice.NodeObject, Object), ContainerType.ctPlugInBlock)
+        lpcContainer = New Container(rootName, rootName, False, DirectCast(objDevice.NodeObject, Object), ContainerType.LonMarkObject)
         parentContainer.Containers.Add(lpcContainer)
         Dim nobNodeObject As LnsNodeObject = objDevice.NodeObject
         '@ Begin CreateParameterCopyEntries
@@ -357,13 +357,13 @@ Partial Friend Class ctlWRF07Keys
     ''' Creates the temporary monitor set inside a transaction. Each failing step cancels the
     ''' transaction and returns False. True means the commit also succeeded.
     ''' </summary>
-    Public Function CreateMonitorSet(ByRef lns As Interop.LcaObjectServer, _
-                ByRef network As Interop.LcaNetwork, ByRef system As Interop.LcaSystem, _
+    Public Function CreateMonitorSet(ByRef lns As Echelon.LNS.Interop.LcaObjectServer, _
+                ByRef network As Echelon.LNS.Interop.LcaNetwork, ByRef system As Echelon.LNS.Interop.LcaSystem, _
                 ByRef objLonMarkObject As LnsNodeObject) _
                 As Boolean
-        Dim mnoMonitorOptions As Interop.LcaNvMonitorOptions = Nothing
-        Dim mpsNvMonitorPoints As Interop.LcaNvMonitorPoints = Nothing
-        Dim mpsNvMonitorPoint As Interop.LcaNvMonitorPoint = Nothing
+        Dim mnoMonitorOptions As Echelon.LNS.Interop.LcaNvMonitorOptions = Nothing
+        Dim mpsNvMonitorPoints As Echelon.LNS.Interop.LcaNvMonitorPoints = Nothing
+        Dim mpsNvMonitorPoint As Echelon.LNS.Interop.LcaNvMonitorPoint = Nothing
 
         Try : system.StartTransaction() : Catch ex As Exception : Return False : End Try
         ' gmstLearn is assigned before the options are set, so it keeps this set even when a later

@@ -161,7 +161,7 @@ Partial Friend Class ctlWRF07LedSettings
         Dim objContainer As Container = Nothing
 
         ' CREATE HIERARCHY
-        objContainer = New Container(rootName, rootName, False, objLonMarkObject.LonMarkObject, ContainerType.ObjectContainer)
+        objContainer = New Container(rootName, rootName, False, objLonMarkObject.LonMarkObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
         ' CREATE PARAMETERS AND CONTAINERS
         With objLonMarkObject
@@ -257,12 +257,12 @@ Partial Friend Class ctlWRF07LedSettings
         Dim bolOnline As Boolean = False
 
         Select Case mgmtMode
-            Case LnsConstMgmtModes.Onnet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07LedSettings.lblMgmtModeText.Onnet")
                 Try
                     deviceState = objDevice.AppDevice.State
-                    If deviceState = LnsConstDeviceStates.Online Then
+                    If deviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                         Me.picDeviceState.Image = My.Resources.Online_24
                         Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07LedSettings.lblDeviceStateText.Online")
                         bolOnline = True
@@ -273,7 +273,7 @@ Partial Friend Class ctlWRF07LedSettings
                 Catch ex As Exception
                     ' Do nothing
                 End Try
-            Case LnsConstMgmtModes.Offnet
+            Case LnsConstMgmtModes.lnsMgmtModeDeferConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Offnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07LedSettings.lblMgmtModeText.Offnet")
                 Me.picDeviceState.Image = My.Resources.Offline_24

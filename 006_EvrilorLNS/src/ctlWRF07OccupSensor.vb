@@ -334,7 +334,7 @@ Friend Class ctlWRF07OccupSensor
         '----------------------------------------------------------------------------------------------------
         ' Root-Eintrag hinzufügen
         '----------------------------------------------------------------------------------------------------
-        typContainer = New Container(rootName, rootName, False, objDevice.Occupancy, ContainerType.Module_)
+        typContainer = New Container(rootName, rootName, False, objDevice.Occupancy, ContainerType.LonMarkObject)
         ' The root entry is added to the parent first. The parameters below are added to that same
         ' container object.
         parentContainer.Containers.Add(typContainer)
@@ -440,7 +440,7 @@ Friend Class ctlWRF07OccupSensor
         ' The device state is queried only on-net. Every other mode shows the device as offline
         ' without asking LNS.
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LcaMgmtModeOnNet
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07OccupSensor.lblMgmtModeText.Onnet", True, True)
 
@@ -451,7 +451,7 @@ Friend Class ctlWRF07OccupSensor
                     objState = CType(device.AppDevice, ILcaAppDevice).State
                 Catch ex As Exception
                 End Try
-                If objState = LnsConstDeviceStates.LcaDeviceOnline Then
+                If objState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07OccupSensor.lblDeviceStateText.Online", True, True)
                     objOnline = True
@@ -509,7 +509,7 @@ Friend Class ctlWRF07OccupSensor
 #End Region
 #Region "mlns_OnNodeConnChangeEvent()"
     ' Kommunikationsstatus
-    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short) Handles mlns.OnNodeConnChange
+    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short) Handles mlns.OnNodeConnChangeEvent
         ' Überprüfung, ob ein Objekt verfügbar ist, dass die Daten holt
         If mnwk Is Nothing Then
             Return
@@ -553,7 +553,7 @@ Friend Class ctlWRF07OccupSensor
     Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, _
                                                  ByVal DataPoint As Object, _
                                                  ByVal SrcAddr As Object) _
-                                                 Handles mlns.OnNvMonitorPointUpdate
+                                                 Handles mlns.OnNvMonitorPointUpdateEvent
         Dim typMonitorPoint As LcaNvMonitorPoint = Nothing
         Dim typDataPoint As LcaDataPoint = Nothing
         Dim strTag As String = Nothing

@@ -385,7 +385,7 @@ Friend Class ctlWRF07OccupSettings
     Public Sub CreateParameterCopyEntries(ByRef objDevice As Device, ByVal rootName As String, ByRef parentContainer As Container)
         Dim objContainer As Container = Nothing
         'Kategorie-Container hinzufügen
-        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LpxDevice)
+        objContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objContainer)
 
         Dim objLonMarkObject As LnsController = objDevice.Controller
@@ -477,7 +477,7 @@ Friend Class ctlWRF07OccupSettings
         Dim state As LnsConstDeviceStates = CType(-1, Evrilor.LNS.Interop.LnsConstDeviceStates)
         Dim stateValid As Boolean = False
         Select Case mgmtMode
-            Case LnsConstMgmtModes.Online
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 Me.picMgmtMode.Image = My.Resources.Onnet_24
                 Me.lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07OccupSettings.lblMgmtModeText.Onnet", True, True)
                 Try
@@ -485,8 +485,8 @@ Friend Class ctlWRF07OccupSettings
                 Catch ex As Exception
                 End Try
                 ' The device is shown as online, and monitoring is allowed, only when the network
-                ' access mode is Online and the state read equals USR_NOTALLOWEDTORUNSM.
-                If state = LnsConstDeviceStates.USR_NOTALLOWEDTORUNSM Then
+                ' access mode is on-net and the state read is configured online.
+                If state = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     Me.picDeviceState.Image = My.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07OccupSettings.lblDeviceStateText.Online", True, True)
                     stateValid = True

@@ -230,7 +230,7 @@ Friend Class ctlWRF07Outputs
 
         ' The container is added even when UCPTgeneralCP2 is unavailable, and then it holds no
         ' parameters.
-        oContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.Controller)
+        oContainer = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(oContainer)
 
         With objDevice.Controller

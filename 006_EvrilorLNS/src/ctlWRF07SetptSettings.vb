@@ -334,7 +334,7 @@ Friend Class ctlWRF07SetptSettings
         Dim bolMonitoringEnabled As Boolean = False
 
         Select Case mgmtMode
-            Case Evrilor.Lns.Interop.LnsConstMgmtModes.lnConstMgmtModeOnnet
+            Case Evrilor.Lns.Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlWRF07SetptSettings.lblMgmtModeText.Onnet", True, True)
@@ -345,7 +345,7 @@ Friend Class ctlWRF07SetptSettings
 
                 End Try
 
-                If _State = Evrilor.Lns.Interop.LnsConstDeviceStates.lnConstDeviceStateOnline Then
+                If _State = Evrilor.Lns.Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07SetptSettings.lblDeviceStateText.Online", True, True)
                     bolMonitoringEnabled = True

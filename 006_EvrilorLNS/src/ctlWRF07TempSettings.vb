@@ -488,7 +488,7 @@ Friend Class ctlWRF07TempSettings
         Dim Online As Boolean = False                           'Zeigt den Online-Status des Gerätes an
 
         Select Case mgmtMode
-            Case Interop.LnsConstMgmtModes.LnsConstMgmtModeOnnet
+            Case Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
                 '--------------------------------------
                 ' 1. Gerät am Netz anmelden
                 ' = im LonWorks-Netzwerk registrieren
@@ -510,7 +510,7 @@ Friend Class ctlWRF07TempSettings
                 '--------------------------------------
                 ' 3. Gerätestatus ermitteln
                 '--------------------------------------
-                If OldDeviceState = Interop.LnsConstDeviceStates.LnsConstDeviceStateOnline Then
+                If OldDeviceState = Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     'Gerät "Online", d.h. verbunden
                     Me.picDeviceState.Image = My.Resources.Online_24
                     Me.lblDeviceStateText.Text = GetStringResource("frmMain.ctlWRF07TempSettings.lblDeviceStateText.Online", True)

@@ -179,11 +179,11 @@ Partial Friend Class ctlThanosOpenLoopSettings
 
                 ' With an initial fetch, the value boxes fill as soon as monitoring starts instead
                 ' of waiting for the first change.
-                .GenerateInitialFetch = BooleanEnum.TRUE_
+                .GenerateInitialFetch = CShort(1)
                 .PollInterval = 500
                 ' With report-by-exception, an update event is raised only when a polled value
                 ' differs from the last one.
-                .ReportByException = BooleanEnum.TRUE_
+                .ReportByException = CShort(1)
 
             End With
 
@@ -242,12 +242,12 @@ Partial Friend Class ctlThanosOpenLoopSettings
     ''' </summary>
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Evrilor.LNS.Interop.LnsConstMgmtModes)
 
-        Dim objDeviceState As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.LNS_DEV_STATE_UNKNOWN
+        Dim objDeviceState As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim blnOnline As Boolean = False
 
         Select Case mgmtMode
 
-            Case Interop.LnsConstMgmtModes.LNS_MGMT_MODE_ONNET
+            Case Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
 
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
@@ -262,7 +262,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
 
                 End Try
 
-                If objDeviceState = Interop.LnsConstDeviceStates.LNS_DEV_STATE_ONLINE Then
+                If objDeviceState = Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
 
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)

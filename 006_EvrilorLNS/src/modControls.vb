@@ -10,7 +10,7 @@ Imports Evrilor.General.Basic
 
 Module modControls
 
-    Public Sub UpdateControl(ByVal label As Label, ByVal control As Control, ByVal available As Boolean, ByVal value As String, Optional ByVal minValue As Decimal = 0, _
+    Public Sub UpdateControl(ByVal label As Label, ByVal control As Control, ByVal available As Boolean, Optional ByVal value As String = Nothing, Optional ByVal minValue As Decimal = 0, _
             Optional ByVal maxValue As Decimal = 0, Optional ByVal fallbackValue As Decimal = 0, Optional ByVal button As Button = Nothing)
         ' updates a control with SCPT-value and max/min for LNS NV 
         Dim objException As Exception
@@ -34,9 +34,9 @@ Module modControls
         End Try
         ' get type
         strType = TypeName(control)
-        ' set value in control
+        ' set value in control (without a value only the availability is shown)
         Try
-            If (available) Then
+            If (available) And Not value Is Nothing Then
                 Select Case strType
                     Case "NumericUpDown"
                         ' convert

@@ -10,7 +10,7 @@ Public Class LnsMessageBoxEventArgs
 
 	''' <summary>
 	''' Members without a value count up from the one before: ErrBadOrMissingXif is 2 through
-	''' ErrObjectNotFound at 7, 8 has no member, ErrFinal is 10 and ErrWrongXifFile 11.
+	''' ErrObjectNotFound at 7, XmlNotReadable is 8, ErrFinal is 10 and ErrWrongXifFile 11.
 	''' Inserting a member renumbers every implicit one after it.
 	''' </summary>
 	Enum enmLnsMessageBoxType
@@ -22,6 +22,7 @@ Public Class LnsMessageBoxEventArgs
 		LnsMessageBoxErrNsInvalidSidata
 		LnsMessageBoxErrNsCapacityLimit
 		LnsMessageBoxErrObjectNotFound
+		LnsMessageBoxXmlNotReadable
 		LnsMessageBoxErrGeneral = 9
 		LnsMessageBoxErrFinal
            LnsMessageBoxErrWrongXifFile

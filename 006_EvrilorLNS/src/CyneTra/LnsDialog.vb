@@ -2102,11 +2102,11 @@ Namespace CyneTra
 
             ' The root container holds the device itself. Each tab container below is added to its
             ' Containers list.
-            mobjParameterCopy.Container = New Container(mobjDevice.AppDevice.Name, mobjDevice.AppDevice.Name + ", Program-ID: " + mobjDevice.AppDevice.ProgramId, False, mobjDevice, ContainerType.Control)
+            mobjParameterCopy.Container = New Container(mobjDevice.AppDevice.Name, mobjDevice.AppDevice.Name + ", Program-ID: " + mobjDevice.AppDevice.ProgramId, False, mobjDevice, ContainerType.Device)
 
             'node object
 
-            objContainer = New Container(mfrmMain.pgeNodeObject.Text, mfrmMain.pgeNodeObject.Text, False, mfrmMain.pgeNodeObject, ContainerType.Tab)
+            objContainer = New Container(mfrmMain.pgeNodeObject.Text, mfrmMain.pgeNodeObject.Text, False, mfrmMain.pgeNodeObject, ContainerType.LonMarkObjects)
             mobjParameterCopy.Container.Containers.Add(objContainer)
 
             ' Each device type builds its own entry list. The node indexes used for captions must
@@ -2129,7 +2129,7 @@ Namespace CyneTra
 
                 'control
 
-                objContainer = New Container(mfrmMain.pgeControl.Text, mfrmMain.pgeControl.Text, False, mfrmMain.pgeControl, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeControl.Text, mfrmMain.pgeControl.Text, False, mfrmMain.pgeControl, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 mfrmMain.ctlEvrilorTempSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwControl.Nodes.Item(0).Text, objContainer)
@@ -2149,7 +2149,7 @@ Namespace CyneTra
 
                 'control
 
-                objContainer = New Container(mfrmMain.pgeControl.Text, mfrmMain.pgeControl.Text, False, mfrmMain.pgeControl, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeControl.Text, mfrmMain.pgeControl.Text, False, mfrmMain.pgeControl, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 mfrmMain.ctlWRF07TempSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwControl.Nodes.Item(0).Text, objContainer)
@@ -2174,14 +2174,14 @@ Namespace CyneTra
 
                 'main control
 
-                objContainer = New Container(mfrmMain.pgeMain.Text, mfrmMain.pgeMain.Text, False, mfrmMain.pgeMain, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeMain.Text, mfrmMain.pgeMain.Text, False, mfrmMain.pgeMain, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 mfrmMain.ctlThanosBrarenexTempSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwMain.Nodes.Item(0).Text, objContainer)
 
                 'submenue
 
-                objContainer = New Container(mfrmMain.pgeSubMenue.Text, mfrmMain.pgeSubMenue.Text, False, mfrmMain.pgeSubMenue, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeSubMenue.Text, mfrmMain.pgeSubMenue.Text, False, mfrmMain.pgeSubMenue, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.SubMenues.Count - 1
@@ -2208,7 +2208,7 @@ Namespace CyneTra
 
                 ' A tab container is added only when the device has at least one item of this
                 ' kind, so empty tabs never appear in the copy dialog.
-                objContainer = New Container(mfrmMain.pgeSensors.Text, mfrmMain.pgeSensors.Text, False, mfrmMain.pgeSensors, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeSensors.Text, mfrmMain.pgeSensors.Text, False, mfrmMain.pgeSensors, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.Sensors.Count - 1
@@ -2233,7 +2233,7 @@ Namespace CyneTra
 
             If mobjDevice.Transmitters.Count <> 0 Then
 
-                objContainer = New Container(mfrmMain.pgeTransmitters.Text, mfrmMain.pgeTransmitters.Text, False, mfrmMain.pgeTransmitters, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeTransmitters.Text, mfrmMain.pgeTransmitters.Text, False, mfrmMain.pgeTransmitters, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.Transmitters.Count - 1
@@ -2258,7 +2258,7 @@ Namespace CyneTra
 
             If mobjDevice.Switchs.Count <> 0 Then
 
-                objContainer = New Container(mfrmMain.pgeSwitch.Text, mfrmMain.pgeSwitch.Text, False, mfrmMain.pgeSwitch, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeSwitch.Text, mfrmMain.pgeSwitch.Text, False, mfrmMain.pgeSwitch, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.Switchs.Count - 1
@@ -2283,7 +2283,7 @@ Namespace CyneTra
 
             If mobjDevice.OpenLoops.Count <> 0 Then
 
-                objContainer = New Container(mfrmMain.pgeOpenLoop.Text, mfrmMain.pgeOpenLoop.Text, False, mfrmMain.pgeOpenLoop, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeOpenLoop.Text, mfrmMain.pgeOpenLoop.Text, False, mfrmMain.pgeOpenLoop, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.OpenLoops.Count - 1
@@ -2308,7 +2308,7 @@ Namespace CyneTra
 
             If mobjDevice.Leds.Count <> 0 Then
 
-                objContainer = New Container(mfrmMain.pgeLed.Text, mfrmMain.pgeLed.Text, False, mfrmMain.pgeLed, ContainerType.Tab)
+                objContainer = New Container(mfrmMain.pgeLed.Text, mfrmMain.pgeLed.Text, False, mfrmMain.pgeLed, ContainerType.LonMarkObjects)
                 mobjParameterCopy.Container.Containers.Add(objContainer)
 
                 For iLLoop = 0 To mobjDevice.Leds.Count - 1

@@ -53,14 +53,8 @@ Partial Friend Class frmMain
 
     Friend Sub SetMgmtMode(ByVal mgmtMode As LnsConstMgmtModes)
         Select Case mgmtMode
-            Case LnsConstMgmtModes.LnsMgmtModeNone
-            Case LnsConstMgmtModes.LnsMgmtModeClone
-            Case LnsConstMgmtModes.LnsMgmtModeConfig
-            Case LnsConstMgmtModes.LnsMgmtModeConfigOnly
-            Case LnsConstMgmtModes.LnsMgmtModeRestore
-            Case LnsConstMgmtModes.LnsMgmtModeCommission
-            Case LnsConstMgmtModes.LnsMgmtModeRestoreCommNum
-            Case LnsConstMgmtModes.LnsMgmtModeAssign
+            Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
+            Case LnsConstMgmtModes.lnsMgmtModeDeferConfigUpdates
         End Select
     End Sub
 

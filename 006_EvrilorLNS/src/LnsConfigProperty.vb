@@ -1,5 +1,6 @@
 <Serializable()> _
-Public Class LnsCPField
+Public Class LnsConfigProperty
+    Implements ILNSData
 
 #Region "Declarations"
     Private mlmo As LnsLonMarkObject = Nothing
@@ -100,7 +101,7 @@ Public Class LnsCPField
     ''' throwing.
     ''' </summary>
     Public Function GetObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, _
-                              ByRef ConfigurationProperty As LnsSupport.ConfigurationProperty) As Boolean
+                              ByRef ConfigurationProperty As ConfigurationProperty) As Boolean
 
         Dim o As Echelon.LNS.Interop.LcaInterface = Nothing
         Dim lmo As Echelon.LNS.Interop.LcaLonMarkObject = Nothing
@@ -115,14 +116,14 @@ Public Class LnsCPField
             If ConfigurationProperty.Available Then
                 ' A scope not listed here leaves cps as Nothing, which returns False below.
                 Select Case ConfigurationProperty.DataPointScope
-                    Case LnsSupport.enmDataPointScope.Interface
+                    Case enmDataPointScope.AppDevice
                         Try
                             o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
                             cps = o.ConfigProperties
                         Catch ex As Exception
                             Return False
                         End Try
-                    Case LnsSupport.enmDataPointScope.LonMarkObject
+                    Case enmDataPointScope.LonMarkObject
                         Try
                             o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
                             lmos = o.LonMarkObjects
@@ -131,7 +132,7 @@ Public Class LnsCPField
                         Catch ex As Exception
                             Return False
                         End Try
-                    Case LnsSupport.enmDataPointScope.NetworkVariable
+                    Case enmDataPointScope.NetworkVariable
                         Try
                             o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
 
@@ -225,7 +226,7 @@ Public Class LnsCPField
 
             If boolWriteRequired = True Then
                 'Write Value to Device
-                mlmo.Device.Log(String.Format(mlmo.Device.ParameterWriteString, ConfigProperty.Name, FormattedValuePending), True)
+                mlmo.Device.Log(String.Format(mlmo.Device.ParameterWriteString, ConfigProperty.Name, FormattedValuePending), True, False)
                 Try
                     mdtp.FormattedValue = FormattedValuePending
                 Catch ex As Exception

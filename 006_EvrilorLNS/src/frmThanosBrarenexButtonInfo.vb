@@ -1,0 +1,6 @@
+''' <summary>
+''' Picture of the button layout, opened from ctlThanosBrarenexKey, ctlThanosBrarenexTempSettings and ctlThanosBrarenexRoomSettings. Like frmWRF07ButtonInfo, the code-behind holds
+''' no logic; the designer half loads the picture from the form's resources.
+''' </summary>
+Public Class frmThanosBrarenexButtonInfo
+End Class
