@@ -416,7 +416,7 @@ Partial Friend Class ctlEvrilorSensorSettings
                                 ByVal ConnectionChangeType As Short, _
                                 ByVal TargetNvMtIndex As Short, _
                                 ByVal HubDeviceHandle As Integer, _
-                                ByVal HubNvMtIndex As Short)
+                                ByVal HubNvMtIndex As Short) Handles mlns.OnNodeConnChangeEvent
 
         ' check if any of the event parameters match with the
         ' device applicable to this control
@@ -453,7 +453,7 @@ Partial Friend Class ctlEvrilorSensorSettings
     ''' </summary>
     Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, _
                                 ByVal DataPoint As Object, _
-                                ByVal SrcAddr As Object)
+                                ByVal SrcAddr As Object) Handles mlns.OnNvMonitorPointUpdateEvent
 
         Dim dpVal As Echelon.LNS.Interop.LcaDataPoint = Nothing
 

@@ -592,7 +592,7 @@ Friend Class ctlEvrilorcoolSettings
     ''' <summary>
     ''' Events for other networks, systems or devices end here.
     ''' </summary>
-    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short)
+    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short) Handles mlns.OnNodeConnChangeEvent
 
         If mnwk Is Nothing Then Exit Sub
         If (mnwk.Handle <> NetworkHandle) Then Exit Sub
@@ -603,7 +603,7 @@ Friend Class ctlEvrilorcoolSettings
 
     End Sub
 
-    Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object)
+    Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object) Handles mlns.OnNvMonitorPointUpdateEvent
 
         Dim MonitorPoint As LcaNvMonitorPoint = Nothing
         Dim objDataPoint As LcaDataPoint = Nothing

@@ -603,7 +603,7 @@ Friend Class ctlWRF07TempSettings
         End Try
     End Sub
 
-    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short)
+    Private Sub mlns_OnNodeConnChangeEvent(ByVal NetworkHandle As Integer, ByVal SystemHandle As Integer, ByVal EventTag As Short, ByVal TargetDeviceHandle As Integer, ByVal Version As Short, ByVal ConnectionChangeType As Short, ByVal TargetNvMtIndex As Short, ByVal HubDeviceHandle As Integer, ByVal HubNvMtIndex As Short) Handles mlns.OnNodeConnChangeEvent
 
         '--------------------------------------------
         'Überprüfen, ob hilfreiche Objekte vorhanden
@@ -648,7 +648,7 @@ Ende:
     ''' <param name="NvMonitorPoint">geänderte Netzvariable</param>
     ''' <param name="DataPoint">Datenpunkt</param>
     ''' <param name="SrcAddr">Sender</param>
-    Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object)
+    Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object) Handles mlns.OnNvMonitorPointUpdateEvent
 
         Dim lclsLcaNvMonitorPoint As LcaNvMonitorPoint = Nothing
         Dim lclsLcaDataPoint As LcaDataPoint = Nothing      'Datenpunkt, um Werte aus LNS auszulesen

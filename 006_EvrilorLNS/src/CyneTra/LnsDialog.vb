@@ -595,7 +595,7 @@ Namespace CyneTra
         ''' Raised through the BeginSystemMgmtModeChangeEvent registration in Show. The raw short is
         ''' converted once and applied to the form and then to each control.
         ''' </summary>
-        Private Sub mlnsLnsObjectServer_OnSystemMgmtModeChangeEvent(ByVal NetworkHandle As Int32, ByVal SystemHandle As Int32, ByVal newMgmtMode As Short)
+        Private Sub mlnsLnsObjectServer_OnSystemMgmtModeChangeEvent(ByVal NetworkHandle As Int32, ByVal SystemHandle As Int32, ByVal newMgmtMode As Short) Handles mlnsLnsObjectServer.OnSystemMgmtModeChangeEvent
 
             'the system management mode of the network has changed
 

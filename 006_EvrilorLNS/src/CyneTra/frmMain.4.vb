@@ -275,7 +275,7 @@ Partial Friend Class frmMain
     ''' handler directly with a synthetic left single click at 0,0. An empty tree leaves the current
     ''' panel as it is.
     ''' </summary>
-    Private Sub outbarObjects_PageClick(ByVal sender As Object, ByVal e As C1.Win.C1Command.PageClickEventArgs)
+    Private Sub outbarObjects_PageClick(ByVal sender As Object, ByVal e As C1.Win.C1Command.PageClickEventArgs) Handles outbarObjects.PageClick
 
         ' Pages are matched by Name, so every outbar page needs a distinct name.
         Select Case CType(e.Page, C1.Win.C1Command.C1OutPage).Name
