@@ -5,7 +5,8 @@ using System.Windows.Forms;
 /// <summary>
 /// One language file (*.mlrf), read by Languages through XmlSerializer. Its Strings are keyed
 /// "prefix.FormName.ControlName.Text" (and ".ToolTip"); a user control is keyed by its type name,
-/// and the items of a combo box are the keys "ComboBoxKey.Value".
+/// menu items and tree nodes by their names under their strip or tree, and the items of a combo
+/// box are the keys "ComboBoxKey.Value".
 /// </summary>
 [Serializable]
 public class Language
@@ -91,6 +92,10 @@ public class Language
 		{
 			LoadComboBoxItems(cboControl, strKey + ".");
 		}
+		if (control is TreeView tvwControl)
+		{
+			LoadLanguageToNodes(tvwControl.Nodes, strKey + ".");
+		}
 		if (control is ToolStrip tsControl)
 		{
 			LoadLanguageToItems(tsControl.Items, strKey + ".");
@@ -115,6 +120,16 @@ public class Language
 			{
 				LoadLanguageToItems(ddItem.DropDownItems, strKey + ".");
 			}
+		}
+	}
+
+	private void LoadLanguageToNodes(TreeNodeCollection nodes, string prefix)
+	{
+		foreach (TreeNode node in nodes)
+		{
+			string strKey = prefix + node.Name;
+			SetText(strKey, text => node.Text = text, text => node.ToolTipText = text);
+			LoadLanguageToNodes(node.Nodes, strKey + ".");
 		}
 	}
 
