@@ -5,9 +5,11 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build EvrilorLNS.sln -nologo -v q || exit 1
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
-runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+out=tests/EvrilorTests/bin/Debug/net48
+# The runner sits beside the program in the tests' folder, where the program finds its files.
+cp "$packages"/xunit.runner.console/2.9.3/tools/net48/xunit.* "$out"/
 log=$(mktemp)
-xvfb-run -a mono "$runner" tests/EvrilorTests/bin/Debug/net48/Evrilor.Tests.dll -noappdomain 2>&1 | tee "$log"
+xvfb-run -a mono "$out/xunit.console.exe" "$out/Evrilor.Tests.dll" -noappdomain 2>&1 | tee "$log"
 summary=$(grep -E "Total: [0-9]+" "$log" | tail -1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
 errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$summary")
