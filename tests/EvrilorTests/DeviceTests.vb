@@ -5,6 +5,12 @@ Imports Evrilor.LNS
 Imports Xunit
 
 Public Class DeviceTests
+    Implements IDisposable
+
+    ''' <summary>The program loads its own language when the window opens.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        modDefinitions.gclsLanguage = Nothing
+    End Sub
 
     Private Const ProgramId As String = "9FFFFF0500040401"
     Private Const OtherProgramId As String = "9FFFFF0500040402"
