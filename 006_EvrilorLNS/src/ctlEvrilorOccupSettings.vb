@@ -127,9 +127,8 @@ Friend Class ctlEvrilorOccupSettings
         With objDevice.Controller
 
             If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, sngValue) Then
-                ' The control text is reformatted with one decimal before it is stored, e.g. "90"
-                ' becomes "90.0".
-                .SCPTbypassTime.FormattedValuePending = Format(CSng(sngValue), "##0.0")
+                ' Stored as the control text, as TransferValues stores it.
+                .SCPTbypassTime.FormattedValuePending = sngValue
                 .SCPTbypassTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
             End If
 

@@ -149,9 +149,9 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         Dim intValue As Integer
         With objDevice.Controller
             If ReadControl(nudUCPTspEditDelta, .UCPTspEditDelta.Available, strValue) Then
-                ' The edit delta is formatted to one decimal and the range limits to two. CType
+                ' The edit delta and the range limits are formatted to two decimals. CType
                 ' and Format both use the current culture's decimal separator.
-                .UCPTspEditDelta.FormattedValuePending = Format(CType(strValue, Single), "##0.0")
+                .UCPTspEditDelta.FormattedValuePending = Format(CType(strValue, Single), "#0.00")
                 Call .UCPTspEditDelta.WriteValue(WhenChangedOnly, WhenCheckedOnly)
             End If
             If ReadControl(nudSCPTmaxRnge, .SCPTmaxRnge.Available, strValue) Then

@@ -174,13 +174,13 @@ Partial Friend Class ctlEvrilorTempSettings
 
         If ReadControl(nudSCPTminDeltaTemp, objLonMarkObject.SCPTminDeltaTemp.Available, strValue) Then
             ' Format uses the current culture, so the pending string can carry a comma as decimal
-            ' separator. With "##0.0", 0.5 becomes "0.5".
-            objLonMarkObject.SCPTminDeltaTemp.FormattedValuePending = Format(CSng(strValue), "##0.0")
+            ' separator. With "##0.00", 0.5 becomes "0.50".
+            objLonMarkObject.SCPTminDeltaTemp.FormattedValuePending = Format(CSng(strValue), "##0.00")
             objLonMarkObject.SCPTminDeltaTemp.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
         If ReadControl(nudSCPTminSendTime, objLonMarkObject.SCPTminSendTime.Available, strValue) Then
-            ' With "##0.00", 12.5 becomes "12.50".
-            objLonMarkObject.SCPTminSendTime.FormattedValuePending = Format(CSng(strValue), "##0.00")
+            ' With "##0.0", 12.5 becomes "12.5".
+            objLonMarkObject.SCPTminSendTime.FormattedValuePending = Format(CSng(strValue), "##0.0")
             objLonMarkObject.SCPTminSendTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
         If ReadControl(nudSCPTtempOffset, objLonMarkObject.SCPTtempOffset.Available, strValue) Then
@@ -194,7 +194,7 @@ Partial Friend Class ctlEvrilorTempSettings
         End If
 
         If ReadControl(nudUCPTrhSpOffsetRg, objLonMarkObject.UCPTrhSpOffsetRg.Available, strValue) Then
-            objLonMarkObject.UCPTrhSpOffsetRg.FormattedValuePending = Format(CSng(strValue), "##0.0")
+            objLonMarkObject.UCPTrhSpOffsetRg.FormattedValuePending = Format(CSng(strValue), "##0.000")
             objLonMarkObject.UCPTrhSpOffsetRg.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 

@@ -90,7 +90,8 @@ Friend Class ctlThanosCommon
         Dim value As String = Nothing
         With objDevice.NodeObject
             If Not ReadControl(txtSCPTlocation, .SCPTlocation.Available, value) Then Return False
-            If Not MainForm.LoadFileFlag Then .SCPTlocation.FormattedValuePending = value
+            ' Before the form's Load places this page, it has no form yet: no file is being loaded then.
+            If MainForm Is Nothing OrElse Not MainForm.LoadFileFlag Then .SCPTlocation.FormattedValuePending = value
             MarkControl(txtSCPTlocation, .SCPTlocation.UpdateRequired)
             Return .SCPTlocation.UpdateRequired
         End With

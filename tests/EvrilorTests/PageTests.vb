@@ -1,0 +1,125 @@
+Imports Xunit
+Imports Evrilor.LNS.CyneTra
+
+''' <summary>The device pages and the window's read, write, mark and close commands, from the network-tool start.</summary>
+Public Class PageTests
+
+    Private Shared Function Main() As frmMain
+        Return Application.OpenForms.OfType(Of frmMain)().First()
+    End Function
+
+    ''' <summary>Runs the network-tool start on the device; returns the copied database file.</summary>
+    Private Shared Function Run(ByVal device As String, ParamArray steps As Action(Of Form)()) As String
+        Dim strDatabase As String = ProgramDriver.CopySample()
+        ProgramDriver.RunProgram({strDatabase, device}, steps)
+        Return File.ReadAllText(strDatabase)
+    End Function
+
+    Private Shared Function Click(ByVal item As Func(Of frmMain, ToolStripMenuItem)) As Action(Of Form)
+        Return Sub(form) item(Main()).PerformClick()
+    End Function
+
+    ''' <summary>Backlight values of the Thanos display page: 80 and 5 on the sample device.</summary>
+    Private Shared Function Backlight(ByVal active As Decimal, ByVal inactive As Decimal) As Action(Of Form)
+        Return Sub(form)
+                   Main().ctlThanosDisplay.nudUCPTbacklightMax0.Value = active
+                   Main().ctlThanosDisplay.nudUCPTbacklightMin0.Value = inactive
+               End Sub
+    End Function
+
+    <Theory>
+    <InlineData("sxca 1", "ctlEvrilorGeneral")>
+    <InlineData("Thanos SCC", "ctlThanosDisplay")>
+    <InlineData("Thanos Brarenex", "ctlThanosBrarenexDisplay")>
+    <InlineData("SCC 2DI 2O", "ctlWRF07Keys")>
+    <InlineData("SCC 4DI", "ctlWRF07Keys")>
+    Public Sub Family_OpensWithTheDeviceValuesAndNoChange(ByVal device As String, ByVal firstPage As String)
+        Dim blnChanged As Boolean = True
+        Dim strVisible As String = Nothing
+        Dim strShown As String = Nothing
+        Run(device,
+            Sub(form)
+                blnChanged = Main().CheckForRequiredUpdates()
+                strVisible = String.Join(",", Main().pnlControls.Controls.Cast(Of Control).Where(Function(c) c.Visible).Select(Function(c) c.Name))
+                With Main()
+                    strShown = .ctlEvrilorGeneral.cboUCPTfanSpdStages.Text & "|" & .ctlThanosDisplay.nudUCPTbacklightMax0.Text & "|" & .ctlThanosBrarenexDisplay.nudUCPTdisplayTime.Text & "|" & .ctlWRF07Keys.cboUCPTdiConfig0Byte1Function.Text
+                End With
+            End Sub,
+            ProgramDriver.CloseWindow("frmMain"))
+        Assert.False(blnChanged)
+        ' Only the selected node's page shows: no page of a sensor the device lacks lies over it.
+        Assert.Equal(firstPage, strVisible)
+        Select Case firstPage
+            Case "ctlEvrilorGeneral" : Assert.StartsWith("3 ", strShown.Split("|"c)(0) & " ")
+            Case "ctlThanosDisplay" : Assert.Equal("80", strShown.Split("|"c)(1))
+            Case "ctlThanosBrarenexDisplay" : Assert.Equal("30", strShown.Split("|"c)(2))
+            Case Else : Assert.Equal("Dimmer", strShown.Split("|"c)(3))
+        End Select
+    End Sub
+
+    <Fact>
+    Public Sub ReadAll_ShowsTheDeviceValuesAgain()
+        Dim strShown As String = Nothing
+        Run("Thanos SCC", Backlight(70, 10),
+            Click(Function(f) f.tsmiRead),
+            ProgramDriver.Answer("No"),
+            Sub(form) strShown = Main().ctlThanosDisplay.nudUCPTbacklightMax0.Text & "/" & Main().ctlThanosDisplay.nudUCPTbacklightMin0.Text & "/" & Main().CheckForRequiredUpdates(),
+            ProgramDriver.CloseWindow("frmMain"))
+        Assert.Equal("80/5/False", strShown)
+    End Sub
+
+    <Fact>
+    Public Sub WriteChanged_WritesTheChangesAndUnmarksThem_AndOffersWriteAllWithoutChanges()
+        Dim strColor As String = Nothing
+        Dim strOffer As New Text.StringBuilder
+        Dim strContent As String = Run("Thanos SCC", Backlight(70, 10),
+            Click(Function(f) f.tsmiWrite),
+            Sub(form) strColor = Main().ctlThanosDisplay.nudUCPTbacklightMax0.ForeColor.Name,
+            Click(Function(f) f.tsmiWrite),
+            Sub(form) strOffer.Append(form.GetType().Name),
+            ProgramDriver.Answer("No"),
+            Sub(form) Main().Dispose())
+        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMax"" Value=""70"" />", strContent)
+        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMin"" Value=""10"" />", strContent)
+        Assert.Equal(SystemColors.WindowText.Name, strColor)
+        Assert.NotEqual("frmMain", strOffer.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub WriteAll_WritesEveryValue()
+        Dim blnChanged As Boolean = True
+        Dim strContent As String = Run("Thanos SCC", Backlight(70, 10),
+            Click(Function(f) f.tsmiWriteAll),
+            Sub(form) blnChanged = Main().CheckForRequiredUpdates(),
+            Sub(form) Main().Dispose())
+        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMax"" Value=""70"" />", strContent)
+        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMin"" Value=""10"" />", strContent)
+        Assert.False(blnChanged)
+    End Sub
+
+    <Fact>
+    Public Sub Mark_AChangedFieldTurnsRedAndBack()
+        Dim strColors As String = Nothing
+        Run("Thanos SCC", Backlight(70, 5),
+            Sub(form) strColors = Main().ctlThanosDisplay.nudUCPTbacklightMax0.ForeColor.Name & "/" & Main().ctlThanosDisplay.nudUCPTbacklightMin0.ForeColor.Name,
+            Backlight(80, 5),
+            Sub(form) strColors &= "/" & Main().ctlThanosDisplay.nudUCPTbacklightMax0.ForeColor.Name,
+            ProgramDriver.CloseWindow("frmMain"))
+        Assert.Equal("Red/" & SystemColors.WindowText.Name & "/" & SystemColors.WindowText.Name, strColors)
+    End Sub
+
+    <Fact>
+    Public Sub Close_WithChangesAsks_CancelKeepsTheWindow_YesWrites()
+        Dim blnOpen As Boolean = False
+        Dim strSeen As String = Run("sxca 1",
+            Sub(form) Main().ctlEvrilorGeneral.nudSCPTbypassTime.Value = 45,
+            ProgramDriver.CloseWindow("frmMain"),
+            ProgramDriver.Answer("Cancel"),
+            Sub(form) blnOpen = Main().Visible,
+            ProgramDriver.CloseWindow("frmMain"),
+            ProgramDriver.Answer("Yes"))
+        Assert.True(blnOpen)
+        Assert.Contains("<ConfigProperty Name=""SCPTbypassTime"" Value=""45"" />", strSeen)
+    End Sub
+
+End Class
