@@ -146,6 +146,8 @@ Namespace CyneTra
                 Else
                     mfrmMain.Show(owner)
                 End If
+                ' The form's Load fills this page's lists, after UpdateControls above: its values are set again.
+                mfrmMain.ctlEvrilorGeneral.UpdateControls(mobjDevice)
 
                 mfrmMain.BringToFront()
 
@@ -1355,6 +1357,7 @@ Namespace CyneTra
                     tvnNode = mfrmMain.tvwOpenLoops.Nodes.Item(iLLoop)
                     ctlThanosOpenLoop = CType(tvnNode.Tag, ctlThanosOpenLoopSettings)
 
+                    ctlThanosOpenLoop.WriteSnvtIds(objLnsOpenLoop, WhenChangedOnly, WhenCheckedOnly)
                     ctlThanosOpenLoop.WriteValues(objLnsOpenLoop, WhenChangedOnly, WhenCheckedOnly)
                     AddProgressValueToBusyForm(sngProgressValue)
 
@@ -2122,10 +2125,8 @@ Namespace CyneTra
                 mfrmMain.ctlThanosDisplay.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(0).Text, objContainer)
                 mfrmMain.ctlEvrilorKeySettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(1).Text, objContainer)
                 mfrmMain.ctlThanosKey.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(2).Text, objContainer)
-                ' Node 3 is skipped for this type, so entries for node 3 of the node-object tree
-                ' are not offered for copy.
-                mfrmMain.ctlThanosMessageSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(4).Text, objContainer)
-                mfrmMain.ctlThanosCommon.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(5).Text, objContainer)
+                mfrmMain.ctlThanosMessageSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(3).Text, objContainer)
+                mfrmMain.ctlThanosCommon.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(4).Text, objContainer)
 
                 'control
 
@@ -2144,8 +2145,8 @@ Namespace CyneTra
             ElseIf mobjDevice.TvwDevice = "07_scc_2di_2o" OrElse mobjDevice.TvwDevice = "07_scc_4di" Then
 
                 ' For these types, only the keys from the node-object tab are offered, using the
-                ' caption of node 6.
-                mfrmMain.ctlWRF07Keys.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(6).Text, objContainer)
+                ' caption of its one node.
+                mfrmMain.ctlWRF07Keys.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(0).Text, objContainer)
 
                 'control
 
@@ -2167,10 +2168,9 @@ Namespace CyneTra
 
             ElseIf mobjDevice.TvwDevice = "thanos_brarenex" Then
 
-                ' Node 2 is skipped for this type.
                 mfrmMain.ctlThanosBrarenexDisplay.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(0).Text, objContainer)
                 mfrmMain.ctlThanosBrarenexKeySettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(1).Text, objContainer)
-                mfrmMain.ctlThanosMessageSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(3).Text, objContainer)
+                mfrmMain.ctlThanosMessageSettings.CreateParameterCopyEntries(mobjDevice, mfrmMain.tvwNodeObject.Nodes.Item(2).Text, objContainer)
 
                 'main control
 

@@ -146,6 +146,8 @@ Partial Friend Class frmMain
 
                 End Try
             Else
+                ' The page of a removed node is hidden with it; HideControls only reaches pages through the nodes left.
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -167,6 +169,7 @@ Partial Friend Class frmMain
 
                 End Try
             Else
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -187,6 +190,7 @@ Partial Friend Class frmMain
 
                 End Try
             Else
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -207,6 +211,7 @@ Partial Friend Class frmMain
 
                 End Try
             Else
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -227,6 +232,7 @@ Partial Friend Class frmMain
 
                 End Try
             Else
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -250,6 +256,7 @@ Partial Friend Class frmMain
                 Catch ex As Exception
                 End Try
             Else
+                CType(oTreeNode.Tag, Control).Visible = False
                 oTreeNode.Remove()
             End If
         Next i
@@ -303,8 +310,9 @@ Partial Friend Class frmMain
                     End If
                     ' The bitmap file name comes from each language's own string table, relative
                     ' to the application directory. A missing file or string skips only that
-                    ' language's menu item.
-                    bmp = System.Drawing.Image.FromFile(gobjStrings.NormPath(My.Application.Info.DirectoryPath) & oLanguage.Strings(strKey).Text)
+                    ' language's menu item. Read through a file stream, which (unlike Mono's GDI+)
+                    ' takes the path's backslashes.
+                    bmp = System.Drawing.Image.FromStream(IO.File.OpenRead(gobjStrings.NormPath(My.Application.Info.DirectoryPath) & oLanguage.Strings(strKey).Text))
                     oToolStripItem = .Add(oLanguage.Name, bmp, eventhandler)
                     ' The LCID in the Tag is what identifies the chosen language when the item is
                     ' clicked.
