@@ -232,11 +232,11 @@ Friend Class ctlWRF07ControlSettings
             objLon.SCPTnumValves.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
         If ReadControl(nudUCPTvalveServiceTime, objLon.UCPTvalveServiceTime.Available, strValue1) Then
-            objLon.UCPTvalveServiceTime.FormattedValuePending = Format(CSng(strValue1), "###0.0")
+            objLon.UCPTvalveServiceTime.FormattedValuePending = Format(CSng(strValue1), "###0")
             objLon.UCPTvalveServiceTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
         If ReadControl(nudUCPTvalveServiceDuration, objLon.UCPTvalveServiceDuration.Available, strValue1) Then
-            objLon.UCPTvalveServiceDuration.FormattedValuePending = Format(CSng(strValue1), "###0.0")
+            objLon.UCPTvalveServiceDuration.FormattedValuePending = Format(CSng(strValue1), "###0")
             objLon.UCPTvalveServiceDuration.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 

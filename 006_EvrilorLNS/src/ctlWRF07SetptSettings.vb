@@ -129,8 +129,8 @@ Friend Class ctlWRF07SetptSettings
         With objDevice.Controller
 
             If ReadControl(nudUCPTspOffsetRng, .UCPTspOffsetRng.Available, strValue) Then
-                ' The pending value is formatted to one decimal, so 2.34 becomes "2.3".
-                .UCPTspOffsetRng.FormattedValuePending = Format(CSng(strValue), "##0.0")
+                ' The pending value is formatted to two decimals, as TransferValues does, so 2.3 becomes "2.30".
+                .UCPTspOffsetRng.FormattedValuePending = Format(CSng(strValue), "#0.00")
                 .UCPTspOffsetRng.WriteValue(WhenChangedOnly, WhenCheckedOnly)
             End If
 

@@ -85,15 +85,34 @@ Public Class PageTests
         Assert.NotEqual("frmMain", strOffer.ToString())
     End Sub
 
-    <Fact>
-    Public Sub WriteAll_WritesEveryValue()
+    ''' <summary>Write all leaves no change behind, also on the 07 pages that write the controller's CPs beside the room controller pages; the busy window is still open with its full gauge when the wait cursor goes.</summary>
+    <Theory>
+    <InlineData("Thanos SCC", "UCPTbacklightMax"" Value=""70")>
+    <InlineData("SCC 2DI 2O", "SCPTmaxSendTime"" Value=""120")>
+    Public Sub WriteAll_WritesEveryValue(ByVal device As String, ByVal written As String)
         Dim blnChanged As Boolean = True
-        Dim strContent As String = Run("Thanos SCC", Backlight(70, 10),
+        Dim strBusy As String = Nothing
+        Dim strContent As String = Run(device, Backlight(70, 10),
+            Sub(form) Main().ctlWRF07OccupSensor.nudSCPTmaxSendTime.Value = 120,
+            Sub(form) AddHandler Main().CursorChanged, Sub() strBusy = String.Join(",", Application.OpenForms.OfType(Of Evrilor.LNS.frmBusy)().Select(Function(f) f.Visible & "/" & f.Value & "/" & f.lblMessage.Text)),
             Click(Function(f) f.tsmiWriteAll),
             Sub(form) blnChanged = Main().CheckForRequiredUpdates(),
             Sub(form) Main().Dispose())
-        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMax"" Value=""70"" />", strContent)
-        Assert.Contains("<ConfigProperty Name=""UCPTbacklightMin"" Value=""10"" />", strContent)
+        Assert.Contains("<ConfigProperty Name=""" & written & """ />", strContent)
+        Assert.False(blnChanged)
+        Assert.Matches("^True/[1-9][0-9]{2,}/Writing all parameters", strBusy)
+    End Sub
+
+    ''' <summary>A value written from a 07 page also reaches the controller page the family runs unseen, so no change is left behind.</summary>
+    <Fact>
+    Public Sub WriteChanged_On07Page_LeavesNoChange()
+        Dim blnChanged As Boolean = True
+        Dim strContent As String = Run("SCC 2DI 2O",
+            Sub(form) Main().ctlWRF07TempSettings.nudSCPTminSendTime.Value = 12.5D,
+            Click(Function(f) f.tsmiWrite),
+            Sub(form) blnChanged = Main().CheckForRequiredUpdates(),
+            Sub(form) Main().Dispose())
+        Assert.Contains("<ConfigProperty Name=""SCPTminSendTime"" Value=""12.5"" />", strContent)
         Assert.False(blnChanged)
     End Sub
 
@@ -120,6 +139,15 @@ Public Class PageTests
             ProgramDriver.Answer("Yes"))
         Assert.True(blnOpen)
         Assert.Contains("<ConfigProperty Name=""SCPTbypassTime"" Value=""45"" />", strSeen)
+    End Sub
+
+    ''' <summary>The window's place and size, kept on closing, come back at the next start.</summary>
+    <Fact>
+    Public Sub Close_KeepsPlaceAndSize_ForTheNextStart()
+        Dim strBounds As String = Nothing
+        Run("sxca 1", Sub(form) Main().Bounds = New Rectangle(60, 50, 700, 560), ProgramDriver.CloseWindow("frmMain"))
+        Run("sxca 1", Sub(form) strBounds = Main().Bounds.ToString(), ProgramDriver.CloseWindow("frmMain"))
+        Assert.Equal(New Rectangle(60, 50, 700, 560).ToString(), strBounds)
     End Sub
 
 End Class

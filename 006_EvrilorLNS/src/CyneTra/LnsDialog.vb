@@ -1921,6 +1921,9 @@ Namespace CyneTra
 
             End If
 
+            ' Every page takes the written values, also the controller pages a family runs but does
+            ' not show, which hold the same CPs as the pages it shows.
+            UpdateControls()
             ' The result is ignored. This resyncs the device structure after the write.
             TransferValues()
 
@@ -1951,6 +1954,7 @@ Namespace CyneTra
 
             ' Passing False for WhenChangedOnly writes every value, changed or not.
             WriteValues(mobjDevice, False)
+            UpdateControls()
             TransferValues()
 
             mfrmMain.Hourglass(False)

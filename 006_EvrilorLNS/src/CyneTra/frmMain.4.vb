@@ -133,6 +133,8 @@ Partial Friend Class frmMain
             End If
 
             Me.Size = objSize
+            ' The saved place stands: Mono would centre the window after Load (.NET centres before).
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = objLocation
 
             ' A window saved as minimized reopens as Normal, so the form never starts out of
