@@ -529,7 +529,7 @@ Partial Friend Class ctlEvrilorControlSettings
 
     Private Sub btnnviApplicMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviApplicMode.Click
         Try
-            mdtpnviApplicMode.FormattedValue = cbonviApplicMode.Text
+            mdtpnviApplicMode.FormattedValue = SCPThvacModeSelection_to_SCPThvacMode(CStr(CType(cbonviApplicMode.SelectedItem, ComboBoxItem).Value))
         Catch ex As Exception
 
         End Try

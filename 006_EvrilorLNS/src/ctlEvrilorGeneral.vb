@@ -95,8 +95,8 @@ Partial Friend Class ctlEvrilorGeneral
         Dim value As String = Nothing
         Dim nodeObject As LnsNodeObject = objDevice.NodeObject
         With nodeObject
-        If ReadControl(nudUCPTspMinValue, .UCPTspMinValue.Available, value) Then .UCPTspMinValue.FormattedValuePending = value : .UCPTspMinValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
-        If ReadControl(nudUCPTspMaxValue, .UCPTspMaxValue.Available, value) Then .UCPTspMaxValue.FormattedValuePending = value : .UCPTspMaxValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
+        If ReadControl(nudUCPTspMinValue, .UCPTspMinValue.Available, value) Then .UCPTspMinValue.FormattedValuePending = Format(CSng(value), "###0.00") : .UCPTspMinValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
+        If ReadControl(nudUCPTspMaxValue, .UCPTspMaxValue.Available, value) Then .UCPTspMaxValue.FormattedValuePending = Format(CSng(value), "###0.00") : .UCPTspMaxValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         If ReadControl(cboUCPTfanSpdStages, .UCPTfanSpdStages.Available, value) Then .UCPTfanSpdStages.FormattedValuePending = value : .UCPTfanSpdStages.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, value) Then .SCPTbypassTime.FormattedValuePending = value : .SCPTbypassTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         If ReadControl(nudUCPTenoceanRcvTm, .UCPTenoceanRcvTime.Available, value) Then .UCPTenoceanRcvTime.FormattedValuePending = value : .UCPTenoceanRcvTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
@@ -142,9 +142,8 @@ Partial Friend Class ctlEvrilorGeneral
             ' While mfrmMain.LoadFileFlag is set, pending values are left as they are and each
             ' control is only marked from UpdateRequired.
             If ReadControl(nudUCPTspMinValue, .UCPTspMinValue.Available, value) Then
-                ' Setpoint limits get two decimals, e.g. -1.5 becomes "-1.50", while WriteValues
-                ' passes the control value unformatted. Format and CSng follow the current
-                ' culture, so the separator may be a comma.
+                ' Setpoint limits get two decimals, e.g. -1.5 becomes "-1.50", as in WriteValues.
+                ' Format and CSng follow the current culture, so the separator may be a comma.
                 If Not mfrmMain.LoadFileFlag Then .UCPTspMinValue.FormattedValuePending = Format(CSng(value), "###0.00")
                 If .UCPTspMinValue.UpdateRequired Then updateWasRequired = True
                 MarkControl(nudUCPTspMinValue, .UCPTspMinValue.UpdateRequired)

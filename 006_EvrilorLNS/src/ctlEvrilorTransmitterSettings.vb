@@ -1106,12 +1106,12 @@ Partial Class ctlEvrilorTransmitterSettings
                     TransferValues(mobjLonMarkObject)
                 End If
             End If
+        End If
 
-            'Release the learning mode from the controller
-            If (ControlLearnProcess(False, strError) = False) Then
-                MessageBox.Show(gobjStrings.PlaceHolder(GetStringResource("frmMain.ctlEvrilorSensorSettings.GeneralSettings.Message04", True, False), strError), mfrmMain.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return
-            End If
+        'Release the learning mode from the controller
+        If (ControlLearnProcess(False, strError) = False) Then
+            MessageBox.Show(gobjStrings.PlaceHolder(GetStringResource("frmMain.ctlEvrilorSensorSettings.GeneralSettings.Message04", True, False), strError), mfrmMain.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
         End If
     End Sub
 End Class

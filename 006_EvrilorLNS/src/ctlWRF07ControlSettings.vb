@@ -756,9 +756,8 @@ Friend Class ctlWRF07ControlSettings
 
     Private Sub btnnviApplicMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviApplicMode.Click
         Try
-            ' The combo text is written as the formatted value, so the entries must be valid
-            ' formatted values for nviApplicMode.
-            mdtpnviApplicMode.FormattedValue = cbonviApplicMode.Text
+            ' The chosen entry's value is sent as the HVAC mode it stands for, as for SCPThvacMode.
+            mdtpnviApplicMode.FormattedValue = SCPThvacModeSelection_to_SCPThvacMode(CStr(CType(cbonviApplicMode.SelectedItem, ComboBoxItem).Value))
         Catch ex As Exception
         End Try
     End Sub

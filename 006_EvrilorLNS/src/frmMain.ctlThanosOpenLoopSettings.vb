@@ -179,11 +179,11 @@ Partial Friend Class ctlThanosOpenLoopSettings
 
                 ' With an initial fetch, the value boxes fill as soon as monitoring starts instead
                 ' of waiting for the first change.
-                .GenerateInitialFetch = CShort(1)
+                .GenerateInitialFetch = BooleanEnum.TRUE_
                 .PollInterval = 500
                 ' With report-by-exception, an update event is raised only when a polled value
                 ' differs from the last one.
-                .ReportByException = CShort(1)
+                .ReportByException = BooleanEnum.TRUE_
 
             End With
 

@@ -120,9 +120,12 @@ Public Class frmPreview
             sngY += fntTitle.GetHeight(e.Graphics) * 1.5!
             Do While mintNextLine < mobjLines.Count AndAlso sngY + sngLine <= objBounds.Bottom - sngLine
                 Dim strLine As String() = mobjLines(mintNextLine)
-                e.Graphics.DrawString(strLine(0), fntText, Brushes.Black, objBounds.Left, sngY)
+                ' A label wraps inside its column, which ends a gap before the value's column.
+                Dim sngWidth As Single = If(strLine.Length > 1, objBounds.Width * 0.6! - 10, objBounds.Width)
+                Dim sngHeight As Single = Math.Max(sngLine, e.Graphics.MeasureString(strLine(0), fntText, CInt(sngWidth)).Height)
+                e.Graphics.DrawString(strLine(0), fntText, Brushes.Black, New RectangleF(objBounds.Left, sngY, sngWidth, sngHeight))
                 If strLine.Length > 1 Then e.Graphics.DrawString(strLine(1), fntText, Brushes.Black, objBounds.Left + objBounds.Width * 0.6!, sngY)
-                sngY += sngLine
+                sngY += sngHeight
                 mintNextLine += 1
             Loop
             e.Graphics.DrawString(GetStringResource("Page") & " " & mintPage, fntText, Brushes.Black, objBounds.Left, objBounds.Bottom - sngLine)

@@ -100,7 +100,8 @@ Public Class PageTests
             Sub(form) Main().Dispose())
         Assert.Contains("<ConfigProperty Name=""" & written & """ />", strContent)
         Assert.False(blnChanged)
-        Assert.Matches("^True/[1-9][0-9]{2,}/Writing all parameters", strBusy)
+        ' Each step adds its share: the gauge ends near full, not far past it.
+        Assert.Matches("^True/(9[0-9]|10[0-4])/Writing all parameters", strBusy)
     End Sub
 
     ''' <summary>A value written from a 07 page also reaches the controller page the family runs unseen, so no change is left behind.</summary>
@@ -131,7 +132,10 @@ Public Class PageTests
     Public Sub Close_WithChangesAsks_CancelKeepsTheWindow_YesWrites()
         Dim blnOpen As Boolean = False
         Dim strSeen As String = Run("sxca 1",
-            Sub(form) Main().ctlEvrilorGeneral.nudSCPTbypassTime.Value = 45,
+            Sub(form)
+                Main().ctlEvrilorGeneral.nudSCPTbypassTime.Value = 45
+                Main().ctlEvrilorGeneral.nudUCPTspMinValue.Value = -2.5D
+            End Sub,
             ProgramDriver.CloseWindow("frmMain"),
             ProgramDriver.Answer("Cancel"),
             Sub(form) blnOpen = Main().Visible,
@@ -139,6 +143,8 @@ Public Class PageTests
             ProgramDriver.Answer("Yes"))
         Assert.True(blnOpen)
         Assert.Contains("<ConfigProperty Name=""SCPTbypassTime"" Value=""45"" />", strSeen)
+        ' Written in the format the page compares with, so the field is not marked again.
+        Assert.Contains("<ConfigProperty Name=""UCPTspMinValue"" Value=""-2.50"" />", strSeen)
     End Sub
 
     ''' <summary>The window's place and size, kept on closing, come back at the next start.</summary>

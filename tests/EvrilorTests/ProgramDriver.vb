@@ -15,6 +15,8 @@ Public Class ProgramDriver
     Private Shared WithEvents mtmrSteps As Timer
     Private Shared mobjSteps As Queue(Of Action(Of Form))
     Private Shared mobjSeen As Text.StringBuilder
+    Private Shared mintIdleTicks As Integer
+    Private Shared mstrLeftOpen As String
 
     ''' <summary>A copy of the sample database folder; returns the database file.</summary>
     Public Shared Function CopySample() As String
@@ -35,6 +37,8 @@ Public Class ProgramDriver
     Public Shared Function RunProgram(ByVal args As String(), ParamArray steps As Action(Of Form)()) As String
         mobjSteps = New Queue(Of Action(Of Form))(steps)
         mobjSeen = New Text.StringBuilder
+        mintIdleTicks = 0
+        mstrLeftOpen = Nothing
         mtmrSteps = New Timer With {.Interval = 400, .Enabled = True}
         Try
             Evrilor.LNS.PlugInFrameworkServer.Main(args)
@@ -42,6 +46,7 @@ Public Class ProgramDriver
             mtmrSteps.Dispose()
         End Try
         Assert.Empty(mobjSteps)
+        Assert.True(mstrLeftOpen Is Nothing, "Left open after the last step: " & mstrLeftOpen)
         Return mobjSeen.ToString()
     End Function
 
@@ -71,7 +76,16 @@ Public Class ProgramDriver
 
     Private Shared Sub mtmrSteps_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mtmrSteps.Tick
         Dim objForms As Form() = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToArray()
-        If objForms.Length = 0 OrElse mobjSteps.Count = 0 Then Exit Sub
+        If objForms.Length = 0 Then Exit Sub
+        ' A window still open ten seconds after the last step (the job went another way) is
+        ' noted and disposed, newest first, so that the run ends and fails instead of waiting.
+        If mobjSteps.Count = 0 Then
+            mintIdleTicks += 1
+            If mintIdleTicks < 25 Then Exit Sub
+            mstrLeftOpen &= objForms(objForms.Length - 1).Text & "|"
+            objForms(objForms.Length - 1).Dispose()
+            Exit Sub
+        End If
         Dim frmNewest As Form = objForms(objForms.Length - 1)
         Dim objStep As Action(Of Form) = mobjSteps.Dequeue()
         frmNewest.BeginInvoke(Sub() objStep(frmNewest))

@@ -74,11 +74,22 @@ Public Class WindowTests
     <Fact>
     Public Sub Print_PreviewListsTheDeviceAndItsValues()
         Dim strLines As String = Nothing
+        Dim intInked As Integer = 0
         ProgramDriver.RunProgram({ProgramDriver.CopySample(), "sxca 1"},
             Sub(form) Main(form).tsmiPrint.PerformClick(),
             Sub(form)
                 Dim objLines = CType(form.GetType().GetField("mobjLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), List(Of String()))
                 strLines = form.Text & vbLf & String.Join(vbLf, objLines.Select(Function(l) String.Join(" = ", l)))
+                ' The pages' pixels just left of the values' column: no label reaches into them.
+                Dim objMargins = CType(form.GetType().GetMethod("PageMargins", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing), Printing.Margins)
+                For Each bmpPage As Bitmap In ProgramDriver.AllControls(form).OfType(Of PictureBox).Select(Function(p) CType(p.Image, Bitmap))
+                    Dim intValues As Integer = objMargins.Left + CInt((bmpPage.Width - objMargins.Left - objMargins.Right) * 0.6)
+                    For intY As Integer = 0 To bmpPage.Height - 1
+                        For intX As Integer = intValues - 8 To intValues - 2
+                            If bmpPage.GetPixel(intX, intY).R < 128 Then intInked += 1
+                        Next
+                    Next
+                Next
                 form.Close()
             End Sub,
             ProgramDriver.CloseWindow("frmMain"))
@@ -87,14 +98,18 @@ Public Class WindowTests
         Assert.Contains("Name = sxca 1", strLines)
         Assert.Contains("Program ID = 9FFFAD4600860423", strLines)
         Assert.Contains("Presence key [min]: = 90", strLines)
+        Assert.Equal(0, intInked)
     End Sub
 
     <Fact>
     Public Sub ParameterCopy_WritesTheCheckedParametersToTheSecondDevice()
         Dim strDatabase As String = ProgramDriver.CopySample()
-        Dim strContent As String = File.ReadAllText(strDatabase)
-        Dim intFirst As Integer = strContent.IndexOf("Name=""SCPTbypassTime"" Value=""90""")
-        File.WriteAllText(strDatabase, strContent.Remove(intFirst, 33).Insert(intFirst, "Name=""SCPTbypassTime"" Value=""45"""))
+        ' On the source: the node object's presence key and Switch1's NV send interval.
+        Dim objDatabase As XDocument = XDocument.Load(strDatabase)
+        Dim objSource As XElement = objDatabase...<AppDevice>.First(Function(d) d.@Name = "sxca 1")
+        objSource...<ConfigProperty>.First(Function(p) p.@Name = "SCPTbypassTime").@Value = "45"
+        objSource...<LonMarkObject>.First(Function(o) o.@Name = "Switch1").<ConfigProperty>.First(Function(p) p.@Name = "SCPTmaxSendTime").@Value = "120.0"
+        objDatabase.Save(strDatabase)
         Dim strLog As String = Nothing
         Dim strSeen As String = ProgramDriver.RunProgram({strDatabase, "sxca 1"},
             Sub(form) Main(form).tsmiParameterCopy.PerformClick(),
@@ -114,9 +129,9 @@ Public Class WindowTests
 
         Assert.Contains("Copying finished.", strSeen)
         Assert.Contains("Writing SCPTbypassTime = 45", strLog)
-        strContent = File.ReadAllText(strDatabase)
-        strContent = strContent.Substring(strContent.IndexOf("<AppDevice Name=""sxca 2"""))
-        Assert.Contains("Name=""SCPTbypassTime"" Value=""45""", strContent.Substring(0, strContent.IndexOf("</AppDevice>")))
+        Dim objTarget As XElement = XDocument.Load(strDatabase)...<AppDevice>.First(Function(d) d.@Name = "sxca 2")
+        Assert.Equal("45", objTarget...<ConfigProperty>.First(Function(p) p.@Name = "SCPTbypassTime").@Value)
+        Assert.Equal("120.0", objTarget...<LonMarkObject>.First(Function(o) o.@Name = "Switch1").<ConfigProperty>.First(Function(p) p.@Name = "SCPTmaxSendTime").@Value)
     End Sub
 
     ''' <summary>

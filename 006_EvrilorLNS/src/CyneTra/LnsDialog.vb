@@ -1221,11 +1221,11 @@ Namespace CyneTra
 
             mobjLogger.WriteLog(GetPrefix(device) + "WriteValues: " + CStr(WhenChangedOnly) + " | " + CStr(WhenCheckedOnly))
 
-            ' This is the share of the busy-form bar added after each write step. For example, 3
-            ' sensors and 1 transmitter give 100 / (2 + 3 + 1) = 16.67 per step. The divisor
-            ' counts only sensors, transmitters and the first two calls, but many more steps below
-            ' add this share.
-            sngProgressValue = 100 / (2 + device.Sensors.Count + device.Transmitters.Count)
+            ' This is the share of the busy-form bar added after each write step: the eight calls
+            ' every device makes, the five Thanos and ten 07 pages where the device has them, and
+            ' one per sensor, transmitter, switch, open loop and LED.
+            sngProgressValue = 100 / (8 + If(mobjDevice.TvwDevice = "thanos_scc", 5, 0) + If(mobjDevice.TvwDevice = "07_scc_2di_2o" OrElse mobjDevice.TvwDevice = "07_scc_4di", 10, 0) _
+                + device.Sensors.Count + device.Transmitters.Count + device.Switchs.Count + device.OpenLoops.Count + device.Leds.Count)
 
             mfrmMain.ctlEvrilorGeneral.WriteValues(device, WhenChangedOnly, WhenCheckedOnly)
             AddProgressValueToBusyForm(sngProgressValue)
@@ -2442,9 +2442,9 @@ Namespace CyneTra
         End Sub
 
         ''' <summary>
-        ''' Copies the copy-dialog tick marks from orgDevice to newDevice. Only the node object,
-        ''' sensors and transmitters are copied, item by item at matching indexes. Switches, open
-        ''' loops, LEDs and submenus keep the target's own flags.
+        ''' Copies the copy-dialog tick marks from orgDevice to newDevice: the node object, controller,
+        ''' occupancy and main blocks, and the sensors, transmitters, switches, open loops, LEDs and
+        ''' submenus item by item at matching indexes.
         ''' </summary>
         Private Sub CopyParameterCheckedFlags(ByRef orgDevice As Device, ByRef newDevice As Device)
 
@@ -2455,6 +2455,9 @@ Namespace CyneTra
             Dim iLLoop As Int32 = 0
 
             newDevice.NodeObject.CopyParameterCheckedFlags(orgDevice.NodeObject)
+            newDevice.Controller.CopyParameterCheckedFlags(orgDevice.Controller)
+            newDevice.Occupancy.CopyParameterCheckedFlags(orgDevice.Occupancy)
+            newDevice.Main.CopyParameterCheckedFlags(orgDevice.Main)
 
             ' The loop runs over the source's count. An index that the target lacks throws, and
             ' that item is skipped.
@@ -2472,6 +2475,46 @@ Namespace CyneTra
 
                 Try
                     newDevice.Transmitters.Item(iLLoop).CopyParameterCheckedFlags(orgDevice.Transmitters.Item(iLLoop))
+                Catch ex As Exception
+                End Try
+
+            Next iLLoop
+
+
+            For iLLoop = 0 To orgDevice.Switchs.Count - 1
+
+                Try
+                    newDevice.Switchs.Item(iLLoop).CopyParameterCheckedFlags(orgDevice.Switchs.Item(iLLoop))
+                Catch ex As Exception
+                End Try
+
+            Next iLLoop
+
+
+            For iLLoop = 0 To orgDevice.OpenLoops.Count - 1
+
+                Try
+                    newDevice.OpenLoops.Item(iLLoop).CopyParameterCheckedFlags(orgDevice.OpenLoops.Item(iLLoop))
+                Catch ex As Exception
+                End Try
+
+            Next iLLoop
+
+
+            For iLLoop = 0 To orgDevice.Leds.Count - 1
+
+                Try
+                    newDevice.Leds.Item(iLLoop).CopyParameterCheckedFlags(orgDevice.Leds.Item(iLLoop))
+                Catch ex As Exception
+                End Try
+
+            Next iLLoop
+
+
+            For iLLoop = 0 To orgDevice.SubMenues.Count - 1
+
+                Try
+                    newDevice.SubMenues.Item(iLLoop).CopyParameterCheckedFlags(orgDevice.SubMenues.Item(iLLoop))
                 Catch ex As Exception
                 End Try
 
