@@ -1,6 +1,8 @@
 // Stand-in for the LNS host's database (Echelon LNS object server): one XML file of this stand-in's own
 // format, named by the environment variable LNS_DATABASE. It is read when the object server opens (just
 // before the network tool or plug-in opens a network) and written back whenever the program changes it.
+// The file stands for the devices too: a value edited in it while a monitor set polls is the device's
+// own change (Poll).
 //
 // <LnsDatabase CurrentFormatLocale="...">
 //   <FormatLocale Name="..." .../>            <ComponentApp Name="..." RegisteredServer="..." .../>
@@ -36,6 +38,7 @@ namespace Echelon.LNS.Interop
         readonly List<Tuple<XElement, string>> undoAdded = new List<Tuple<XElement, string>>();
         int transactionDepth;
         int nextHandle = 1;
+        DateTime written;
 
         public XDocument Document { get; }
         public LcaObjectServer Server { get; }
@@ -48,6 +51,7 @@ namespace Echelon.LNS.Interop
                 throw new COMException("No LNS database: set " + Variable + " to the database file", (int)ObjectErrorEnum.LcaObjectErrorCodeObjectNotFound);
             path = file.Replace('\\', Path.DirectorySeparatorChar);
             Document = File.Exists(path) ? XDocument.Load(path) : new XDocument(new XElement("LnsDatabase"));
+            written = File.GetLastWriteTimeUtc(path);
             var used = Document.Descendants().Select(e => (int?)e.Attribute("Handle") ?? 0);
             nextHandle = used.DefaultIfEmpty(0).Max() + 1;
         }
@@ -84,7 +88,40 @@ namespace Echelon.LNS.Interop
 
         public void Changed()
         {
-            if (transactionDepth == 0) Document.Save(path);
+            if (transactionDepth == 0) { Document.Save(path); written = File.GetLastWriteTimeUtc(path); }
+        }
+
+        /// <summary>
+        /// Where the file changed since it was read or written, takes its values of the monitored network
+        /// variables and the systems' management modes, raising their events for those that changed.
+        /// </summary>
+        public void Poll()
+        {
+            if (transactionDepth > 0 || File.GetLastWriteTimeUtc(path) == written) return;
+            XDocument file;
+            try { file = XDocument.Load(path); }
+            catch (Exception) { return; } // still being written
+            written = File.GetLastWriteTimeUtc(path);
+            foreach (var nv in Server.MonitorPoints.Where(p => p.Active).Select(p => p.NetworkVariable.E).Distinct().ToList())
+            {
+                var value = (string)Same(file, nv)?.Attribute("Value");
+                if (value != null && value != (string)nv.Attribute("Value")) { nv.SetAttributeValue("Value", value); Server.NvChanged(nv); }
+            }
+            foreach (var system in Root.Descendants("System").ToList())
+            {
+                var mode = (int?)Same(file, system)?.Attribute("MgmtMode") ?? 0;
+                if (mode != ((int?)system.Attribute("MgmtMode") ?? 0)) Wrap(system, e => new LcaSystem(this, e)).TakeMgmtMode(mode);
+            }
+        }
+
+        /// <summary>The element of the other file at the same place: the same names and indexes from the root down.</summary>
+        static XElement Same(XDocument other, XElement e)
+        {
+            var found = other.Root;
+            foreach (var step in e.AncestorsAndSelf().Reverse().Skip(1))
+                found = found?.Elements(step.Name).FirstOrDefault(x => (string)x.Attribute("Name") == (string)step.Attribute("Name")
+                                                                      && (string)x.Attribute("Index") == (string)step.Attribute("Index"));
+            return found;
         }
 
         public void StartTransaction() => transactionDepth++;

@@ -1,10 +1,14 @@
 // Stand-in for the LNS object server's monitor sets (Echelon.LNS.Interop): temporary monitor sets whose
 // network variable monitor points raise the object server's OnNvMonitorPointUpdateEvent with the
-// point's current value when enabled (initial fetch) and whenever that value changes.
+// point's current value when enabled (initial fetch) and whenever that value changes. As the host
+// does, the updates reach the thread that enabled the point through its message loop, after the call
+// that enabled it. While a set is enabled it polls at its interval: values of the devices edited in
+// the database file arrive as the devices' own changes (see LnsDatabase.Poll).
 namespace Echelon.LNS.Interop
 {
     using System.Collections.Generic;
     using System.Linq;
+    using System.Threading;
     using System.Xml.Linq;
 
     public interface ILcaNvMonitorOptions
@@ -34,10 +38,12 @@ namespace Echelon.LNS.Interop
     {
         readonly LnsDatabase db;
         LcaNvMonitorOptions options = new LcaNvMonitorOptions();
+        Timer poll;
 
         internal LcaMonitorSet(LnsDatabase db) { this.db = db; NvMonitorPoints = new LcaNvMonitorPoints(db, this); }
 
         internal bool Enabled { get; private set; }
+        internal SynchronizationContext Context { get; private set; }
 
         /// <summary>A copy of the set's options; assign it back to change them.</summary>
         public LcaNvMonitorOptions NvOptions { get => options.Copy(); set => options = value.Copy(); }
@@ -48,8 +54,13 @@ namespace Echelon.LNS.Interop
         public void Enable(bool enable)
         {
             Enabled = enable;
-            if (enable)
-                foreach (var point in NvMonitorPoints.Points.ToList()) point.InitialFetch();
+            poll?.Dispose();
+            poll = null;
+            if (!enable) return;
+            Context = SynchronizationContext.Current;
+            if (options.PollInterval > 0)
+                poll = new Timer(_ => LcaObjectServer.Deliver(Context, db.Poll), null, options.PollInterval, options.PollInterval);
+            foreach (var point in NvMonitorPoints.Points.ToList()) point.InitialFetch();
         }
     }
 
@@ -111,6 +122,7 @@ namespace Echelon.LNS.Interop
         readonly LcaMonitorSet set;
         readonly LcaNvMonitorOptions options;
         bool enabled;
+        SynchronizationContext context;
 
         internal LcaNvMonitorPoint(LnsDatabase db, LcaMonitorSet set, string name, LcaNetworkVariable nv, LcaNvMonitorOptions options)
         {
@@ -124,10 +136,15 @@ namespace Echelon.LNS.Interop
 
         LcaNvMonitorOptions Options => options ?? set.NvOptions;
 
+        /// <summary>The thread that enabled the point (or else its set) gets its updates.</summary>
+        internal SynchronizationContext Context => context ?? set.Context;
+
+        internal bool Active => enabled && set.Enabled;
+
         public void Enable(bool enable)
         {
             enabled = enable;
-            if (enable) InitialFetch();
+            if (enable) { context = SynchronizationContext.Current; InitialFetch(); }
         }
 
         internal void InitialFetch()
@@ -135,6 +152,6 @@ namespace Echelon.LNS.Interop
             if (enabled && set.Enabled && Options.GenerateInitialFetch != 0) db.Server.RaiseUpdate(this);
         }
 
-        internal bool Watches(XElement nv) => enabled && set.Enabled && NetworkVariable.E == nv;
+        internal bool Watches(XElement nv) => Active && NetworkVariable.E == nv;
     }
 }

@@ -8,6 +8,7 @@ namespace Echelon.LNS.Interop
     using System.Collections.Generic;
     using System.Linq;
     using System.Runtime.InteropServices;
+    using System.Threading;
     using System.Xml.Linq;
 
     public delegate void OnNvMonitorPointUpdateEventHandler(object NvMonitorPoint, object DataPoint, object SrcAddr);
@@ -62,7 +63,19 @@ namespace Echelon.LNS.Interop
                 if (point.Watches(nv)) RaiseUpdate(point);
         }
 
-        internal void RaiseUpdate(LcaNvMonitorPoint point) => OnNvMonitorPointUpdateEvent?.Invoke(point, point.DataPoint, null);
+        /// <summary>Delivered later on the point's thread, while the point still monitors.</summary>
+        internal void RaiseUpdate(LcaNvMonitorPoint point) => Deliver(point.Context, () =>
+        {
+            if (point.Active && MonitorPoints.Contains(point)) OnNvMonitorPointUpdateEvent?.Invoke(point, point.DataPoint, null);
+        });
+
+        /// <summary>Runs the action through the thread's message loop; at once where there is none.</summary>
+        internal static void Deliver(SynchronizationContext context, Action action)
+        {
+            if (context == null) { action(); return; }
+            try { context.Post(_ => action(), null); }
+            catch (Exception) { } // the thread's loop has ended
+        }
 
         internal void RaiseMgmtModeChange(LcaSystem system) =>
             OnSystemMgmtModeChangeEvent?.Invoke(system.Network.Handle, system.Handle, (short)system.MgmtMode);
@@ -116,6 +129,13 @@ namespace Echelon.LNS.Interop
         {
             get => GetInt("MgmtMode");
             set { Set("MgmtMode", value); if (mgmtModeEvents) Db.Server.RaiseMgmtModeChange(this); }
+        }
+
+        /// <summary>A management mode changed outside the program (in the database file).</summary>
+        internal void TakeMgmtMode(int value)
+        {
+            E.SetAttributeValue("MgmtMode", value);
+            if (mgmtModeEvents) Db.Server.RaiseMgmtModeChange(this);
         }
 
         public void BeginSystemMgmtModeChangeEvent() => mgmtModeEvents = true;

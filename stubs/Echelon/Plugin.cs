@@ -239,6 +239,15 @@ namespace Echelon.LNS.Plugin
             if (args == null || args.Length == 0) { RunStandalone(); return; }
 
             Environment.SetEnvironmentVariable(LnsDatabase.Variable, args[0]);
+            // A network tool activates a plug-in only on a device that its database holds.
+            var networks = new LcaObjectServer(args[0]).Networks.Items;
+            var network = args.Length > 2 ? networks.FirstOrDefault(n => n.Name == args[2]) : networks.FirstOrDefault();
+            if (args.Length < 2 || network == null || !network.E.Descendants("AppDevice").Any(d => (string)d.Attribute("Name") == args[1]))
+            {
+                Console.Error.WriteLine("No device \"" + (args.Length > 1 ? args[1] : "") + "\" in the network of " + args[0] + ": the plug-in is not activated.");
+                Environment.ExitCode = 1;
+                return;
+            }
             var plugin = (PluginObjectBase)Activator.CreateInstance(this.initializers[0]);
             plugin.NetworkName = args.Length > 2 ? args[2] : plugin.Lca.Networks[1].Name;
             plugin.SendCommand(EnumCommandIds.Configure, EnumClassIds.AppDevice, args.Length > 1 ? args[1] : null);
