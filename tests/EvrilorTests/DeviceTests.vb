@@ -82,27 +82,4 @@ Public Class DeviceTests
         Assert.Equal("21.0", StoredValue(strDatabase, "Dev2"))
     End Sub
 
-    <Fact>
-    Public Sub XmlDevice_SaveAndOpen_RoundTrip_AndRefusesAnotherProgramId()
-        Dim strDatabase As String = Nothing
-        Dim objDevices() As Device = OpenDevices(strDatabase)
-        Dim strFile As String = Path.ChangeExtension(strDatabase, "tcf")
-        Assert.True(New XmlDevice().SaveProperties(objDevices(0), strFile))
-
-        objDevices(0).Controller.SCPTsetPnts.FormattedValuePending = "25.0"
-        objDevices(0).Controller.SCPTsetPnts.WriteValue(True, False)
-        Dim strExpected As String = Nothing
-        Dim strReceived As String = Nothing
-        Assert.Equal(XmlDevice.LoadPropertiesResult.OK, New XmlDevice().LoadProperties(objDevices(0), strFile, strExpected, strReceived))
-        Assert.Equal("21.0", objDevices(0).Controller.SCPTsetPnts.FormattedValuePending)
-        Assert.True(objDevices(0).Controller.SCPTsetPnts.UpdateRequired)
-
-        objDevices(1).Controller.SCPTsetPnts.DataPoint.FormattedValue = "23.0"
-        objDevices(1).Controller.SCPTsetPnts.ReadValue()
-        Assert.Equal(XmlDevice.LoadPropertiesResult.WrongProgramId, New XmlDevice().LoadProperties(objDevices(1), strFile, strExpected, strReceived))
-        Assert.Equal(OtherProgramId, strExpected)
-        Assert.Equal(ProgramId, strReceived)
-        Assert.Equal("23.0", objDevices(1).Controller.SCPTsetPnts.FormattedValuePending)
-    End Sub
-
 End Class

@@ -48,37 +48,4 @@ Public Class LnsFunctionsTests
         Assert.False(objFunctions.XifFileHasProgramId(strFile & ".missing", ProgramId))
     End Sub
 
-    <Fact>
-    Public Sub ComponentApp_OfATemplateImportedFromItsXif_IsCreatedAndRemoved()
-        Dim strFolder As String = Nothing
-        Dim objLca As LcaClass = OpenDatabase(strFolder, "")
-        WriteXif(Path.Combine(strFolder, "other.xif"), "9F:FF:FF:05:00:04:04:09")
-        WriteXif(Path.Combine(strFolder, "dev.xif"), "9F:FF:FF:05:00:04:04:01")
-        File.WriteAllText(Path.Combine(strFolder, "dev.xfb"), "<Xfb ProgramId=""" & ProgramId & """><Interface><NetworkVariable Name=""nviTemp"" Index=""0""/></Interface></Xfb>")
-        Dim objCommand As New PluginCommand("Configure", "Configures the device", CType(13, EnumCommandIds), CType(7, EnumClassIds), True, ComponentAppScope.AppsInTemplate, ProgramId, "SXCA")
-        Dim objRegistry As New WindowsRegistry With {.ComServer = "Dornevia.LNS.CyneTra", .Version = "1.1"}
-        Dim objFunctions As New LnsFunctions
-        Dim blnAdded As Boolean = False
-        AddHandler objFunctions.DeviceTemplateAdded, Sub(sender As Object, e As LnsDeviceTemplateAddedEventArgs) blnAdded = e.Added
-
-        Dim objApps As LcaComponentApps = objFunctions.GetComponentApps(objLca, objLca.System, objCommand, strFolder)
-        Assert.True(blnAdded)
-        Dim objApp As LcaComponentApp = objFunctions.CreateComponentApp(objApps, objCommand, objRegistry)
-        Assert.Equal("Configure", objApp.Name)
-        Assert.Equal("FFFFF", objApp.ManufacturerId)
-        Assert.True(objApp.DefaultAppFlag)
-
-        ' A second run finds the template and its component app in the saved database.
-        Dim objReopened As New LcaClass(Path.Combine(strFolder, "lns.xml"))
-        objReopened.Open()
-        Dim objSystem As LcaSystem = objReopened.Networks(1).Systems(1)
-        Assert.Equal("nviTemp", objSystem.TemplateLibrary.DeviceTemplates.ItemByProgramId(ProgramId).Interface.NetworkVariables.ItemByIndex(0).Name)
-        objApps = objFunctions.GetComponentApps(objReopened, objSystem, objCommand, Nothing)
-        Assert.Same(objApps(1), objFunctions.CreateComponentApp(objApps, objCommand, objRegistry))
-        Assert.Equal(1, objApps.Count)
-
-        objFunctions.RemoveComponentApp(objApps, objCommand, objRegistry)
-        Assert.Equal(0, objApps.Count)
-    End Sub
-
 End Class

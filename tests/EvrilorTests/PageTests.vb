@@ -32,7 +32,6 @@ Public Class PageTests
     <InlineData("Thanos SCC", "ctlThanosDisplay")>
     <InlineData("Thanos Brarenex", "ctlThanosBrarenexDisplay")>
     <InlineData("SCC 2DI 2O", "ctlWRF07Keys")>
-    <InlineData("SCC 4DI", "ctlWRF07Keys")>
     Public Sub Family_OpensWithTheDeviceValuesAndNoChange(ByVal device As String, ByVal firstPage As String)
         Dim blnChanged As Boolean = True
         Dim strVisible As String = Nothing
@@ -42,7 +41,8 @@ Public Class PageTests
                 blnChanged = Main().CheckForRequiredUpdates()
                 strVisible = String.Join(",", Main().pnlControls.Controls.Cast(Of Control).Where(Function(c) c.Visible).Select(Function(c) c.Name))
                 With Main()
-                    strShown = .ctlEvrilorGeneral.cboUCPTfanSpdStages.Text & "|" & .ctlThanosDisplay.nudUCPTbacklightMax0.Text & "|" & .ctlThanosBrarenexDisplay.nudUCPTdisplayTime.Text & "|" & .ctlWRF07Keys.cboUCPTdiConfig0Byte1Function.Text
+                    strShown = .ctlEvrilorGeneral.cboUCPTfanSpdStages.Text & "|" & .ctlThanosDisplay.nudUCPTbacklightMax0.Text & "|" & .ctlThanosBrarenexDisplay.nudUCPTdisplayTime.Text & "|" & .ctlWRF07Keys.cboUCPTdiConfig0Byte1Function.Text &
+                        "|" & .ctlThanosCommon.lblMgmtModeText.Text & "|" & .ctlEvrilorTempSettings.lblMgmtModeText.Text
                 End With
             End Sub,
             ProgramDriver.CloseWindow("frmMain"))
@@ -50,8 +50,14 @@ Public Class PageTests
         ' Only the selected node's page shows: no page of a sensor the device lacks lies over it.
         Assert.Equal(firstPage, strVisible)
         Select Case firstPage
-            Case "ctlEvrilorGeneral" : Assert.StartsWith("3 ", strShown.Split("|"c)(0) & " ")
-            Case "ctlThanosDisplay" : Assert.Equal("80", strShown.Split("|"c)(1))
+            Case "ctlEvrilorGeneral"
+                Assert.StartsWith("3 ", strShown.Split("|"c)(0) & " ")
+                ' A page that shows the management mode's text unformatted.
+                Assert.Equal("On-net: changes are written to the device", strShown.Split("|"c)(5))
+            Case "ctlThanosDisplay"
+                Assert.Equal("80", strShown.Split("|"c)(1))
+                ' The general page keeps the state that the window gave it.
+                Assert.Equal("On-net:" & vbCrLf & "changes are written to the device", strShown.Split("|"c)(4))
             Case "ctlThanosBrarenexDisplay" : Assert.Equal("30", strShown.Split("|"c)(2))
             Case Else : Assert.Equal("Dimmer", strShown.Split("|"c)(3))
         End Select

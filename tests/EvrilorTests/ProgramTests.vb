@@ -18,7 +18,10 @@ Public Class ProgramTests
         Environment.SetEnvironmentVariable("LNS_DATABASE", strDatabase)
         Try
             Assert.Contains("The plug-in was registered with LNS.", Register("btnRegister"))
+            ' Registered again, the plug-in reuses the component apps it finds.
+            Assert.Contains("The plug-in was registered with LNS.", Register("btnRegister"))
             Dim strContent As String = File.ReadAllText(strDatabase)
+            Assert.Equal(2, strContent.Split({"<ComponentApp "}, StringSplitOptions.None).Length - 1)
             Assert.Contains("<DeviceTemplate Name=""sxca"" ProgramId=""9FFFAD4600860423""", strContent)
             Assert.Contains("Name=""CyneTra sxca"" RegisteredServer=""Dornevia.LNS.CyneTra""", strContent)
             Assert.Contains("Name=""CyneTra"" RegisteredServer=""Dornevia.LNS.CyneTra""", strContent)
