@@ -1,6 +1,11 @@
 ''' <summary>
-''' Picture of the button layout, opened from ctlThanosKey. Like frmWRF07ButtonInfo, the code-behind holds
-''' no logic; the designer half loads the picture from the form's resources.
+''' Picture of the button layout, opened from ctlThanosKey: frmWRF07ButtonInfo's window with the picture
+''' from this form's own resources.
 ''' </summary>
 Public Class frmButtonInfo
+    Inherits frmWRF07ButtonInfo
+
+    Public Sub New()
+        pbButtonInfo.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(frmButtonInfo)).GetObject("pbButtonInfo.Image"), System.Drawing.Image)
+    End Sub
 End Class
