@@ -28,7 +28,14 @@ public class Strings : KeyedCollection<string, StringResource>
 		}
 		set
 		{
-			Dictionary[key] = value;
+			if (Contains(key))
+			{
+				SetItem(IndexOf(base[key]), value);
+			}
+			else
+			{
+				Add(value);
+			}
 		}
 	}
 
