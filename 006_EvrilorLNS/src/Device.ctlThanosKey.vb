@@ -12,27 +12,27 @@ Partial Friend Class ctlThanosKey
     ''' refreshed.
     ''' </summary>
     Public Sub ReadValues(ByRef objDevice As Device)
-        Dim objNV As LnsNodeObject = objDevice.NodeObject
-        objNV.UCPTdiConfig0.ReadValue()
-        objNV.UCPTdiConfig1.ReadValue()
-        objNV.UCPTdiConfig2.ReadValue()
-        objNV.UCPTdiConfig3.ReadValue()
-        objNV.UCPTdiConfig4.ReadValue()
-        objNV.UCPTdiConfig5.ReadValue()
-        objNV.UCPTdiConfig6.ReadValue()
-        objNV.UCPTdiConfig7.ReadValue()
-        objNV.UCPTdiConfig8.ReadValue()
-        objNV.UCPTdiConfig9.ReadValue()
-        objNV.UCPTdiConfig10.ReadValue()
-        objNV.UCPTdiConfig11.ReadValue()
-        objNV.UCPTdiConfig12.ReadValue()
-        objNV.UCPTdiConfig13.ReadValue()
+        Dim objNodeObject As LnsNodeObject = objDevice.NodeObject
+        objNodeObject.UCPTdiConfig0.ReadValue()
+        objNodeObject.UCPTdiConfig1.ReadValue()
+        objNodeObject.UCPTdiConfig2.ReadValue()
+        objNodeObject.UCPTdiConfig3.ReadValue()
+        objNodeObject.UCPTdiConfig4.ReadValue()
+        objNodeObject.UCPTdiConfig5.ReadValue()
+        objNodeObject.UCPTdiConfig6.ReadValue()
+        objNodeObject.UCPTdiConfig7.ReadValue()
+        objNodeObject.UCPTdiConfig8.ReadValue()
+        objNodeObject.UCPTdiConfig9.ReadValue()
+        objNodeObject.UCPTdiConfig10.ReadValue()
+        objNodeObject.UCPTdiConfig11.ReadValue()
+        objNodeObject.UCPTdiConfig12.ReadValue()
+        objNodeObject.UCPTdiConfig13.ReadValue()
 
         ' This runs only after every read has returned, so the controls are filled from the values
         ' just read.
         Me.UpdateControls(objDevice, False)
 
-        objNV = Nothing
+        objNodeObject = Nothing
     End Sub
 #End Region
 

@@ -103,7 +103,7 @@ Public Class LnsConfigProperty
     Public Function GetObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, _
                               ByRef ConfigurationProperty As ConfigurationProperty) As Boolean
 
-        Dim o As Echelon.LNS.Interop.LcaInterface = Nothing
+        Dim interfc As Echelon.LNS.Interop.LcaInterface = Nothing
         Dim lmo As Echelon.LNS.Interop.LcaLonMarkObject = Nothing
         Dim lmos As Echelon.LNS.Interop.LcaLonMarkObjects = Nothing
         Dim nv As Echelon.LNS.Interop.LcaNetworkVariable = Nothing
@@ -118,15 +118,15 @@ Public Class LnsConfigProperty
                 Select Case ConfigurationProperty.DataPointScope
                     Case enmDataPointScope.AppDevice
                         Try
-                            o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
-                            cps = o.ConfigProperties
+                            interfc = AppDevice.Interface
+                            cps = interfc.ConfigProperties
                         Catch ex As Exception
                             Return False
                         End Try
                     Case enmDataPointScope.LonMarkObject
                         Try
-                            o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
-                            lmos = o.LonMarkObjects
+                            interfc = AppDevice.Interface
+                            lmos = interfc.LonMarkObjects
                             lmo = lmos.ItemByIndex(ConfigurationProperty.LonMarkObjectIndex)
                             cps = lmo.ConfigProperties
                         Catch ex As Exception
@@ -134,12 +134,12 @@ Public Class LnsConfigProperty
                         End Try
                     Case enmDataPointScope.NetworkVariable
                         Try
-                            o = CType(AppDevice.Interface, Echelon.LNS.Interop.LcaInterface)
+                            interfc = AppDevice.Interface
 
                             ' A negative LonMark object index means the network variable belongs
                             ' to the interface itself.
                             If ConfigurationProperty.LonMarkObjectIndex >= 0 Then
-                                lmos = o.LonMarkObjects
+                                lmos = interfc.LonMarkObjects
                                 lmo = lmos.ItemByIndex(ConfigurationProperty.LonMarkObjectIndex)
                                 nvs = lmo.NetworkVariables
                                 ' Inside a LonMark object the network variable is fetched at
@@ -147,7 +147,7 @@ Public Class LnsConfigProperty
                                 ' plain index.
                                 nv = nvs.ItemByIndex(ConfigurationProperty.NetworkVariableIndex + 1)
                             Else
-                                nvs = o.NetworkVariables
+                                nvs = interfc.NetworkVariables
                                 nv = nvs.ItemByIndex(ConfigurationProperty.NetworkVariableIndex)
                             End If
 

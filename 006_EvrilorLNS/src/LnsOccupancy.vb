@@ -86,7 +86,7 @@ Public Class LnsOccupancy
     ''' template's occupancy block from the device.
     ''' </summary>
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
-        Dim bnoError As Boolean = False
+        Dim blnError As Boolean = False
         Dim dtExp As DeviceTemplate = Nothing
 
 
@@ -94,21 +94,21 @@ Public Class LnsOccupancy
 
         ' Must run before the item getters below, because its getter creates mlmo and they
         ' capture that field.
-        If Not LonMarkObject.GetObject(AppDevice, dtExp.Occupancy, Device) Then bnoError = True
+        If Not LonMarkObject.GetObject(AppDevice, dtExp.Occupancy, Device) Then blnError = True
 
         ' Items are only loaded when the template defines an occupancy block.
         If dtExp.Occupancy IsNot Nothing Then
             With dtExp.Occupancy
                 If Not nvoOsOccup.GetObject(AppDevice, .nvoOsOccup) Then
-                    bnoError = True
+                    blnError = True
                 End If
 
                 If Not SCPTbypassTime.GetObject(AppDevice, .SCPTbypassTime) Then
-                    bnoError = True
+                    blnError = True
                 End If
 
                 If Not SCPTmaxSendTime.GetObject(AppDevice, .SCPTmaxSendTime) Then
-                    bnoError = True
+                    blnError = True
                 End If
 
             End With

@@ -255,11 +255,11 @@ Public Class LnsOpenLoop
     ''' False if any step failed.
     ''' </summary>
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef OpenLoop As OpenLoop, ByVal ConsecutiveNumber As Integer, ByRef Device As Device) As Boolean
-        Dim bnoError As Boolean = False
+        Dim blnError As Boolean = False
 
         ' Must run before the item getters below, because its getter creates mlmo and they
         ' capture that field.
-        If Not LonMarkObject.GetObject(AppDevice, OpenLoop, Device) Then bnoError = True
+        If Not LonMarkObject.GetObject(AppDevice, OpenLoop, Device) Then blnError = True
         ' Assigned whatever GetObject returned, so the number is set even when the lookup
         ' failed.
         LonMarkObject.ConsecutiveNumber = ConsecutiveNumber
@@ -268,72 +268,72 @@ Public Class LnsOpenLoop
         ' is returned.
         With OpenLoop
             If Not nvoSetpt_Effect.GetObject(AppDevice, .nvoSetpt_Effect) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not nvoSetpt_Offset.GetObject(AppDevice, .nvoSetpt_Offset) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not nviMultiIn.GetObject(AppDevice, .nviMultiIn) Then
-                bnoError = True
+                blnError = True
             End If
             If Not nviSetpt_Basic.GetObject(AppDevice, .nviSetpt_Basic) Then
-                bnoError = True
+                blnError = True
             End If
             If Not nviSetpt_Offset.GetObject(AppDevice, .nviSetpt_Offset) Then
-                bnoError = True
+                blnError = True
             End If
             If Not SCPTmaxSendTime.GetObject(AppDevice, .SCPTmaxSendTime) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTstring10.GetObject(AppDevice, .UCPTstring10) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTstring11.GetObject(AppDevice, .UCPTstring11) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTstring20.GetObject(AppDevice, .UCPTstring20) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTstring21.GetObject(AppDevice, .UCPTstring21) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTdisplConfig10.GetObject(AppDevice, .UCPTdisplConfig10) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTdisplConfig20.GetObject(AppDevice, .UCPTdisplConfig20) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not UCPTdisplConfig30.GetObject(AppDevice, .UCPTdisplConfig30) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not SCPTminRnge.GetObject(AppDevice, .SCPTminRnge) Then
-                bnoError = True
+                blnError = True
             End If
 
             If Not SCPTmaxRnge.GetObject(AppDevice, .SCPTmaxRnge) Then
-                bnoError = True
+                blnError = True
             End If
             If Not SCPTvalueDefinition.GetObject(AppDevice, .SCPTvalueDefinition) Then
-                bnoError = True
+                blnError = True
             End If
             If Not SCPTsetpoint.GetObject(AppDevice, .SCPTsetpoint) Then
-                bnoError = True
+                blnError = True
             End If
         End With
 
         ' A single failed item makes the whole block report failure, even though the other
         ' items stay loaded.
-        If bnoError Then
+        If blnError Then
             Return False
         End If
 

@@ -47,7 +47,7 @@ Public Class LnsOpenLoops
     ''' </summary>
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
         Dim ActDeviceTemplate As DeviceTemplate = Nothing
-        Dim Departmentsheaderfehler As Boolean = False
+        Dim blnError As Boolean = False
         Dim Zaehler As Integer = 0
 
         ActDeviceTemplate = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
@@ -57,7 +57,7 @@ Public Class LnsOpenLoops
             Next
         End With
 
-        If Departmentsheaderfehler = True Then
+        If blnError = True Then
             Return False
         End If
 
@@ -304,35 +304,35 @@ Public Class LnsSensor
     ''' the later ones unbound. Returns False if any lookup failed.
     ''' </summary>
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Sensor As Sensor, ByVal ConsecutiveNumber As Integer, ByRef Device As Device) As Boolean
-        Dim Nodeobjectfehler As Boolean = False
+        Dim blnError As Boolean = False
         ' This must stay ahead of the data point lookups below: it creates mlmo, which every
         ' lazily built member receives.
         If Not Me.LonMarkObject.GetObject(AppDevice, Sensor, Device) Then
-            Nodeobjectfehler = True
+            blnError = True
         End If
         ' Set even when the object lookup failed, so the position within the template is
         ' always recorded.
         Me.LonMarkObject.ConsecutiveNumber = ConsecutiveNumber
 
         With Sensor
-            If Not nvoHVACTemp.GetObject(AppDevice, .nvoHVACTemp) Then Nodeobjectfehler = True
-            If Not nvoSetpoint.GetObject(AppDevice, .nvoSetpoint) Then Nodeobjectfehler = True
-            If Not nvoMultiOut_1.GetObject(AppDevice, .nvoMultiOut_1) Then Nodeobjectfehler = True
-            If Not nvoMultiOut_2.GetObject(AppDevice, .nvoMultiOut_2) Then Nodeobjectfehler = True
-            If Not nviMultiOut_1_Fb.GetObject(AppDevice, .nviMultiOut_1_Fb) Then Nodeobjectfehler = True
-            If Not nviMultiOut_2_Fb.GetObject(AppDevice, .nviMultiOut_2_Fb) Then Nodeobjectfehler = True
-            If Not nvoBattReplace.GetObject(AppDevice, .nvoBattReplace) Then Nodeobjectfehler = True
-            If Not nvoMountError.GetObject(AppDevice, .nvoMountError) Then Nodeobjectfehler = True
-            If Not UCPTenoceanID.GetObject(AppDevice, .UCPTenoceanID) Then Nodeobjectfehler = True
-            If Not UCPTdeviceType.GetObject(AppDevice, .UCPTdeviceType) Then Nodeobjectfehler = True
-            If Not SCPTmaxOut.GetObject(AppDevice, .SCPTmaxOut) Then Nodeobjectfehler = True
-            If Not SCPTmaxSendTime.GetObject(AppDevice, .SCPTmaxSendTime) Then Nodeobjectfehler = True
-            If Not UCPTdiConfig.GetObject(AppDevice, .UCPTdiConfig) Then Nodeobjectfehler = True
-            If Not SCPTminRnge.GetObject(AppDevice, .SCPTminRnge) Then Nodeobjectfehler = True
-            If Not SCPTmaxRnge.GetObject(AppDevice, .SCPTmaxRnge) Then Nodeobjectfehler = True
-            If Not SCPTtempOffset.GetObject(AppDevice, .SCPTtempOffset) Then Nodeobjectfehler = True
+            If Not nvoHVACTemp.GetObject(AppDevice, .nvoHVACTemp) Then blnError = True
+            If Not nvoSetpoint.GetObject(AppDevice, .nvoSetpoint) Then blnError = True
+            If Not nvoMultiOut_1.GetObject(AppDevice, .nvoMultiOut_1) Then blnError = True
+            If Not nvoMultiOut_2.GetObject(AppDevice, .nvoMultiOut_2) Then blnError = True
+            If Not nviMultiOut_1_Fb.GetObject(AppDevice, .nviMultiOut_1_Fb) Then blnError = True
+            If Not nviMultiOut_2_Fb.GetObject(AppDevice, .nviMultiOut_2_Fb) Then blnError = True
+            If Not nvoBattReplace.GetObject(AppDevice, .nvoBattReplace) Then blnError = True
+            If Not nvoMountError.GetObject(AppDevice, .nvoMountError) Then blnError = True
+            If Not UCPTenoceanID.GetObject(AppDevice, .UCPTenoceanID) Then blnError = True
+            If Not UCPTdeviceType.GetObject(AppDevice, .UCPTdeviceType) Then blnError = True
+            If Not SCPTmaxOut.GetObject(AppDevice, .SCPTmaxOut) Then blnError = True
+            If Not SCPTmaxSendTime.GetObject(AppDevice, .SCPTmaxSendTime) Then blnError = True
+            If Not UCPTdiConfig.GetObject(AppDevice, .UCPTdiConfig) Then blnError = True
+            If Not SCPTminRnge.GetObject(AppDevice, .SCPTminRnge) Then blnError = True
+            If Not SCPTmaxRnge.GetObject(AppDevice, .SCPTmaxRnge) Then blnError = True
+            If Not SCPTtempOffset.GetObject(AppDevice, .SCPTtempOffset) Then blnError = True
         End With
-        If Nodeobjectfehler Then
+        If blnError Then
             Return False
         Else
             Return True
@@ -584,7 +584,7 @@ Public Class LnsSensors
     ''' </summary>
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef DeviceTemplates As DeviceTemplates, ByRef Device As Device) As Boolean
         Dim ActDeviceTemplate As DeviceTemplate = Nothing
-        Dim Departmentsheaderfehler As Boolean = False
+        Dim blnError As Boolean = False
         Dim Zaehler As Integer = 0
 
         ActDeviceTemplate = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
@@ -594,7 +594,7 @@ Public Class LnsSensors
             Next
         End With
 
-        If Departmentsheaderfehler = True Then
+        If blnError = True Then
             Return False
         End If
 

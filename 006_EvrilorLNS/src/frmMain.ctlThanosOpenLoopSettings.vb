@@ -331,8 +331,8 @@ Partial Friend Class ctlThanosOpenLoopSettings
     Private Sub chkMonitoring_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMonitoring.CheckedChanged
 
         Dim lngIndex As Integer
-        Dim dtp As LcaNvMonitorPoint = Nothing
-        Dim dtps As LcaNvMonitorPoints = Nothing
+        Dim nvmp As LcaNvMonitorPoint = Nothing
+        Dim nvmps As LcaNvMonitorPoints = Nothing
 
         lngIndex = 0
 
@@ -343,14 +343,14 @@ Partial Friend Class ctlThanosOpenLoopSettings
                 'Include all points in this monitor set for
                 'monitoring
                 mmst.Enable(True)
-                dtps = mmst.NvMonitorPoints
+                nvmps = mmst.NvMonitorPoints
 
                 ' LNS collections are indexed from 1, so the loop runs from 1 to Count. An empty
                 ' collection runs no passes.
-                For lngIndex = 1 To dtps.Count
+                For lngIndex = 1 To nvmps.Count
 
-                    dtp = dtps.Item(lngIndex)
-                    dtp.Enable(True)
+                    nvmp = nvmps.Item(lngIndex)
+                    nvmp.Enable(True)
 
                 Next
 
@@ -468,7 +468,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
     ''' The text is parsed by the data point. Rejected text, or a missing data point, is ignored
     ''' without telling the user.
     ''' </summary>
-    Private Sub btnnviMultiOut_1_Fb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMultiIn.Click
+    Private Sub btnnviMultiIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMultiIn.Click
         Try
             mdtpnviMultiIn.FormattedValue = txtnviMultiIn.Text
         Catch ex As Exception

@@ -24,14 +24,14 @@ Public Class CursorEventArgs
     ''' Set by the constructor; the public setter still lets a handler change the status after the
     ''' event is raised.
     ''' </summary>
-    Private mlngCursurStatus As enmCursorStatus
+    Private mlngCursorStatus As enmCursorStatus
 
     Public Property CursorStatus() As enmCursorStatus
         Get
-            Return mlngCursurStatus
+            Return mlngCursorStatus
         End Get
         Set(ByVal value As enmCursorStatus)
-            mlngCursurStatus = value
+            mlngCursorStatus = value
         End Set
     End Property
 #End Region
@@ -43,7 +43,7 @@ Public Class CursorEventArgs
     ''' <param name="cursorStatus">sets the Cursor Status</param>
     ''' <remarks></remarks>
     Public Sub New(ByVal cursorStatus As enmCursorStatus)
-        mlngCursurStatus = cursorStatus
+        mlngCursorStatus = cursorStatus
     End Sub
 
 #End Region

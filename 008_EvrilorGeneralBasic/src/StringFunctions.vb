@@ -89,7 +89,6 @@ Public Class StringFunctions
         ' to 5 are matched.
         Dim LngStringLength As Long
         Dim lngCounterLastPos As Long
-        Dim lngCppooCounter As Long
         Dim lngPntNo As Short
         Dim lngLastPos As Long
         Dim lngFoundPos As Long

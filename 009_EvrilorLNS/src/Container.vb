@@ -48,8 +48,8 @@ Public Class Container
 
     End Sub
 
-    Public Sub New(name As String, text As String, selected As Boolean, tag As Object, type As ContainerType)
-        MyBase.New(name, text, selected, tag)
+    Public Sub New(name As String, text As String, checked As Boolean, tag As Object, type As ContainerType)
+        MyBase.New(name, text, checked, tag)
         mintType = type
     End Sub
 

@@ -49,10 +49,10 @@ Public Class Parameter
 
     End Sub
 
-    Public Sub New(name As String, text As String, selected As Boolean, tag As Object)
+    Public Sub New(name As String, text As String, checked As Boolean, tag As Object)
         mstrName = name
         mstrText = text
-        mblnChecked = selected
+        mblnChecked = checked
         mobjTag = tag
     End Sub
 

@@ -127,7 +127,7 @@ Public Class LnsFunctions
 
         Dim lnsDeviceTemplates As LcaDeviceTemplates = Nothing
         Dim lnsDeviceTemplate As LcaDeviceTemplate = Nothing
-        Dim intTransceiverIndex As Integer
+        Dim intLonMarkObjectIndex As Integer
         Dim caps As LcaComponentApps = Nothing
 
         Select Case plugInCommand.Scope
@@ -153,8 +153,8 @@ Public Class LnsFunctions
                         ' For Tm2000 maps, the part of DeviceTemplateName taken by
                         ' GetStringFromBack at "." becomes the index into the template's
                         ' LonMarkObjects.
-                        intTransceiverIndex = mStringFunctions.GetStringFromBack(plugInCommand.DeviceTemplateName, 1, ".")
-                        caps = lnsDeviceTemplate.Interface.LonMarkObjects.Item(intTransceiverIndex).ComponentApps
+                        intLonMarkObjectIndex = mStringFunctions.GetStringFromBack(plugInCommand.DeviceTemplateName, 1, ".")
+                        caps = lnsDeviceTemplate.Interface.LonMarkObjects.Item(intLonMarkObjectIndex).ComponentApps
                     End If
                 End If
         End Select
@@ -170,7 +170,7 @@ Public Class LnsFunctions
     Private Function AddDeviceTemplate(ByRef system As LcaSystem, plugInCommand As PluginCommand, Optional searchDirectory As String = Nothing) As LcaDeviceTemplate
 
         Dim goon As Boolean
-        Dim Error2 As Boolean
+        Dim blnImportFailed As Boolean
         Dim strObjectName As String
         Dim lnsDeviceTemplates As LcaDeviceTemplates = Nothing
         Dim lnsDeviceTemplate As LcaDeviceTemplate = Nothing
@@ -179,7 +179,7 @@ Public Class LnsFunctions
         Dim ex As Exception
 
         goon = False
-        Error2 = False
+        blnImportFailed = False
 
         lnsDeviceTemplates = system.TemplateLibrary.DeviceTemplates
         lnsDeviceTemplate = Nothing
@@ -204,25 +204,25 @@ Public Class LnsFunctions
                 End If
             Else
                 'device template has not been found, search for the xif file
-                Dim lonmarkFiles2() As String = Nothing
+                Dim searchDirectoryXifFiles() As String = Nothing
                 Try
                     ' A missing or unreadable directory is treated as having no .xif files.
-                    If searchDirectory <> vbNullString Then lonmarkFiles2 = Directory.GetFiles(searchDirectory, "*.xif", SearchOption.TopDirectoryOnly)
+                    If searchDirectory <> vbNullString Then searchDirectoryXifFiles = Directory.GetFiles(searchDirectory, "*.xif", SearchOption.TopDirectoryOnly)
                 Catch ex
                 End Try
-                Dim lonmarkFiles() As String = Nothing
+                Dim importDirectoryXifFiles() As String = Nothing
                 Try
-                    If system.ImportDirectory <> vbNullString Then lonmarkFiles = Directory.GetFiles(system.ImportDirectory, "*.xif", SearchOption.AllDirectories)
+                    If system.ImportDirectory <> vbNullString Then importDirectoryXifFiles = Directory.GetFiles(system.ImportDirectory, "*.xif", SearchOption.AllDirectories)
                 Catch ex
                 End Try
 
                 Dim path As String = Nothing
                 Dim foundfile As Boolean = False
-                If lonmarkFiles2 IsNot Nothing Then
+                If searchDirectoryXifFiles IsNot Nothing Then
                     ' The plug-in's own searchDirectory is searched first, top level only. The
                     ' system import directory is searched recursively only when that finds
                     ' nothing. The first matching file wins.
-                    For Each path In lonmarkFiles2
+                    For Each path In searchDirectoryXifFiles
                         If XifFileHasProgramId(filePath:=path, programId:=plugInCommand.ProgramId) = True Then 'file found
                             foundfile = True
                             Exit For
@@ -231,8 +231,8 @@ Public Class LnsFunctions
                 End If
 
                 If foundfile = False Then
-                    If lonmarkFiles IsNot Nothing Then
-                        For Each path In lonmarkFiles
+                    If importDirectoryXifFiles IsNot Nothing Then
+                        For Each path In importDirectoryXifFiles
                             If XifFileHasProgramId(filePath:=path, programId:=plugInCommand.ProgramId) = True Then 'file found
                                 foundfile = True
                                 Exit For
@@ -317,7 +317,7 @@ Public Class LnsFunctions
                     lnsDeviceTemplate.Import(path)
 
                 Catch comEx As COMException
-                    Error2 = True
+                    blnImportFailed = True
                     strMessage = New String() {.DeviceTemplateName, .ProgramId, path}
                     msgArgs = New LnsMessageBoxEventArgs(DialogResult.None, strMessage, LnsMessageBoxEventArgs.enmLnsMessageBoxType.LnsMessageBoxNone)
 
@@ -348,7 +348,7 @@ Public Class LnsFunctions
 
                 End Try
 
-                If Error2 = True Then
+                If blnImportFailed = True Then
                     strMessage = New String() {.DeviceTemplateName, .ProgramId, path}
                     msgArgs.LnsMessageBoxType = LnsMessageBoxEventArgs.enmLnsMessageBoxType.LnsMessageBoxErrFinal
                     RaiseEvent Dialog(sender:=Me, e:=msgArgs)

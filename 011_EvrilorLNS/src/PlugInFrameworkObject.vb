@@ -236,8 +236,8 @@ Public Class PlugInFrameworkObject
             Return MyBase.Height
         End Get
 
-        Set(ByVal Width As Integer)
-            MyBase.Height = Width
+        Set(ByVal Height As Integer)
+            MyBase.Height = Height
         End Set
     End Property
 
@@ -307,12 +307,12 @@ Public Class PlugInFrameworkObject
             Return MyBase.NetworkName
         End Get
 
-        Set(ByVal AcuveNetworkName As String)
+        Set(ByVal ActiveNetworkName As String)
 
             ' A COMException from the base setter is ignored, so the locale setup below still
             ' runs.
             Try
-                MyBase.NetworkName = AcuveNetworkName
+                MyBase.NetworkName = ActiveNetworkName
             Catch ex As COMException
             End Try
 
@@ -320,7 +320,7 @@ Public Class PlugInFrameworkObject
             Dim objCurrentFormatLocale As LcaFormatLocale = Nothing
             Dim objLca As Echelon.LNS.Plugin.LcaClass = Nothing
 
-            Dim newFormatLocale As Boolean = False
+            Dim noFormatLocale As Boolean = False
 
             objLca = Lca
             objFormatLocales = objLca.FormatLocales
@@ -330,15 +330,15 @@ Public Class PlugInFrameworkObject
                 Try
                     objCurrentFormatLocale = objFormatLocales.Add("Dornevia")
                 Catch ex5 As Exception
-                    ' newFormatLocale is True only when the locale could be neither found nor
+                    ' noFormatLocale is True only when the locale could be neither found nor
                     ' added. In that case the block below is skipped, and no locale, network
                     ' or system is changed there.
-                    newFormatLocale = True
+                    noFormatLocale = True
                 End Try
             End Try
 
 
-            If Not newFormatLocale Then
+            If Not noFormatLocale Then
                 Try
                     With objCurrentFormatLocale
                         .DateFormatSeparator = "."
@@ -398,7 +398,7 @@ Public Class PlugInFrameworkObject
                 Dim objSystems As LcaSystems = Nothing
                 ' The system comes from the reopened mnwk when the locale block ran, and
                 ' otherwise from the network the server already holds.
-                If Not newFormatLocale Then
+                If Not noFormatLocale Then
                     objSystems = mnwk.Systems
                 Else
                     objSystems = Lca.Network.Systems

@@ -402,7 +402,7 @@ Namespace CyneTra
 
             Dim key As DictionaryEntry
 
-            Dim rc() As Object = Nothing
+            Dim guidAttributes() As Object = Nothing
 
             Dim key_found As Boolean = False
             Dim load_failed As Boolean = False
@@ -423,9 +423,9 @@ Namespace CyneTra
                     .FolderPath = objStrings.NormPath(My.Application.Info.DirectoryPath) + "language"
                     .FileExtension = "mlrf"
                     ' The language files are matched by the assembly's GuidAttribute. The assembly
-                    ' must carry one, or rc(0) fails.
-                    rc = System.Reflection.Assembly.GetExecutingAssembly.GetCustomAttributes(GetType(System.Runtime.InteropServices.GuidAttribute), False)
-                    .GUID = rc(0).Value
+                    ' must carry one, or guidAttributes(0) fails.
+                    guidAttributes = System.Reflection.Assembly.GetExecutingAssembly.GetCustomAttributes(GetType(System.Runtime.InteropServices.GuidAttribute), False)
+                    .GUID = guidAttributes(0).Value
                     .MajorRevision = 1
                     .MinorRevision = 0
                     mobjLogger.WriteLog("    FolderPath:    " + .FolderPath)
@@ -1995,7 +1995,7 @@ Namespace CyneTra
             '====================================================
 
             Dim clsXmlDevice As XmlDevice = Nothing
-            Dim ekc As XmlDevice.LoadPropertiesResult
+            Dim loadResult As XmlDevice.LoadPropertiesResult
 
             Dim dlgOpenFile As New OpenFileDialog
             Dim dlgrResult As DialogResult = DialogResult.None
@@ -2032,8 +2032,8 @@ Namespace CyneTra
                 dlgrResult_SaveData = .ShowDialog(mfrmMain)
                 If dlgrResult_SaveData = DialogResult.OK AndAlso dlgOpenFile.FileName <> Nothing Then
                     mfrmMain.Hourglass(True)
-                    ekc = clsXmlDevice.LoadProperties(mobjDevice, dlgOpenFile.FileName, model_expected, model_received)
-                    mobjLogger.WriteLog(GetPrefix(mobjDevice) + "LoadProperties: " + dlgOpenFile.FileName + " | expected: " + model_expected + " | received: " + model_received + " | " + CStr(ekc))
+                    loadResult = clsXmlDevice.LoadProperties(mobjDevice, dlgOpenFile.FileName, model_expected, model_received)
+                    mobjLogger.WriteLog(GetPrefix(mobjDevice) + "LoadProperties: " + dlgOpenFile.FileName + " | expected: " + model_expected + " | received: " + model_received + " | " + CStr(loadResult))
                     ' The flag is raised only around this refresh. UpdateControls(True) passes
                     ' PendingValue to every control, so the loaded values are shown as pending
                     ' rather than as values read from the device.
@@ -2045,7 +2045,7 @@ Namespace CyneTra
                     mfrmMain.Hourglass(False)
                     ' Any result other than OK or DeserializingFailed is reported as a model
                     ' mismatch, with the expected and received models filled into the message.
-                    Select Case ekc
+                    Select Case loadResult
                         Case XmlDevice.LoadPropertiesResult.OK
                             MessageBox.Show(GetStringResource("frmMain.Message03", True), mfrmMain.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Case XmlDevice.LoadPropertiesResult.DeserializingFailed
