@@ -528,14 +528,11 @@ Public Class Logger
 
         Dim strResult As String = Nothing
 
-        Dim datNow As Date
 
         ' With timestamps off, this returns Nothing, which string concatenation treats as empty.
         If mblnTimeDate Then
 
-            datNow = Now
-
-            strResult = strResult + Format(datNow, mstrTimeDateFormat) + ": "
+            strResult = strResult + Format(Now, mstrTimeDateFormat) + ": "
 
         End If
 

@@ -110,9 +110,7 @@ public class Languages : SortedList
 	{
 		bool nReturnVal = false;
 		DirectoryInfo com_LangFolder = null;
-		FileInfo com_File = null;
 		FileInfo[] com_FileList = null;
-		com_File = null;
 
 		this.Clear();
 
@@ -141,9 +139,8 @@ public class Languages : SortedList
 		//'Get all files in the directory
 		com_FileList = com_LangFolder.GetFiles("*." + this.mstrFileExtension);
 
-		foreach (FileInfo currentCom_File in com_FileList)
+		foreach (FileInfo com_File in com_FileList)
 		{
-			com_File = currentCom_File;
 			// A rejected or unreadable file does not stop the loop, and the remaining files are
 			// still tried.
 			if ((LoadLanguage(com_File.FullName) == true))

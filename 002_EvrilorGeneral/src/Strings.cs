@@ -18,7 +18,7 @@ public class Strings : KeyedCollection<string, StringResource>
 			StringResource com_strRes = null;
 			try
 			{
-				com_strRes = (StringResource)Dictionary[key];
+				com_strRes = Dictionary[key];
 			}
 			catch (Exception ex)
 			{
@@ -42,9 +42,8 @@ public class Strings : KeyedCollection<string, StringResource>
 
 	public void AddItem(string key, string text)
 	{
-		StringResource com_StrRes = new StringResource(key, text);
 		// KeyedCollection.Add throws on a duplicate or null key.
-		Add(com_StrRes);
+		Add(new StringResource(key, text));
 	}
 
 	/// <summary>

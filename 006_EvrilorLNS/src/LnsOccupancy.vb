@@ -90,7 +90,7 @@ Public Class LnsOccupancy
         Dim dtExp As DeviceTemplate = Nothing
 
 
-        dtExp = DeviceTemplates.ItemByProgramId(DirectCast(AppDevice, Echelon.LNS.Interop.ILcaAppDevice).ProgramId)
+        dtExp = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
 
         ' Must run before the item getters below, because its getter creates mlmo and they
         ' capture that field.

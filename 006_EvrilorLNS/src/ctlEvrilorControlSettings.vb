@@ -307,7 +307,7 @@ Partial Friend Class ctlEvrilorControlSettings
             ' Fetch each value once when the set is enabled, poll every 500 ms, and report only
             ' changed values.
             mnvmo.GenerateInitialFetch = CShort(1)
-            mnvmo.PollInterval = 500 ' every half second
+            mnvmo.PollInterval = modDefinitions.PollInterval ' every half second
             mnvmo.ReportByException = CShort(1)
             mmst.NvOptions = mnvmo
         Catch ex As Exception

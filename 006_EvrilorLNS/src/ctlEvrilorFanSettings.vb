@@ -388,7 +388,7 @@ Partial Friend Class ctlEvrilorFanSettings
             ' sends a value when it changes.
             mnvmo.GenerateInitialFetch = 1
             ' Set the poll interval to 0.5 seconds (time measured in milliseconds)
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             ' Set the data driven reporting (simple on change threshold)
             mnvmo.ReportByException = 1
             ' Commit the monitor options to the monitor set

@@ -261,7 +261,7 @@ Partial Friend Class ctlEvrilorGeneral
         ' monitor point is added.
         Try
             nvMonitorOptions.GenerateInitialFetch = 1
-            nvMonitorOptions.PollInterval = 500
+            nvMonitorOptions.PollInterval = modDefinitions.PollInterval
             nvMonitorOptions.ReportByException = 1
             gmstLearn.NvOptions = nvMonitorOptions
         Catch ex As Exception

@@ -647,7 +647,7 @@ Friend Class ctlEvrilorHeatSettings
             ' GenerateInitialFetch delivers the current values once the points are enabled, rather
             ' than only after a change. ReportByException passes on only values that have changed.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
 
             ' The options object is assigned back so that the set takes the new settings.

@@ -243,7 +243,7 @@ Friend Class ctlEvrilorOccupSettings
             ' Fetch an initial value, poll every 500 and report on change. The options are
             ' assigned back to the monitor set after they are set.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception

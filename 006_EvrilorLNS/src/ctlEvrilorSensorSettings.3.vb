@@ -312,7 +312,7 @@ Partial Friend Class ctlEvrilorSensorSettings
 		End Try
 		Try
 			mnvmo.GenerateInitialFetch = 1
-			mnvmo.PollInterval = 500
+			mnvmo.PollInterval = modDefinitions.PollInterval
 			mnvmo.ReportByException = 1
 			' The changed options are assigned back to the monitor set.
 			mmst.NvOptions = mnvmo

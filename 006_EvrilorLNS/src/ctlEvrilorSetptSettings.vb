@@ -363,7 +363,7 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
             ' These options ask for an initial fetch on enable, poll every 500 and report by
             ' exception. They only take effect once they are assigned back to NvOptions.
             mnvmo.GenerateInitialFetch = CType(1, Short)
-            mnvmo.PollInterval = CType(500, Integer)
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = CType(1, Short)
             mmst.NvOptions = mnvmo
         Catch ex As Exception

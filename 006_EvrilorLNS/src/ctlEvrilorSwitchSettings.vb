@@ -289,7 +289,7 @@ Friend Class ctlEvrilorSwitchSettings
         Try
             ' These options are set before any monitor point is added below.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception

@@ -441,7 +441,7 @@ Partial Friend Class ctlEvrilorTempSettings
             mnvmo.GenerateInitialFetch = 1
             ' Combined with initial fetch and report-by-exception, the text boxes get a value as
             ' soon as monitoring starts and again whenever a point changes.
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
 
             ' The options object is assigned back because changing its properties is not assumed

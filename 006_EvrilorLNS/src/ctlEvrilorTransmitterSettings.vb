@@ -424,7 +424,7 @@ Partial Class ctlEvrilorTransmitterSettings
         Try
             'Update: Febraury 28, 2012
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception

@@ -471,7 +471,7 @@ Friend Class ctlEvrilorcoolSettings
             ' The monitor set is configured with an initial fetch, a poll interval of 500 and
             ' report by exception.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception

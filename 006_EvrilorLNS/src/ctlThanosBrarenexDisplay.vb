@@ -287,41 +287,39 @@ Friend Class ctlThanosBrarenexDisplay
         Dim strUCPTtimeConfigByte2 As String = Nothing
         Dim objNodeObject As LnsNodeObject = objDevice.NodeObject
 
-        ' The device name comes from AppDevice cast to ILcaAppDevice; any other type raises
-        ' InvalidCastException.
-        If ReadControl(nudUCPTbacklightMax0, objNodeObject.UCPTbacklightMax.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTbacklightMax0.Text, CStr(Me.nudUCPTbacklightMax0.Value)))
-        If ReadControl(nudUCPTbacklightMin0, objNodeObject.UCPTbacklightMin.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTbacklightMin0.Text, CStr(Me.nudUCPTbacklightMin0.Value)))
-        If ReadControl(nudUCPTdisplayTime, objNodeObject.UCPTdisplayTime.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplayTime.Text, CStr(Me.nudUCPTdisplayTime.Value)))
-        If ReadControl(nudUCPTkeyVolume, objNodeObject.UCPTkeyVolume.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTkeyVolume.Text, CStr(Me.nudUCPTkeyVolume.Value)))
+        If ReadControl(nudUCPTbacklightMax0, objNodeObject.UCPTbacklightMax.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTbacklightMax0.Text, CStr(Me.nudUCPTbacklightMax0.Value)))
+        If ReadControl(nudUCPTbacklightMin0, objNodeObject.UCPTbacklightMin.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTbacklightMin0.Text, CStr(Me.nudUCPTbacklightMin0.Value)))
+        If ReadControl(nudUCPTdisplayTime, objNodeObject.UCPTdisplayTime.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplayTime.Text, CStr(Me.nudUCPTdisplayTime.Value)))
+        If ReadControl(nudUCPTkeyVolume, objNodeObject.UCPTkeyVolume.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTkeyVolume.Text, CStr(Me.nudUCPTkeyVolume.Value)))
 
         ' The three time settings are printed together or not at all.
         If ReadControl(cboUCPTtimeConfigByte0Function, objNodeObject.UCPTtimeConfig.Available, strUCPTtimeConfigByte0) _
         AndAlso ReadControl(cboUCPTtimeConfigByte1Function, objNodeObject.UCPTtimeConfig.Available, strUCPTtimeConfigByte1) _
         AndAlso ReadControl(cboUCPTtimeConfigByte2Function, objNodeObject.UCPTtimeConfig.Available, strUCPTtimeConfigByte2) Then
-            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte0.Text, Me.cboUCPTtimeConfigByte0Function.Text))
-            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte1.Text, Me.cboUCPTtimeConfigByte1Function.Text))
-            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte2.Text, Me.cboUCPTtimeConfigByte2Function.Text))
+            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte0.Text, Me.cboUCPTtimeConfigByte0Function.Text))
+            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte1.Text, Me.cboUCPTtimeConfigByte1Function.Text))
+            objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTtimeConfigByte2.Text, Me.cboUCPTtimeConfigByte2Function.Text))
         End If
 
-        If ReadControl(cboUCPTdisplConfig38, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig38.Text, Me.cboUCPTdisplConfig38.Text))
-        If ReadControl(cboUCPTdisplConfig00, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig00.Text, Me.cboUCPTdisplConfig00.Text))
-        If ReadControl(cboUCPTdisplConfig01, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig01.Text, Me.cboUCPTdisplConfig01.Text))
-        If ReadControl(cboUCPTdisplConfig02, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig02.Text, Me.cboUCPTdisplConfig02.Text))
-        If ReadControl(cboUCPTdisplConfig03, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig03.Text, Me.cboUCPTdisplConfig03.Text))
-        If ReadControl(cboUCPTdisplConfig04, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig04.Text, Me.cboUCPTdisplConfig04.Text))
-        If ReadControl(cboUCPTdisplConfig05, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig05.Text, Me.cboUCPTdisplConfig05.Text))
-        If ReadControl(cboUCPTdisplConfig06, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig06.Text, Me.cboUCPTdisplConfig06.Text))
-        If ReadControl(cboUCPTdisplConfig07, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig07.Text, Me.cboUCPTdisplConfig07.Text))
-        If ReadControl(cboUCPTdisplConfig08, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig08.Text, Me.cboUCPTdisplConfig08.Text))
-        If ReadControl(cboUCPTdisplConfig09, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig09.Text, Me.cboUCPTdisplConfig09.Text))
-        If ReadControl(cboUCPTdisplConfig0A, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0A.Text, Me.cboUCPTdisplConfig0A.Text))
-        If ReadControl(cboUCPTdisplConfig0B, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0B.Text, Me.cboUCPTdisplConfig0B.Text))
-        If ReadControl(cboUCPTdisplConfig0C, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0C.Text, Me.cboUCPTdisplConfig0C.Text))
-        If ReadControl(cboUCPTdisplConfig0D, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0D.Text, Me.cboUCPTdisplConfig0D.Text))
-        If ReadControl(cboUCPTdisplConfig0E, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0E.Text, Me.cboUCPTdisplConfig0E.Text))
-        If ReadControl(cboUCPTdisplConfig0F, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0F.Text, Me.cboUCPTdisplConfig0F.Text))
-        If ReadControl(cboUCPTdisplConfig3A, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig3A.Text, Me.cboUCPTdisplConfig3A.Text))
-        If ReadControl(cboUCPTdisplConfig39, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(CType(objDevice.AppDevice, ILcaAppDevice).Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig39.Text, Me.cboUCPTdisplConfig39.Text))
+        If ReadControl(cboUCPTdisplConfig38, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig38.Text, Me.cboUCPTdisplConfig38.Text))
+        If ReadControl(cboUCPTdisplConfig00, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig00.Text, Me.cboUCPTdisplConfig00.Text))
+        If ReadControl(cboUCPTdisplConfig01, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig01.Text, Me.cboUCPTdisplConfig01.Text))
+        If ReadControl(cboUCPTdisplConfig02, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig02.Text, Me.cboUCPTdisplConfig02.Text))
+        If ReadControl(cboUCPTdisplConfig03, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig03.Text, Me.cboUCPTdisplConfig03.Text))
+        If ReadControl(cboUCPTdisplConfig04, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig04.Text, Me.cboUCPTdisplConfig04.Text))
+        If ReadControl(cboUCPTdisplConfig05, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig05.Text, Me.cboUCPTdisplConfig05.Text))
+        If ReadControl(cboUCPTdisplConfig06, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig06.Text, Me.cboUCPTdisplConfig06.Text))
+        If ReadControl(cboUCPTdisplConfig07, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig07.Text, Me.cboUCPTdisplConfig07.Text))
+        If ReadControl(cboUCPTdisplConfig08, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig08.Text, Me.cboUCPTdisplConfig08.Text))
+        If ReadControl(cboUCPTdisplConfig09, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig09.Text, Me.cboUCPTdisplConfig09.Text))
+        If ReadControl(cboUCPTdisplConfig0A, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0A.Text, Me.cboUCPTdisplConfig0A.Text))
+        If ReadControl(cboUCPTdisplConfig0B, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0B.Text, Me.cboUCPTdisplConfig0B.Text))
+        If ReadControl(cboUCPTdisplConfig0C, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0C.Text, Me.cboUCPTdisplConfig0C.Text))
+        If ReadControl(cboUCPTdisplConfig0D, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0D.Text, Me.cboUCPTdisplConfig0D.Text))
+        If ReadControl(cboUCPTdisplConfig0E, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0E.Text, Me.cboUCPTdisplConfig0E.Text))
+        If ReadControl(cboUCPTdisplConfig0F, objNodeObject.UCPTdisplConfig0.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig0F.Text, Me.cboUCPTdisplConfig0F.Text))
+        If ReadControl(cboUCPTdisplConfig3A, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig3A.Text, Me.cboUCPTdisplConfig3A.Text))
+        If ReadControl(cboUCPTdisplConfig39, objNodeObject.UCPTdisplConfig3.Available, Value) Then objDeviceInformation.Parameters.Add(New Evrilor.General.Value(objDevice.AppDevice.Name, Me.lblHeadline.Text, Me.lblLCDSettings.Text, Me.lblUCPTdisplConfig39.Text, Me.cboUCPTdisplConfig39.Text))
     End Sub
 
     ''' <summary>
@@ -354,10 +352,10 @@ Friend Class ctlThanosBrarenexDisplay
         Dim strUCPTdisplConfig0D As String = Nothing
         Dim strUCPTdisplConfig0E As String = Nothing
         Dim strUCPTdisplConfig0F As String = Nothing
-        Dim strUCPTdisplConfig30 As String = Nothing
+        Dim strUCPTtimeConfigByte3 As String = Nothing
 
         ' The fourth UCPTtimeConfig field has no control; this "0" is what gets written there.
-        strUCPTdisplConfig30 = "0"
+        strUCPTtimeConfigByte3 = "0"
 
         Dim objNodeObject As LnsNodeObject = objDevice.NodeObject
 
@@ -398,9 +396,9 @@ Friend Class ctlThanosBrarenexDisplay
         AndAlso ReadControl(cboUCPTtimeConfigByte1Function, objNodeObject.UCPTtimeConfig.Available, strUCPTtimeConfigByte1) _
         AndAlso ReadControl(cboUCPTtimeConfigByte2Function, objNodeObject.UCPTtimeConfig.Available, strUCPTtimeConfigByte2) Then
             If mfrmMain.LoadFileFlag = False Then
-                ' The fourth field is fixed at "0" through strUCPTdisplConfig30, giving the same
+                ' The fourth field is fixed at "0" through strUCPTtimeConfigByte3, giving the same
                 ' four-field layout as WriteValues.
-                objNodeObject.UCPTtimeConfig.FormattedValuePending = Hex(CInt(strUCPTtimeConfigByte0)) & "," & Hex(CInt(strUCPTtimeConfigByte1)) & "," & Hex(CInt(strUCPTtimeConfigByte2)) & "," & Hex(CInt(strUCPTdisplConfig30))
+                objNodeObject.UCPTtimeConfig.FormattedValuePending = Hex(CInt(strUCPTtimeConfigByte0)) & "," & Hex(CInt(strUCPTtimeConfigByte1)) & "," & Hex(CInt(strUCPTtimeConfigByte2)) & "," & Hex(CInt(strUCPTtimeConfigByte3))
             End If
             If objNodeObject.UCPTtimeConfig.UpdateRequired Then TransferValues = True
             MarkControl(cboUCPTtimeConfigByte0Function, objNodeObject.UCPTtimeConfig.UpdateRequired)
@@ -504,15 +502,15 @@ Friend Class ctlThanosBrarenexDisplay
         Dim objNodeObject As LnsNodeObject = objDevice.NodeObject
         ' The description reads "label value [property name]" and uses the control value at the
         ' time of the call, not the device value.
-        If objNodeObject.UCPTbacklightMax.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMax0.Text & " " & CStr(Me.nudUCPTbacklightMax0.Value) & " [" & CType(objNodeObject.UCPTbacklightMax.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMax))
-        If objNodeObject.UCPTbacklightMin.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTbacklightMin0.Text & " " & CStr(Me.nudUCPTbacklightMin0.Value) & " [" & CType(objNodeObject.UCPTbacklightMin.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTbacklightMin))
-        If objNodeObject.UCPTdisplayTime.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplayTime.Text & " " & CStr(Me.nudUCPTdisplayTime.Value) & " [" & CType(objNodeObject.UCPTdisplayTime.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplayTime))
-        If objNodeObject.UCPTkeyVolume.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTkeyVolume.Text & " " & CStr(Me.nudUCPTkeyVolume.Value) & " [" & CType(objNodeObject.UCPTkeyVolume.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTkeyVolume))
+        If objNodeObject.UCPTbacklightMax.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTbacklightMax.ConfigProperty.Name, Me.lblUCPTbacklightMax0.Text & " " & CStr(Me.nudUCPTbacklightMax0.Value) & " [" & objNodeObject.UCPTbacklightMax.ConfigProperty.Name & "]", False, objNodeObject.UCPTbacklightMax))
+        If objNodeObject.UCPTbacklightMin.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTbacklightMin.ConfigProperty.Name, Me.lblUCPTbacklightMin0.Text & " " & CStr(Me.nudUCPTbacklightMin0.Value) & " [" & objNodeObject.UCPTbacklightMin.ConfigProperty.Name & "]", False, objNodeObject.UCPTbacklightMin))
+        If objNodeObject.UCPTdisplayTime.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTdisplayTime.ConfigProperty.Name, Me.lblUCPTdisplayTime.Text & " " & CStr(Me.nudUCPTdisplayTime.Value) & " [" & objNodeObject.UCPTdisplayTime.ConfigProperty.Name & "]", False, objNodeObject.UCPTdisplayTime))
+        If objNodeObject.UCPTkeyVolume.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTkeyVolume.ConfigProperty.Name, Me.lblUCPTkeyVolume.Text & " " & CStr(Me.nudUCPTkeyVolume.Value) & " [" & objNodeObject.UCPTkeyVolume.ConfigProperty.Name & "]", False, objNodeObject.UCPTkeyVolume))
         ' Only bit 0's label and choice appear in the text, but the entry carries the whole
         ' UCPTdisplConfig0 property. The same applies to UCPTdisplConfig3, whose text uses combo
         ' 38.
-        If objNodeObject.UCPTdisplConfig0.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig00.Text & " " & Me.cboUCPTdisplConfig00.Text & " [" & CType(objNodeObject.UCPTdisplConfig0.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig0))
-        If objNodeObject.UCPTdisplConfig3.Available Then objContainer.Parameters.Add(New Parameter(CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name, Me.lblUCPTdisplConfig38.Text & " " & Me.cboUCPTdisplConfig38.Text & " [" & CType(objNodeObject.UCPTdisplConfig3.ConfigProperty, ILcaConfigProperty).Name & "]", False, objNodeObject.UCPTdisplConfig3))
+        If objNodeObject.UCPTdisplConfig0.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTdisplConfig0.ConfigProperty.Name, Me.lblUCPTdisplConfig00.Text & " " & Me.cboUCPTdisplConfig00.Text & " [" & objNodeObject.UCPTdisplConfig0.ConfigProperty.Name & "]", False, objNodeObject.UCPTdisplConfig0))
+        If objNodeObject.UCPTdisplConfig3.Available Then objContainer.Parameters.Add(New Parameter(objNodeObject.UCPTdisplConfig3.ConfigProperty.Name, Me.lblUCPTdisplConfig38.Text & " " & Me.cboUCPTdisplConfig38.Text & " [" & objNodeObject.UCPTdisplConfig3.ConfigProperty.Name & "]", False, objNodeObject.UCPTdisplConfig3))
 
     End Sub
 
@@ -575,11 +573,9 @@ Friend Class ctlThanosBrarenexDisplay
     ''' page does not stretch them. Labels and numeric boxes keep their designer size.
     ''' </summary>
     Private Sub pnlSensorSettingsControls_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pnlSensorSettingsControls.Resize
-        Dim intLeft As Integer = 0
         Dim intWidth As Integer = 0
 
         intWidth = 216
-        intLeft = pnlSensorSettingsControls.Width - 501
         cboUCPTdisplConfig00.Width = intWidth
         cboUCPTdisplConfig01.Width = intWidth
         cboUCPTdisplConfig02.Width = intWidth

@@ -516,9 +516,7 @@ Partial Class ctlThanosBrarenexKey
     ''' </summary>
     Private Sub pnlKeySettingsControls_Resize(sender As Object, e As EventArgs) Handles pnlKeySettingsControls.Resize
         Dim cboWidth As Integer
-        Dim lblWidht As Integer = 0
         cboWidth = 280
-        lblWidht = (Me.pnlKeySettingsControls.Width) - 501
         Me.cboUCPTdiConfigByte0FunctionGroup.Width = cboWidth
         Me.cboUCPTdiConfigByte1FunctionGroup.Width = cboWidth
         Me.cboUCPTdiConfigByte2FunctionGroup.Width = cboWidth

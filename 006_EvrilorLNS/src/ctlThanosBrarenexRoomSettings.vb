@@ -472,53 +472,53 @@ Friend Class ctlThanosBrarenexRoomSettings
                                           ByVal rootName As String, _
                                           ByRef parentContainer As Container)
 
-        Dim mctnParameters As Container = Nothing
+        Dim objContainer As Container = Nothing
 
         ' All parameters of this object go into one group named rootName, which is added under the
         ' given parent.
-        mctnParameters = New Container(rootName, rootName, False, objLonMarkObject, ContainerType.LonMarkObject)
-        parentContainer.Containers.Add(mctnParameters)
+        objContainer = New Container(rootName, rootName, False, objLonMarkObject, ContainerType.LonMarkObject)
+        parentContainer.Containers.Add(objContainer)
 
         With objLonMarkObject
             ' Only available properties are offered for copying. Each entry keeps a reference to
             ' its property object.
             If .UCPTfanSpdStages.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTfanSpdStages.ConfigProperty.Name, lblUCPTfanSpdStages.Text & " " & cboUCPTfanSpdStages.Text & " [" & .UCPTfanSpdStages.ConfigProperty.Name & "]", False, .UCPTfanSpdStages))
+                objContainer.Parameters.Add(New Parameter(.UCPTfanSpdStages.ConfigProperty.Name, lblUCPTfanSpdStages.Text & " " & cboUCPTfanSpdStages.Text & " [" & .UCPTfanSpdStages.ConfigProperty.Name & "]", False, .UCPTfanSpdStages))
             End If
 
             If .SCPTsetpoint.Available = True Then
                 ' A literal 0 is added after the displayed number, so a value of 21.5 is shown as
                 ' 21.50 in the copy list.
-                mctnParameters.Parameters.Add(New Parameter(.SCPTsetpoint.ConfigProperty.Name, lblSCPTsetpoint.Text & " " & CStr(nudSCPTsetpoint.Value) & CStr(0) & " [" & .SCPTsetpoint.ConfigProperty.Name & "]", False, .SCPTsetpoint))
+                objContainer.Parameters.Add(New Parameter(.SCPTsetpoint.ConfigProperty.Name, lblSCPTsetpoint.Text & " " & CStr(nudSCPTsetpoint.Value) & CStr(0) & " [" & .SCPTsetpoint.ConfigProperty.Name & "]", False, .SCPTsetpoint))
             End If
             If .SCPTminRnge.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.SCPTminRnge.ConfigProperty.Name, lblSCPTminRnge.Text & " " & CStr(nudSCPTminRnge.Value) & CStr(0) & " [" & .SCPTminRnge.ConfigProperty.Name & "]", False, .SCPTminRnge))
+                objContainer.Parameters.Add(New Parameter(.SCPTminRnge.ConfigProperty.Name, lblSCPTminRnge.Text & " " & CStr(nudSCPTminRnge.Value) & CStr(0) & " [" & .SCPTminRnge.ConfigProperty.Name & "]", False, .SCPTminRnge))
             End If
             If .SCPTmaxRnge.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.SCPTmaxRnge.ConfigProperty.Name, lblSCPTmaxRnge.Text & " " & CStr(nudSCPTmaxRnge.Value) & CStr(0) & " [" & .SCPTmaxRnge.ConfigProperty.Name & "]", False, .SCPTmaxRnge))
+                objContainer.Parameters.Add(New Parameter(.SCPTmaxRnge.ConfigProperty.Name, lblSCPTmaxRnge.Text & " " & CStr(nudSCPTmaxRnge.Value) & CStr(0) & " [" & .SCPTmaxRnge.ConfigProperty.Name & "]", False, .SCPTmaxRnge))
             End If
             If .SCPTvalueDefinition.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.SCPTvalueDefinition.ConfigProperty.Name, lblSCPTvalueDefinition.Text & " " & CStr(nudSCPTvalueDefinition.Value) & CStr(0) & " [" & .SCPTvalueDefinition.ConfigProperty.Name & "]", False, .SCPTvalueDefinition))
+                objContainer.Parameters.Add(New Parameter(.SCPTvalueDefinition.ConfigProperty.Name, lblSCPTvalueDefinition.Text & " " & CStr(nudSCPTvalueDefinition.Value) & CStr(0) & " [" & .SCPTvalueDefinition.ConfigProperty.Name & "]", False, .SCPTvalueDefinition))
             End If
 
             If .UCPTstring40.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTstring40.ConfigProperty.Name, lblUCPTstring40.Text & " " & txtUCPTstring40.Text & " [" & .UCPTstring40.ConfigProperty.Name & "]", False, .UCPTstring40))
+                objContainer.Parameters.Add(New Parameter(.UCPTstring40.ConfigProperty.Name, lblUCPTstring40.Text & " " & txtUCPTstring40.Text & " [" & .UCPTstring40.ConfigProperty.Name & "]", False, .UCPTstring40))
             End If
             If .UCPTstring41.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTstring41.ConfigProperty.Name, lblUCPTstring41.Text & " " & txtUCPTstring41.Text & " [" & .UCPTstring41.ConfigProperty.Name & "]", False, .UCPTstring41))
+                objContainer.Parameters.Add(New Parameter(.UCPTstring41.ConfigProperty.Name, lblUCPTstring41.Text & " " & txtUCPTstring41.Text & " [" & .UCPTstring41.ConfigProperty.Name & "]", False, .UCPTstring41))
             End If
 
             If .UCPTdiConfigKey0.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTdiConfigKey0.ConfigProperty.Name, lblUCPTdiConfig0.Text & " " & cboUCPTdiConfig0.Text & " [" & .UCPTdiConfigKey0.ConfigProperty.Name & "]", False, .UCPTdiConfigKey0))
+                objContainer.Parameters.Add(New Parameter(.UCPTdiConfigKey0.ConfigProperty.Name, lblUCPTdiConfig0.Text & " " & cboUCPTdiConfig0.Text & " [" & .UCPTdiConfigKey0.ConfigProperty.Name & "]", False, .UCPTdiConfigKey0))
             End If
             If .UCPTdiConfigKey1.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTdiConfigKey1.ConfigProperty.Name, lblUCPTdiConfig1.Text & " " & cboUCPTdiConfig1.Text & " [" & .UCPTdiConfigKey1.ConfigProperty.Name & "]", False, .UCPTdiConfigKey1))
+                objContainer.Parameters.Add(New Parameter(.UCPTdiConfigKey1.ConfigProperty.Name, lblUCPTdiConfig1.Text & " " & cboUCPTdiConfig1.Text & " [" & .UCPTdiConfigKey1.ConfigProperty.Name & "]", False, .UCPTdiConfigKey1))
             End If
             If .UCPTdiConfigKey2.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTdiConfigKey2.ConfigProperty.Name, lblUCPTdiConfig2.Text & " " & cboUCPTdiConfig2.Text & " [" & .UCPTdiConfigKey2.ConfigProperty.Name & "]", False, .UCPTdiConfigKey2))
+                objContainer.Parameters.Add(New Parameter(.UCPTdiConfigKey2.ConfigProperty.Name, lblUCPTdiConfig2.Text & " " & cboUCPTdiConfig2.Text & " [" & .UCPTdiConfigKey2.ConfigProperty.Name & "]", False, .UCPTdiConfigKey2))
             End If
             If .UCPTdiConfigKey3.Available = True Then
-                mctnParameters.Parameters.Add(New Parameter(.UCPTdiConfigKey3.ConfigProperty.Name, lblUCPTdiConfig3.Text & " " & cboUCPTdiConfig3.Text & " [" & .UCPTdiConfigKey3.ConfigProperty.Name & "]", False, .UCPTdiConfigKey3))
+                objContainer.Parameters.Add(New Parameter(.UCPTdiConfigKey3.ConfigProperty.Name, lblUCPTdiConfig3.Text & " " & cboUCPTdiConfig3.Text & " [" & .UCPTdiConfigKey3.ConfigProperty.Name & "]", False, .UCPTdiConfigKey3))
             End If
 
         End With
@@ -528,8 +528,8 @@ Friend Class ctlThanosBrarenexRoomSettings
                                      ByRef system As LcaSystem, _
                                      ByRef objLonMarkObject As LnsSubMenue) As Boolean
 
-        Dim mnvpts As LcaNvMonitorPoints = Nothing
-        Dim mnvpt As LcaNvMonitorPoint = Nothing
+        Dim objNvMonitorPoints As LcaNvMonitorPoints = Nothing
+        Dim objNvMonitorPoint As LcaNvMonitorPoint = Nothing
 
         ' SetMgmtMode reads mobjLonMarkObject, so this method must run first.
         mobjLonMarkObject = objLonMarkObject
@@ -571,7 +571,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' on change. A poll interval of 500 is also set. The options object is assigned back
             ' to the set, or the changes would not take effect.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception
@@ -581,23 +581,23 @@ Friend Class ctlThanosBrarenexRoomSettings
 
         'Versuche alle NV Monitoring Points zu erzeugen
         Try
-            mnvpts = mmst.NvMonitorPoints
+            objNvMonitorPoints = mmst.NvMonitorPoints
             ' The returned tags are what OnNvMonitorPointUpdateEvent uses to route each update to
             ' its text box. Input points also get a data point, which the write buttons use.
-            mstrTagnviFanSpeed = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviFanSpeed, mdtpnviFanSpeed)
-            mstrTagnviSetptOffset = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviSetptOffset, mdtpnviSetptOffset)
-            mstrTagnviSetptBase = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviSetptBase, mdtpnviSetptBase)
-            mstrTagnviLight1 = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviLight1, mdtpnviLight1)
-            mstrTagnviUniversal1 = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviUniversal1, mdtpnviUniversal1)
-            mstrTagnviSymbolsSub = AddNvMonitorPoint(mnvpts, objLonMarkObject.nviSymbolsSub, mdtpnviSymbolsSub)
+            mstrTagnviFanSpeed = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviFanSpeed, mdtpnviFanSpeed)
+            mstrTagnviSetptOffset = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviSetptOffset, mdtpnviSetptOffset)
+            mstrTagnviSetptBase = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviSetptBase, mdtpnviSetptBase)
+            mstrTagnviLight1 = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviLight1, mdtpnviLight1)
+            mstrTagnviUniversal1 = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviUniversal1, mdtpnviUniversal1)
+            mstrTagnviSymbolsSub = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nviSymbolsSub, mdtpnviSymbolsSub)
 
             ' Output points get no data point, so their values are display-only.
-            mstrTagnvoFanSpeed = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoFanSpeed, Nothing)
-            mstrTagnvoSetptEffect = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoSetptEffect, Nothing)
-            mstrTagnvoSetptOffset = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoSetptOffset, Nothing)
-            mstrTagnvoLight1 = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoLight1, Nothing)
-            mstrTagnvoBlind1 = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoBlind1, Nothing)
-            mstrTagnvoUniversal1 = AddNvMonitorPoint(mnvpts, objLonMarkObject.nvoUniversal1, Nothing)
+            mstrTagnvoFanSpeed = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoFanSpeed, Nothing)
+            mstrTagnvoSetptEffect = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoSetptEffect, Nothing)
+            mstrTagnvoSetptOffset = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoSetptOffset, Nothing)
+            mstrTagnvoLight1 = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoLight1, Nothing)
+            mstrTagnvoBlind1 = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoBlind1, Nothing)
+            mstrTagnvoUniversal1 = AddNvMonitorPoint(objNvMonitorPoints, objLonMarkObject.nvoUniversal1, Nothing)
 
         Catch ex As Exception
             system.CancelTransaction()
@@ -618,7 +618,7 @@ Friend Class ctlThanosBrarenexRoomSettings
 
         ' The value -1 matches no device state. If reading the state fails, the device counts as
         ' offline.
-        Dim dstState As LnsConstDeviceStates = CType(-1, Evrilor.LNS.Interop.LnsConstDeviceStates)
+        Dim dstState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim blnOnline As Boolean = False
 
         Select Case mgmtMode
@@ -667,20 +667,20 @@ Friend Class ctlThanosBrarenexRoomSettings
 
     Private Sub chkMonitoring_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMonitoring.CheckedChanged
 
-        Dim mnvpnt As LcaNvMonitorPoint = Nothing
-        Dim mnvpnts As LcaNvMonitorPoints = Nothing
-        Dim mintI As Integer = 0
+        Dim objNvMonitorPoint As LcaNvMonitorPoint = Nothing
+        Dim objNvMonitorPoints As LcaNvMonitorPoints = Nothing
+        Dim i As Integer = 0
 
         Try
             ' mmst must exist at this point, which means CreateMonitorSet must already have
             ' succeeded. Any error is shown to the user rather than thrown.
             If chkMonitoring.Checked = True Then
                 mmst.Enable(True)
-                mnvpnts = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+                objNvMonitorPoints = mmst.NvMonitorPoints
                 ' The monitor point collection is indexed from 1 to Count.
-                For mintI = 1 To mnvpnts.Count
-                    mnvpnt = CType(mnvpnts.Item(mintI), LcaNvMonitorPoint)
-                    mnvpnt.Enable(True)
+                For i = 1 To objNvMonitorPoints.Count
+                    objNvMonitorPoint = objNvMonitorPoints.Item(i)
+                    objNvMonitorPoint.Enable(True)
                 Next
             Else
                 ' Disabling the set stops updates. The boxes are cleared so that no values from
@@ -721,15 +721,15 @@ Friend Class ctlThanosBrarenexRoomSettings
     End Sub
     Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object) Handles mlns.OnNvMonitorPointUpdateEvent
 
-        Dim mnvpt As LcaNvMonitorPoint = Nothing
-        Dim mdtp As LcaDataPoint = Nothing
+        Dim objNvMonitorPoint As LcaNvMonitorPoint = Nothing
+        Dim objDataPoint As LcaDataPoint = Nothing
 
         Dim strTag As String = Nothing
 
         ' If the sender is not a monitor point or has no readable tag, the update is ignored.
         Try
-            mnvpt = CType(NvMonitorPoint, LcaNvMonitorPoint)
-            strTag = CStr(mnvpt.Tag)
+            objNvMonitorPoint = CType(NvMonitorPoint, LcaNvMonitorPoint)
+            strTag = CStr(objNvMonitorPoint.Tag)
         Catch ex As Exception
             Exit Sub
         End Try
@@ -738,44 +738,44 @@ Friend Class ctlThanosBrarenexRoomSettings
         ' Tags that match no case are ignored.
         Select Case strTag
             Case mstrTagnviFanSpeed
-                mdtp = CType(DataPoint, LcaDataPoint)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
                 ' The 0D bounds are passed for plain text boxes, where they are not used for
                 ' display.
-                UpdateControl(lblnviFanSpeed, txtnviFanSpeed, mobjLonMarkObject.nviFanSpeed.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                UpdateControl(lblnviFanSpeed, txtnviFanSpeed, mobjLonMarkObject.nviFanSpeed.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviSetptOffset
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviSetptOffset, txtnviSetptOffset, mobjLonMarkObject.nviSetptOffset.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnviSetptOffset, txtnviSetptOffset, mobjLonMarkObject.nviSetptOffset.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviSetptBase
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviSetptBase, txtnviSetptBase, mobjLonMarkObject.nviSetptBase.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnviSetptBase, txtnviSetptBase, mobjLonMarkObject.nviSetptBase.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviLight1
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviLight1, txtnviLight1, mobjLonMarkObject.nviLight1.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnviLight1, txtnviLight1, mobjLonMarkObject.nviLight1.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviUniversal1
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviUniversal1, txtnviUniversal1, mobjLonMarkObject.nviUniversal1.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnviUniversal1, txtnviUniversal1, mobjLonMarkObject.nviUniversal1.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviSymbolsSub
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviSymbolsSub, txtnviSymbolsSub, mobjLonMarkObject.nviSymbolsSub.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnviSymbolsSub, txtnviSymbolsSub, mobjLonMarkObject.nviSymbolsSub.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
 
             Case mstrTagnvoFanSpeed
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoFanSpeed, txtnvoFanSpeed, mobjLonMarkObject.nvoFanSpeed.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoFanSpeed, txtnvoFanSpeed, mobjLonMarkObject.nvoFanSpeed.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoSetptEffect
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoSetptEffect, txtnvoSetptEffect, mobjLonMarkObject.nvoSetptEffect.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoSetptEffect, txtnvoSetptEffect, mobjLonMarkObject.nvoSetptEffect.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoSetptOffset
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoSetptOffset, txtnvoSetptOffset, mobjLonMarkObject.nvoSetptOffset.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoSetptOffset, txtnvoSetptOffset, mobjLonMarkObject.nvoSetptOffset.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoLight1
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoLight1, txtnvoLight1, mobjLonMarkObject.nvoLight1.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoLight1, txtnvoLight1, mobjLonMarkObject.nvoLight1.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoBlind1
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoBlind1, txtnvoBlind1, mobjLonMarkObject.nvoBlind1.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoBlind1, txtnvoBlind1, mobjLonMarkObject.nvoBlind1.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoUniversal1
-                mdtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoUniversal1, txtnvoUniversal1, mobjLonMarkObject.nvoUniversal1.Available, mdtp.FormattedValue, 0D, 0D, 0D, Nothing)
+                objDataPoint = CType(DataPoint, LcaDataPoint)
+                UpdateControl(lblnvoUniversal1, txtnvoUniversal1, mobjLonMarkObject.nvoUniversal1.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
         End Select
     End Sub
 
@@ -793,9 +793,7 @@ Friend Class ctlThanosBrarenexRoomSettings
         RaiseEvent ValueChanged(Me, New EventArgs)
     End Sub
     Private Sub pnlFanSettingsControls_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlFanSettingsControls.Resize
-        Dim intPanel As Integer = 0
         ' Breitenänderung vornehmen
-        intPanel = pnlFanSettingsControls.Width - 501
         ' Widths are fixed at 280 whatever the panel width. The key combos and the info button are
         ' sized here as well, even though they sit in another panel.
         cboUCPTfanSpdStages.Width = 280

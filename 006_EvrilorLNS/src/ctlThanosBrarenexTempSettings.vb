@@ -505,7 +505,7 @@ Friend Class ctlThanosBrarenexTempSettings
         Try
             ' Initial fetch and report-by-exception are switched on by passing 1 as a Short flag.
             mnvmo.GenerateInitialFetch = CType(1, Short)
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = CType(1, Short)
             mmst.NvOptions = mnvmo
         Catch Ex As Exception
@@ -560,9 +560,9 @@ Friend Class ctlThanosBrarenexTempSettings
     ''' </summary>
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Evrilor.LNS.Interop.LnsConstMgmtModes)
 
-        ' Starts at -1 so that a failed state read is not taken as LnsOnline and the device shows
-        ' as offline.
-        Dim objState As Evrilor.LNS.Interop.LnsConstDeviceStates = CType(-1, Evrilor.LNS.Interop.LnsConstDeviceStates)
+        ' Starts at lnsStateInvalid so that a failed state read is not taken as lnsStateCnfgOnline
+        ' and the device shows as offline.
+        Dim objState As Evrilor.LNS.Interop.LnsConstDeviceStates = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim boOnline As Boolean = False
 
         Select Case mgmtMode
@@ -586,7 +586,8 @@ Friend Class ctlThanosBrarenexTempSettings
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlThanosBrarenexTempSettings.lblDeviceStateText.Offline", True, True)
                 End If
 
-            ' Every mode other than LnsOnnet is shown as off-net with the device offline.
+            ' Every mode other than lnsMgmtModePropagateConfigUpdates is shown as off-net with the
+            ' device offline.
             Case Else
                 picMgmtMode.Image = My.Resources.Offnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlThanosBrarenexTempSettings.lblMgmtModeText.Offnet", True, True)
@@ -709,36 +710,36 @@ Friend Class ctlThanosBrarenexTempSettings
 
             Case mstrTagnviOutTemp
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnviOutTemp, txtnviOutTemp, mobjLonMarkObject.nviOutTemp.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnviOutTemp, txtnviOutTemp, mobjLonMarkObject.nviOutTemp.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviSymbols
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnviSymbols, txtnviSymbols, mobjLonMarkObject.nviSymbols.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnviSymbols, txtnviSymbols, mobjLonMarkObject.nviSymbols.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviOccupancy
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnviOccupancy, txtnviOccupancy, mobjLonMarkObject.nviOccupancy.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnviOccupancy, txtnviOccupancy, mobjLonMarkObject.nviOccupancy.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnviCleaner
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnviCleaner, txtnviCleaner, mobjLonMarkObject.nviCleaner.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnviCleaner, txtnviCleaner, mobjLonMarkObject.nviCleaner.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
 
             Case mstrTagnvoKeys
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoKeys, txtnvoKeys, mobjLonMarkObject.nvoKeys.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoKeys, txtnvoKeys, mobjLonMarkObject.nvoKeys.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoCleaner
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoCleaner, txtnvoCleaner, mobjLonMarkObject.nvoCleaner.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoCleaner, txtnvoCleaner, mobjLonMarkObject.nvoCleaner.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoOccupEffect
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoOccupEffect, txtnvoOccupEffect, mobjLonMarkObject.nvoOccupEffect.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoOccupEffect, txtnvoOccupEffect, mobjLonMarkObject.nvoOccupEffect.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoSubMenue
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoSubMenue, txtnvoSubMenue, mobjLonMarkObject.nvoSubMenue.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoSubMenue, txtnvoSubMenue, mobjLonMarkObject.nvoSubMenue.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
 
             Case mstrTagnvoRoomTemp
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoRoomTemp, txtnvoRoomTemp, mobjLonMarkObject.nvoRoomTemp.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoRoomTemp, txtnvoRoomTemp, mobjLonMarkObject.nvoRoomTemp.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
             Case mstrTagnvoRoomHum
                 objDataPoint = CType(DataPoint, LcaDataPoint)
-                modControls.UpdateControl(lblnvoRoomHum, txtnvoRoomHum, mobjLonMarkObject.nvoRoomHum.Available, CStr(objDataPoint.FormattedValue), 0D, 0D, 0D, Nothing)
+                modControls.UpdateControl(lblnvoRoomHum, txtnvoRoomHum, mobjLonMarkObject.nvoRoomHum.Available, objDataPoint.FormattedValue, 0D, 0D, 0D, Nothing)
         End Select
 
     End Sub
@@ -800,9 +801,7 @@ Friend Class ctlThanosBrarenexTempSettings
 #Region "Form Control Handling"
 
     Private Sub pnlGeneralSettingsControls_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlGeneralSettingsControls.Resize
-        Dim intWidth As Integer = 0
 
-        intWidth = pnlGeneralSettingsControls.Width - 501
     End Sub
 
     Private Sub cboUCPTdiConfigByte0FunctionGroup_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboUCPTdiConfigByte0FunctionGroup.SelectedIndexChanged
@@ -831,19 +830,17 @@ Friend Class ctlThanosBrarenexTempSettings
     ''' designer's 317, whatever the panel width.
     ''' </summary>
     Private Sub pnlKeySettingsControls_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlKeySettingsControls.Resize
-        Dim intWidth As Integer = 0
-        Dim cobw As Integer = 280
+        Dim cboWidth As Integer = 280
 
-        intWidth = pnlKeySettingsControls.Width - 501
 
-        cboUCPTdiConfigByte0FunctionGroup.Width = cobw
-        cboUCPTdiConfigByte1FunctionGroup.Width = cobw
-        cboUCPTdiConfigByte2FunctionGroup.Width = cobw
-        cboUCPTdiConfigByte3FunctionGroup.Width = cobw
-        cboUCPTdiConfigByte4FunctionGroup.Width = cobw
-        cboUCPTdiConfigByte5FunctionGroup.Width = cobw
+        cboUCPTdiConfigByte0FunctionGroup.Width = cboWidth
+        cboUCPTdiConfigByte1FunctionGroup.Width = cboWidth
+        cboUCPTdiConfigByte2FunctionGroup.Width = cboWidth
+        cboUCPTdiConfigByte3FunctionGroup.Width = cboWidth
+        cboUCPTdiConfigByte4FunctionGroup.Width = cboWidth
+        cboUCPTdiConfigByte5FunctionGroup.Width = cboWidth
 
-        btShowButtonInfo.Width = cobw
+        btShowButtonInfo.Width = cboWidth
 
     End Sub
 

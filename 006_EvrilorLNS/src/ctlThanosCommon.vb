@@ -126,7 +126,7 @@ Friend Class ctlThanosCommon
             ' Fetch an initial value, poll every 500 and report on change.
             nvmo = mmst.NvOptions
             nvmo.GenerateInitialFetch = 1
-            nvmo.PollInterval = 500
+            nvmo.PollInterval = modDefinitions.PollInterval
             nvmo.ReportByException = 1
             mmst.NvOptions = nvmo
 
@@ -238,9 +238,9 @@ Friend Class ctlThanosCommon
         If strTag Is Nothing Then Exit Sub
         Select Case strTag
             Case mstrTagnviWriteConfig
-                UpdateControl(lblnviWriteConfig, txtnviWriteConfig, mobjLonMarkObject.nviWriteConfig.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnviWriteConfig, txtnviWriteConfig, mobjLonMarkObject.nviWriteConfig.Available, dtp.FormattedValue)
             Case mstrTagnvoStatus
-                UpdateControl(lblnvoStatus, txtnvoStatus, mobjLonMarkObject.nvoStatus.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnvoStatus, txtnvoStatus, mobjLonMarkObject.nvoStatus.Available, dtp.FormattedValue)
         End Select
     End Sub
 

@@ -728,7 +728,7 @@ Friend Class ctlThanosDisplay
 
         Try
             ' The set is kept in a global so that it can be used outside this call.
-            gmstLearn = CType(network.CreateTemporaryMonitorSet(), LcaMonitorSet)
+            gmstLearn = network.CreateTemporaryMonitorSet()
         Catch ex As Exception
             system.CancelTransaction()
             Return (False)
@@ -744,7 +744,7 @@ Friend Class ctlThanosDisplay
         ' The options are changed on the fetched object and then assigned back to the set.
         Try
             nvmo.GenerateInitialFetch = 1
-            nvmo.PollInterval = 500
+            nvmo.PollInterval = modDefinitions.PollInterval
             nvmo.ReportByException = 1
             gmstLearn.NvOptions = nvmo
         Catch ex As Exception

@@ -12,7 +12,7 @@ Partial Friend Class ctlThanosKey
         ' Holds the function group index of the key being processed. Each key block overwrites it
         ' from its own group combo before the visibility rules read it, so no value carries over
         ' from one key to the next.
-        Dim idata As Integer = 0
+        Dim intFunctionGroup As Integer = 0
 
         ' With no device nothing is read. Every combo box keeps its previous contents and
         ' visibility, and mobjobjDevice keeps the previous device.
@@ -43,10 +43,10 @@ Partial Friend Class ctlThanosKey
                 ' Read after the group combo was updated, so the rules below follow this device's
                 ' group rather than the one shown before. The combo's resulting selection decides
                 ' visibility, not the parsed byte.
-                idata = cboUCPTdiConfigByte0FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte0FunctionGroup.SelectedIndex
                 ' Function, from field 4, is loaded only when the group index is 0. For any other
                 ' group the Function combo keeps what it held before.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte0, cboUCPTdiConfigByte0Function, objLnsNodeObject.UCPTdiConfig0.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig0.FormattedValue, 4, ",")))
                 End If
@@ -58,14 +58,14 @@ Partial Friend Class ctlThanosKey
                 ' Only the low four bits of field 2 form the index, giving 0 to 15. For example
                 ' "3A" is 58, and 58 And 15 is 10.
                 UpdateControl(lblUCPTdiConfigByte0, cboUCPTdiConfigByte0Index, objLnsNodeObject.UCPTdiConfig0.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig0.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig0.FormattedValue), 2, ","))) And &HF)
                 ' For key 0, group 0 shows only Switch, and groups 1 to 8 show Index and Switch.
                 ' This method never sets the Function combo visible for key 0.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte0Index.Visible = False
                     cboUCPTdiConfigByte0Function.Visible = False
                     cboUCPTdiConfigByte0Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte0Function.Visible = False
                     cboUCPTdiConfigByte0Index.Visible = True
                     cboUCPTdiConfigByte0Switch.Visible = True
@@ -81,7 +81,7 @@ Partial Friend Class ctlThanosKey
                 ' Keys 1 to 5 check field 1 against &HC0 (192) first and show that byte as group
                 ' 12. Any other byte is used as the group index with no offset, so "03" gives 3.
                 If Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValue, 1, ",")) = &HC0 Then
-                    ' Passed as the text "12". This must stay equal to the idata = 12 case below,
+                    ' Passed as the text "12". This must stay equal to the intFunctionGroup = 12 case below,
                     ' which hides all three selectors.
                     UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1FunctionGroup, objLnsNodeObject.UCPTdiConfig1.Available, _
                                        "12")
@@ -91,11 +91,11 @@ Partial Friend Class ctlThanosKey
                 End If
 
                 ' As for key 0, read back from the combo only after the group was loaded into it.
-                idata = cboUCPTdiConfigByte1FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte1FunctionGroup.SelectedIndex
 
                 ' Same field layout as key 0: field 4 is Function, field 3 is Switch, and the low
                 ' nibble of field 2 is Index.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1Function, objLnsNodeObject.UCPTdiConfig1.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValue, 4, ",")))
                 End If
@@ -103,31 +103,31 @@ Partial Friend Class ctlThanosKey
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValue, 3, ",")))
                 ' Masked to 0 to 15 as for key 0, e.g. "1B" is 27, and 27 And 15 is 11.
                 UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1Index, objLnsNodeObject.UCPTdiConfig1.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig1.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig1.FormattedValue), 2, ","))) And &HF)
 
                 ' Keys 1 to 5 use these cases. Group 0 shows Switch only, and group 1 hides all
                 ' three. Groups 2 to 6 show Function and Index. Group 7 and group 12 hide all
                 ' three. Every other index, such as 8 to 11 or above 12, shows Index and Switch.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte1Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte1Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     ' In groups 2 to 6 Switch is hidden, but the switch value from field 3 was
                     ' still loaded above.
                     cboUCPTdiConfigByte1Function.Visible = True
                     cboUCPTdiConfigByte1Index.Visible = True
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     ' Group 7 hides all three selectors, the same as group 1 and group 12.
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Index.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     ' Group 12 is the index given to a group byte of &HC0 above.
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Index.Visible = False
@@ -149,33 +149,33 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValue, 1, ",")))
                 End If
                 ' Read after the group combo was updated, as for key 1.
-                idata = cboUCPTdiConfigByte2FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte2FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Function, objLnsNodeObject.UCPTdiConfig2.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Switch, objLnsNodeObject.UCPTdiConfig2.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Index, objLnsNodeObject.UCPTdiConfig2.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig2.FormattedValue), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig2.FormattedValue), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte2Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte2Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte2Function.Visible = True
                     cboUCPTdiConfigByte2Index.Visible = True
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
@@ -195,32 +195,32 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValue, 1, ",")))
                 End If
 
-                idata = cboUCPTdiConfigByte3FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte3FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Function, objLnsNodeObject.UCPTdiConfig3.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Switch, objLnsNodeObject.UCPTdiConfig3.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Index, objLnsNodeObject.UCPTdiConfig3.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig3.FormattedValue), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig3.FormattedValue), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte3Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte3Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte3Function.Visible = True
                     cboUCPTdiConfigByte3Index.Visible = True
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
@@ -239,32 +239,32 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4FunctionGroup, objLnsNodeObject.UCPTdiConfig4.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValue, 1, ",")))
                 End If
-                idata = cboUCPTdiConfigByte4FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte4FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Function, objLnsNodeObject.UCPTdiConfig4.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Switch, objLnsNodeObject.UCPTdiConfig4.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Index, objLnsNodeObject.UCPTdiConfig4.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig4.FormattedValue), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig4.FormattedValue), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte4Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte4Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte4Function.Visible = True
                     cboUCPTdiConfigByte4Index.Visible = True
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
@@ -282,35 +282,35 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5FunctionGroup, objLnsNodeObject.UCPTdiConfig5.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValue, 1, ",")))
                 End If
-                idata = cboUCPTdiConfigByte5FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte5FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Function, objLnsNodeObject.UCPTdiConfig5.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Switch, objLnsNodeObject.UCPTdiConfig5.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Index, objLnsNodeObject.UCPTdiConfig5.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig5.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig5.FormattedValue), 2, ","))) And &HF)
 
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte5Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte5Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte5Function.Visible = True
                     cboUCPTdiConfigByte5Index.Visible = True
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
@@ -331,8 +331,8 @@ Partial Friend Class ctlThanosKey
                 End If
                 ' Read after the group combo was updated, so the Function load and visibility
                 ' follow this key's group.
-                idata = cboUCPTdiConfigByte6FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte6FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6Function, objLnsNodeObject.UCPTdiConfig6.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig6.FormattedValue, 4, ",")))
                 End If
@@ -340,15 +340,15 @@ Partial Friend Class ctlThanosKey
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig6.FormattedValue, 3, ",")))
 
                 UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6Index, objLnsNodeObject.UCPTdiConfig6.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig6.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig6.FormattedValue), 2, ","))) And &HF)
 
                 ' Unlike key 0, group 0 on keys 6 to 13 shows Function together with Switch. The
                 ' Function combo shown is the one loaded just above for group 0.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte6Index.Visible = False
                     cboUCPTdiConfigByte6Function.Visible = True
                     cboUCPTdiConfigByte6Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte6Function.Visible = False
                     cboUCPTdiConfigByte6Index.Visible = True
                     cboUCPTdiConfigByte6Switch.Visible = True
@@ -367,21 +367,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7FunctionGroup, objLnsNodeObject.UCPTdiConfig7.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValue, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte7FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte7FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Function, objLnsNodeObject.UCPTdiConfig7.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Switch, objLnsNodeObject.UCPTdiConfig7.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Index, objLnsNodeObject.UCPTdiConfig7.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig7.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig7.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte7Index.Visible = False
                     cboUCPTdiConfigByte7Function.Visible = True
                     cboUCPTdiConfigByte7Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte7Function.Visible = False
                     cboUCPTdiConfigByte7Index.Visible = True
                     cboUCPTdiConfigByte7Switch.Visible = True
@@ -401,21 +401,21 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValue, 1, ",")) - 159)
                 End If
 
-                idata = cboUCPTdiConfigByte8FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte8FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Function, objLnsNodeObject.UCPTdiConfig8.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Switch, objLnsNodeObject.UCPTdiConfig8.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Index, objLnsNodeObject.UCPTdiConfig8.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig8.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig8.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte8Index.Visible = False
                     cboUCPTdiConfigByte8Function.Visible = True
                     cboUCPTdiConfigByte8Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte8Function.Visible = False
                     cboUCPTdiConfigByte8Index.Visible = True
                     cboUCPTdiConfigByte8Switch.Visible = True
@@ -435,21 +435,21 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValue, 1, ",")) - 159)
                 End If
 
-                idata = cboUCPTdiConfigByte9FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte9FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Function, objLnsNodeObject.UCPTdiConfig9.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Switch, objLnsNodeObject.UCPTdiConfig9.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Index, objLnsNodeObject.UCPTdiConfig9.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig9.FormattedValue), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig9.FormattedValue), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte9Index.Visible = False
                     cboUCPTdiConfigByte9Function.Visible = True
                     cboUCPTdiConfigByte9Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte9Function.Visible = False
                     cboUCPTdiConfigByte9Index.Visible = True
                     cboUCPTdiConfigByte9Switch.Visible = True
@@ -468,9 +468,9 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValue, 1, ",")) - 159)
                 End If
 
-                idata = cboUCPTdiConfigByte10FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte10FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10Function, objLnsNodeObject.UCPTdiConfig10.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValue, 4, ",")))
                 End If
@@ -478,13 +478,13 @@ Partial Friend Class ctlThanosKey
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValue, 3, ",")))
 
                 UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10Index, objLnsNodeObject.UCPTdiConfig10.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig10.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig10.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte10Index.Visible = False
                     cboUCPTdiConfigByte10Function.Visible = True
                     cboUCPTdiConfigByte10Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte10Function.Visible = False
                     cboUCPTdiConfigByte10Index.Visible = True
                     cboUCPTdiConfigByte10Switch.Visible = True
@@ -504,22 +504,22 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValue, 1, ",")) - 159)
                 End If
 
-                idata = cboUCPTdiConfigByte11FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte11FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Function, objLnsNodeObject.UCPTdiConfig11.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Switch, objLnsNodeObject.UCPTdiConfig11.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Index, objLnsNodeObject.UCPTdiConfig11.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig11.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig11.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte11Index.Visible = False
                     cboUCPTdiConfigByte11Function.Visible = True
                     cboUCPTdiConfigByte11Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte11Function.Visible = False
                     cboUCPTdiConfigByte11Index.Visible = True
                     cboUCPTdiConfigByte11Switch.Visible = True
@@ -538,22 +538,22 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12FunctionGroup, objLnsNodeObject.UCPTdiConfig12.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValue, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte12FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte12FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Function, objLnsNodeObject.UCPTdiConfig12.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Switch, objLnsNodeObject.UCPTdiConfig12.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Index, objLnsNodeObject.UCPTdiConfig12.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig12.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig12.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte12Index.Visible = False
                     cboUCPTdiConfigByte12Function.Visible = True
                     cboUCPTdiConfigByte12Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte12Function.Visible = False
                     cboUCPTdiConfigByte12Index.Visible = True
                     cboUCPTdiConfigByte12Switch.Visible = True
@@ -571,21 +571,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13FunctionGroup, objLnsNodeObject.UCPTdiConfig13.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValue, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte13FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte13FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Function, objLnsNodeObject.UCPTdiConfig13.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValue, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Switch, objLnsNodeObject.UCPTdiConfig13.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValue, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Index, objLnsNodeObject.UCPTdiConfig13.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig13.FormattedValue), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig13.FormattedValue), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte13Index.Visible = False
                     cboUCPTdiConfigByte13Function.Visible = True
                     cboUCPTdiConfigByte13Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte13Function.Visible = False
                     cboUCPTdiConfigByte13Index.Visible = True
                     cboUCPTdiConfigByte13Switch.Visible = True
@@ -607,24 +607,24 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig0.FormattedValuePending, 1, ",")) - 159)
                 End If
                 ' Read after the pending group byte was loaded into the combo.
-                idata = cboUCPTdiConfigByte0FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte0FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte0, cboUCPTdiConfigByte0Function, objLnsNodeObject.UCPTdiConfig0.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig0.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte0, cboUCPTdiConfigByte0Switch, objLnsNodeObject.UCPTdiConfig0.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig0.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte0, cboUCPTdiConfigByte0Index, objLnsNodeObject.UCPTdiConfig0.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig0.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig0.FormattedValuePending), 2, ","))) And &HF)
 
 
                 ' Key 0 visibility is the same as in the stored branch: Switch only for group 0,
                 ' Index and Switch for groups 1 to 8.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte0Index.Visible = False
                     cboUCPTdiConfigByte0Function.Visible = False
                     cboUCPTdiConfigByte0Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte0Function.Visible = False
                     cboUCPTdiConfigByte0Index.Visible = True
                     cboUCPTdiConfigByte0Switch.Visible = True
@@ -644,34 +644,34 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValuePending, 1, ",")))
                 End If
 
-                idata = cboUCPTdiConfigByte1FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte1FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1Function, objLnsNodeObject.UCPTdiConfig1.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1Switch, objLnsNodeObject.UCPTdiConfig1.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig1.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte1, cboUCPTdiConfigByte1Index, objLnsNodeObject.UCPTdiConfig1.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig1.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig1.FormattedValuePending), 2, ","))) And &HF)
 
                 ' The same five visibility cases as the stored branch for keys 1 to 5.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte1Index.Visible = False                  'No function or index if switch 
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte1Index.Visible = False                  'No function or index if Unused 
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte1Function.Visible = True
                     cboUCPTdiConfigByte1Index.Visible = True
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Index.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte1Function.Visible = False
                     cboUCPTdiConfigByte1Index.Visible = False
                     cboUCPTdiConfigByte1Switch.Visible = False
@@ -689,33 +689,33 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2FunctionGroup, objLnsNodeObject.UCPTdiConfig2.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValuePending, 1, ",")))
                 End If
-                idata = cboUCPTdiConfigByte2FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte2FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Function, objLnsNodeObject.UCPTdiConfig2.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Switch, objLnsNodeObject.UCPTdiConfig2.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig2.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte2, cboUCPTdiConfigByte2Index, objLnsNodeObject.UCPTdiConfig2.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig2.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig2.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte2Function.Visible = True
                     cboUCPTdiConfigByte2Index.Visible = True
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte2Function.Visible = False
                     cboUCPTdiConfigByte2Index.Visible = False
                     cboUCPTdiConfigByte2Switch.Visible = False
@@ -734,32 +734,32 @@ Partial Friend Class ctlThanosKey
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValuePending, 1, ",")))
                 End If
 
-                idata = cboUCPTdiConfigByte3FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte3FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Function, objLnsNodeObject.UCPTdiConfig3.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Switch, objLnsNodeObject.UCPTdiConfig3.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig3.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte3, cboUCPTdiConfigByte3Index, objLnsNodeObject.UCPTdiConfig3.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig3.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig3.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte3Function.Visible = True
                     cboUCPTdiConfigByte3Index.Visible = True
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte3Function.Visible = False
                     cboUCPTdiConfigByte3Index.Visible = False
                     cboUCPTdiConfigByte3Switch.Visible = False
@@ -777,32 +777,32 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4FunctionGroup, objLnsNodeObject.UCPTdiConfig4.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValuePending, 1, ",")))
                 End If
-                idata = cboUCPTdiConfigByte4FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte4FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Function, objLnsNodeObject.UCPTdiConfig4.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Switch, objLnsNodeObject.UCPTdiConfig4.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig4.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte4, cboUCPTdiConfigByte4Index, objLnsNodeObject.UCPTdiConfig4.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig4.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig4.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte4Function.Visible = True
                     cboUCPTdiConfigByte4Index.Visible = True
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte4Function.Visible = False
                     cboUCPTdiConfigByte4Index.Visible = False
                     cboUCPTdiConfigByte4Switch.Visible = False
@@ -820,33 +820,33 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5FunctionGroup, objLnsNodeObject.UCPTdiConfig5.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValuePending, 1, ",")))
                 End If
-                idata = cboUCPTdiConfigByte5FunctionGroup.SelectedIndex
+                intFunctionGroup = cboUCPTdiConfigByte5FunctionGroup.SelectedIndex
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Function, objLnsNodeObject.UCPTdiConfig5.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Switch, objLnsNodeObject.UCPTdiConfig5.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig5.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte5, cboUCPTdiConfigByte5Index, objLnsNodeObject.UCPTdiConfig5.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig5.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig5.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = True
-                ElseIf idata = 1 Then
+                ElseIf intFunctionGroup = 1 Then
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf (idata >= 2 And idata <= 6) Then
+                ElseIf (intFunctionGroup >= 2 And intFunctionGroup <= 6) Then
                     cboUCPTdiConfigByte5Function.Visible = True
                     cboUCPTdiConfigByte5Index.Visible = True
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf idata = 7 Then
+                ElseIf intFunctionGroup = 7 Then
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
-                ElseIf idata = 12 Then
+                ElseIf intFunctionGroup = 12 Then
                     cboUCPTdiConfigByte5Function.Visible = False
                     cboUCPTdiConfigByte5Index.Visible = False
                     cboUCPTdiConfigByte5Switch.Visible = False
@@ -865,22 +865,22 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6FunctionGroup, objLnsNodeObject.UCPTdiConfig6.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig6.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte6FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte6FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6Function, objLnsNodeObject.UCPTdiConfig6.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig6.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6Switch, objLnsNodeObject.UCPTdiConfig6.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig6.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte6, cboUCPTdiConfigByte6Index, objLnsNodeObject.UCPTdiConfig6.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig6.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig6.FormattedValuePending), 2, ","))) And &HF)
 
                 ' As in the stored branch, group 0 on keys 6 to 13 shows Function with Switch.
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte6Index.Visible = False
                     cboUCPTdiConfigByte6Function.Visible = True
                     cboUCPTdiConfigByte6Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte6Function.Visible = False
                     cboUCPTdiConfigByte6Index.Visible = True
                     cboUCPTdiConfigByte6Switch.Visible = True
@@ -897,21 +897,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7FunctionGroup, objLnsNodeObject.UCPTdiConfig7.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte7FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte7FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Function, objLnsNodeObject.UCPTdiConfig7.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Switch, objLnsNodeObject.UCPTdiConfig7.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig7.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte7, cboUCPTdiConfigByte7Index, objLnsNodeObject.UCPTdiConfig7.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig7.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig7.FormattedValuePending), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte7Index.Visible = False
                     cboUCPTdiConfigByte7Function.Visible = True
                     cboUCPTdiConfigByte7Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte7Function.Visible = False
                     cboUCPTdiConfigByte7Index.Visible = True
                     cboUCPTdiConfigByte7Switch.Visible = True
@@ -929,20 +929,20 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8FunctionGroup, objLnsNodeObject.UCPTdiConfig8.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte8FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte8FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Function, objLnsNodeObject.UCPTdiConfig8.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Switch, objLnsNodeObject.UCPTdiConfig8.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig8.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte8, cboUCPTdiConfigByte8Index, objLnsNodeObject.UCPTdiConfig8.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig8.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig8.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte8Index.Visible = False
                     cboUCPTdiConfigByte8Function.Visible = True
                     cboUCPTdiConfigByte8Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte8Function.Visible = False
                     cboUCPTdiConfigByte8Index.Visible = True
                     cboUCPTdiConfigByte8Switch.Visible = True
@@ -960,20 +960,20 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9FunctionGroup, objLnsNodeObject.UCPTdiConfig9.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte9FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte9FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Function, objLnsNodeObject.UCPTdiConfig9.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Switch, objLnsNodeObject.UCPTdiConfig9.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig9.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte9, cboUCPTdiConfigByte9Index, objLnsNodeObject.UCPTdiConfig9.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig9.FormattedValuePending), 2, ","))) And CInt(&HF))
-                If idata = 0 Then
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig9.FormattedValuePending), 2, ","))) And &HF)
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte9Index.Visible = False
                     cboUCPTdiConfigByte9Function.Visible = True
                     cboUCPTdiConfigByte9Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte9Function.Visible = False
                     cboUCPTdiConfigByte9Index.Visible = True
                     cboUCPTdiConfigByte9Switch.Visible = True
@@ -991,21 +991,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10FunctionGroup, objLnsNodeObject.UCPTdiConfig10.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte10FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte10FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10Function, objLnsNodeObject.UCPTdiConfig10.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10Switch, objLnsNodeObject.UCPTdiConfig10.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig10.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte10, cboUCPTdiConfigByte10Index, objLnsNodeObject.UCPTdiConfig10.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig10.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig10.FormattedValuePending), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte10Index.Visible = False
                     cboUCPTdiConfigByte10Function.Visible = True
                     cboUCPTdiConfigByte10Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte10Function.Visible = False
                     cboUCPTdiConfigByte10Index.Visible = True
                     cboUCPTdiConfigByte10Switch.Visible = True
@@ -1023,21 +1023,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11FunctionGroup, objLnsNodeObject.UCPTdiConfig11.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte11FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte11FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Function, objLnsNodeObject.UCPTdiConfig11.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Switch, objLnsNodeObject.UCPTdiConfig11.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig11.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte11, cboUCPTdiConfigByte11Index, objLnsNodeObject.UCPTdiConfig11.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig11.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig11.FormattedValuePending), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte11Index.Visible = False
                     cboUCPTdiConfigByte11Function.Visible = True
                     cboUCPTdiConfigByte11Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte11Function.Visible = False
                     cboUCPTdiConfigByte11Index.Visible = True
                     cboUCPTdiConfigByte11Switch.Visible = True
@@ -1055,21 +1055,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12FunctionGroup, objLnsNodeObject.UCPTdiConfig12.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte12FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte12FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Function, objLnsNodeObject.UCPTdiConfig12.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Switch, objLnsNodeObject.UCPTdiConfig12.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig12.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte12, cboUCPTdiConfigByte12Index, objLnsNodeObject.UCPTdiConfig12.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig12.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig12.FormattedValuePending), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte12Index.Visible = False
                     cboUCPTdiConfigByte12Function.Visible = True
                     cboUCPTdiConfigByte12Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte12Function.Visible = False
                     cboUCPTdiConfigByte12Index.Visible = True
                     cboUCPTdiConfigByte12Switch.Visible = True
@@ -1087,21 +1087,21 @@ Partial Friend Class ctlThanosKey
                     UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13FunctionGroup, objLnsNodeObject.UCPTdiConfig13.Available, _
                                        Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValuePending, 1, ",")) - 159)
                 End If
-                idata = cboUCPTdiConfigByte13FunctionGroup.SelectedIndex
-                If idata = 0 Then
+                intFunctionGroup = cboUCPTdiConfigByte13FunctionGroup.SelectedIndex
+                If intFunctionGroup = 0 Then
                     UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Function, objLnsNodeObject.UCPTdiConfig13.Available, _
                                   Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValuePending, 4, ",")))
                 End If
                 UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Switch, objLnsNodeObject.UCPTdiConfig13.Available, _
                               Val("&H" & gobjStrings.GetString(objLnsNodeObject.UCPTdiConfig13.FormattedValuePending, 3, ",")))
                 UpdateControl(lblUCPTdiConfigByte13, cboUCPTdiConfigByte13Index, objLnsNodeObject.UCPTdiConfig13.Available, _
-                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig13.FormattedValuePending), 2, ","))) And CInt(&HF))
+                       CInt(Val("&H" & gobjStrings.GetString((objLnsNodeObject.UCPTdiConfig13.FormattedValuePending), 2, ","))) And &HF)
 
-                If idata = 0 Then
+                If intFunctionGroup = 0 Then
                     cboUCPTdiConfigByte13Index.Visible = False
                     cboUCPTdiConfigByte13Function.Visible = True
                     cboUCPTdiConfigByte13Switch.Visible = True
-                ElseIf (idata >= 1 And idata <= 8) Then
+                ElseIf (intFunctionGroup >= 1 And intFunctionGroup <= 8) Then
                     cboUCPTdiConfigByte13Function.Visible = False
                     cboUCPTdiConfigByte13Index.Visible = True
                     cboUCPTdiConfigByte13Switch.Visible = True

@@ -12,7 +12,7 @@ Partial Friend Class ctlThanosKey
   ''' </summary>
   Public Overloads Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
 
-    Dim strItem As String
+
     Dim intItem As Integer
     Dim strFunction As String = Nothing
     Dim strFunctionGroup As String = Nothing
@@ -162,11 +162,6 @@ Partial Friend Class ctlThanosKey
             StrConv(Hex(CInt(strSwitch)), VbStrConv.Lowercase) & "," & _
             StrConv(Hex(CInt(strFunction)), VbStrConv.Lowercase)
         Else
-          strItem = _
-            StrConv(Hex(CInt(strFunctionGroup)), VbStrConv.Lowercase) & "," & _
-            StrConv(Hex((CInt(strFunction) << 4) + CInt(strIndex)), VbStrConv.Lowercase) & "," & _
-            StrConv(Hex(CInt(strSwitch)), VbStrConv.Lowercase) & "," & _
-            StrConv(Hex(CInt(strFunction)), VbStrConv.Lowercase)
           .UCPTdiConfig2.FormattedValuePending = _
             StrConv(Hex(CInt(strFunctionGroup)), VbStrConv.Lowercase) & "," & _
             StrConv(Hex((CInt(strFunction) << 4) + CInt(strIndex)), VbStrConv.Lowercase) & "," & _

@@ -90,7 +90,7 @@ Partial Friend Class ctlThanosKey
         Try
             ' Set NV options
             tmpMonitorOptions.GenerateInitialFetch = 1
-            tmpMonitorOptions.PollInterval = 500
+            tmpMonitorOptions.PollInterval = modDefinitions.PollInterval
             tmpMonitorOptions.ReportByException = 1
             gmstLearn.NvOptions = tmpMonitorOptions
         Catch objException As Exception

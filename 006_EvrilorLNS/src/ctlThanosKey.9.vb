@@ -387,8 +387,8 @@ Partial Friend Class ctlThanosKey
     ''' a reference to close them.
     ''' </summary>
     Private Sub btShowButtonInfo_Click(sender As Object, e As EventArgs) Handles btShowButtonInfo.Click
-        Dim btInfo As New frmButtonInfo
-        btInfo.Show()
+        Dim frmInfo As New frmButtonInfo
+        frmInfo.Show()
     End Sub
 
     ''' <summary>

@@ -409,7 +409,7 @@ Friend Class ctlThanosMessageSettings
         ' are in place.
         Try
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
 
             mmst.NvOptions = mnvmo
@@ -454,8 +454,9 @@ Friend Class ctlThanosMessageSettings
     End Function
 
     Public Sub SetMgmtMode(ByRef objDevice As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        ' -1 matches no device state, so a state that cannot be read counts as not online.
-        Dim intDeviceState As Evrilor.LNS.Interop.LnsConstDeviceStates = -1
+        ' lnsStateInvalid matches no device state, so a state that cannot be read counts as not
+        ' online.
+        Dim intDeviceState As Evrilor.LNS.Interop.LnsConstDeviceStates = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim binOnline As Boolean = False
 
         Select Case mgmtMode
@@ -466,7 +467,7 @@ Friend Class ctlThanosMessageSettings
                     intDeviceState = CType(objDevice.AppDevice.State, Interop.LnsConstDeviceStates)
                 Catch ex As Exception
                 End Try
-                ' Only DEVICE_STATE_ONLINE counts as online. Every other state shows offline and
+                ' Only lnsStateCnfgOnline counts as online. Every other state shows offline and
                 ' keeps monitoring and writes disabled.
                 If intDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
@@ -556,18 +557,18 @@ Friend Class ctlThanosMessageSettings
     Private Sub mlns_OnNvMonitorPointUpdateEvent(ByVal NvMonitorPoint As Object, ByVal DataPoint As Object, ByVal SrcAddr As Object) Handles mlns.OnNvMonitorPointUpdateEvent
         Dim objMonitorPoint As LcaNvMonitorPoint = Nothing
         Dim objDataPoint As LcaDataPoint = Nothing
-        Dim shtTag As String = Nothing
+        Dim strTag As String = Nothing
 
         Try
             ' NvMonitorPoint comes in as Object. If it does not convert, or its tag cannot be
             ' read, the event is dropped without a message.
             objMonitorPoint = NvMonitorPoint
-            shtTag = objMonitorPoint.Tag
+            strTag = objMonitorPoint.Tag
         Catch ex As Exception
             Exit Sub
         End Try
 
-        Select Case shtTag
+        Select Case strTag
             Case mstrTagnviMessage1
                 objDataPoint = DataPoint
                 UpdateControl(lblnviMessage1, txtnviMessage1, mobjLonMarkObject.nviMessage1.Available, objDataPoint.FormattedValue, Decimal.Zero, Decimal.Zero, Decimal.Zero, Nothing)

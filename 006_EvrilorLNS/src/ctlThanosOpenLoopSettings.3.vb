@@ -21,7 +21,7 @@ Partial Class ctlThanosOpenLoopSettings
                 Try
                     ' Any failure here is swallowed, so the headline keeps its old text and the
                     ' rest of the panel is still filled.
-                    Me.lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlThanosOpenLoopSettings.lblHeadline.Text").Text, CType(.LonMarkObject.LonMarkObject, ILcaLonMarkObject).Name)
+                    Me.lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlThanosOpenLoopSettings.lblHeadline.Text").Text, .LonMarkObject.LonMarkObject.Name)
                 Catch ex As Exception
                 End Try
 
@@ -29,7 +29,7 @@ Partial Class ctlThanosOpenLoopSettings
                 ' anything that is not a digit, and this line is outside the Try, so a misnamed
                 ' object stops the whole update. WriteValues derives the channel the same way, and
                 ' both must stay identical so display and write use the same bits.
-                intChannel = CInt(Mid(CHRRight(CType(.LonMarkObject.LonMarkObject, ILcaLonMarkObject).Name, 2), 1, 1))
+                intChannel = CInt(Mid(CHRRight(.LonMarkObject.LonMarkObject.Name, 2), 1, 1))
 
                 ' Both branches list the same controls with the same arguments and differ only in
                 ' FormattedValue versus FormattedValuePending. A control added to one branch must
@@ -115,43 +115,43 @@ Partial Class ctlThanosOpenLoopSettings
 
                 End If
 
-                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(CType(.nvoSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtId), 0D, 255D, 95D, Nothing)
+                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(.nvoSetpt_Offset.NetworkVariable.SnvtId), 0D, 255D, 95D, Nothing)
 
                 ' AndAlso keeps the cast and the Bound check from running when the variable is not
                 ' available. The selector is locked when its SNVT type cannot be changed or the
                 ' variable is bound.
-                If .nvoSetpt_Offset.Available = True AndAlso (Not CType(.nvoSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtTypeIsModifiable Or .nvoSetpt_Offset.Bound = True) Then
+                If .nvoSetpt_Offset.Available = True AndAlso (Not .nvoSetpt_Offset.NetworkVariable.SnvtTypeIsModifiable Or .nvoSetpt_Offset.Bound = True) Then
                     Me.lblnvoSetpt_Offset.Enabled = False
                     Me.cboSNVTnvoSetpt_Offset.Enabled = False
                 End If
 
 
-                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(CType(.nvoSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtId), 0D, 255D, 95D, Nothing)
+                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(.nvoSetpt_Offset.NetworkVariable.SnvtId), 0D, 255D, 95D, Nothing)
 
-                If .nvoSetpt_Effect.Available = True AndAlso (Not CType(.nvoSetpt_Effect.NetworkVariable, ILcaNetworkVariable).SnvtTypeIsModifiable Or .nvoSetpt_Effect.Bound = True) Then
+                If .nvoSetpt_Effect.Available = True AndAlso (Not .nvoSetpt_Effect.NetworkVariable.SnvtTypeIsModifiable Or .nvoSetpt_Effect.Bound = True) Then
                     Me.lblnvoSetpt_Offset.Enabled = False
                     Me.cboSNVTnvoSetpt_Offset.Enabled = False
                 End If
 
 
-                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(CType(.nvoSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtId), 0D, 255D, 95D, Nothing)
+                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(.nvoSetpt_Offset.NetworkVariable.SnvtId), 0D, 255D, 95D, Nothing)
 
-                If .nviSetpt_Offset.Available = True AndAlso (Not CType(.nviSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtTypeIsModifiable Or .nviSetpt_Offset.Bound = True) Then
+                If .nviSetpt_Offset.Available = True AndAlso (Not .nviSetpt_Offset.NetworkVariable.SnvtTypeIsModifiable Or .nviSetpt_Offset.Bound = True) Then
                     Me.lblnvoSetpt_Offset.Enabled = False
                     Me.cboSNVTnvoSetpt_Offset.Enabled = False
                 End If
 
-                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(CType(.nvoSetpt_Offset.NetworkVariable, ILcaNetworkVariable).SnvtId), 0D, 255D, 95D, Nothing)
+                UpdateControl(Me.lblnvoSetpt_Offset, Me.cboSNVTnvoSetpt_Offset, .nvoSetpt_Offset.Available, CStr(.nvoSetpt_Offset.NetworkVariable.SnvtId), 0D, 255D, 95D, Nothing)
 
-                If .nviSetpt_Basic.Available = True AndAlso (Not CType(.nviSetpt_Basic.NetworkVariable, ILcaNetworkVariable).SnvtTypeIsModifiable Or .nviSetpt_Basic.Bound = True) Then
+                If .nviSetpt_Basic.Available = True AndAlso (Not .nviSetpt_Basic.NetworkVariable.SnvtTypeIsModifiable Or .nviSetpt_Basic.Bound = True) Then
                     Me.lblnvoSetpt_Offset.Enabled = False
                     Me.cboSNVTnvoSetpt_Offset.Enabled = False
                 End If
 
-                UpdateControl(Me.lblnviMultiIn, Me.cboSNVTnviMultiIn, .nviMultiIn.Available, CStr(CType(.nviMultiIn.NetworkVariable, ILcaNetworkVariable).SnvtId), 0D, 255D, 95D, Nothing)
+                UpdateControl(Me.lblnviMultiIn, Me.cboSNVTnviMultiIn, .nviMultiIn.Available, CStr(.nviMultiIn.NetworkVariable.SnvtId), 0D, 255D, 95D, Nothing)
 
                 ' Same locking rule, applied to nviMultiIn.
-                If .nviMultiIn.Available = True AndAlso (Not CType(.nviMultiIn.NetworkVariable, ILcaNetworkVariable).SnvtTypeIsModifiable Or .nviMultiIn.Bound = True) Then
+                If .nviMultiIn.Available = True AndAlso (Not .nviMultiIn.NetworkVariable.SnvtTypeIsModifiable Or .nviMultiIn.Bound = True) Then
                     Me.lblnviMultiIn.Enabled = False
                     Me.cboSNVTnviMultiIn.Enabled = False
                 End If
@@ -210,7 +210,7 @@ Partial Class ctlThanosOpenLoopSettings
 
         With objLonMarkObject
 
-            intChannel = CInt(Mid(CHRRight(CType(.LonMarkObject.LonMarkObject, ILcaLonMarkObject).Name, 2), 1, 1))
+            intChannel = CInt(Mid(CHRRight(.LonMarkObject.LonMarkObject.Name, 2), 1, 1))
 
             If ReadControl(Me.nudSCPTmaxSendTime, .SCPTmaxSendTime.Available, strBit0) = True Then
                 ' The send time is written with one decimal, so "12.34" becomes "12.3". A

@@ -76,7 +76,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                                 End If
                             Else
                                 ' Refresh device
-                                Call RefreshNvMonitorPoint(CType(mmst.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints), _
+                                Call RefreshNvMonitorPoint(mmst.NvMonitorPoints, _
                                                            mobjLonMarkObject.nvoSetpt_Offset, Nothing)
                             End If
                         End If
@@ -140,7 +140,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                                 End If
                             Else
                                 ' Refresh device
-                                Call RefreshNvMonitorPoint(CType(mmst.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints), _
+                                Call RefreshNvMonitorPoint(mmst.NvMonitorPoints, _
                                                            mobjLonMarkObject.nvoSetpt_Effect, Nothing)
                             End If
                         End If
@@ -196,7 +196,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                                 End If
                             Else
                                 ' Refresh device
-                                Call RefreshNvMonitorPoint(CType(mmst.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints), _
+                                Call RefreshNvMonitorPoint(mmst.NvMonitorPoints, _
                                                            mobjLonMarkObject.nviSetpt_Offset, Me.mdtpnviSetpt_Offset)
                             End If
                         End If
@@ -254,7 +254,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                                 End If
                             Else
                                 ' Refresh device
-                                Call RefreshNvMonitorPoint(CType(mmst.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints), _
+                                Call RefreshNvMonitorPoint(mmst.NvMonitorPoints, _
                                                            mobjLonMarkObject.nviSetpt_Basic, Me.mdtpnviSetpt_Basic)
                             End If
                         End If
@@ -327,7 +327,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                                 End If
                             Else
                                 ' Refresh device
-                                Call RefreshNvMonitorPoint(CType(mmst.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints), _
+                                Call RefreshNvMonitorPoint(mmst.NvMonitorPoints, _
                                                            mobjLonMarkObject.nviMultiIn, Me.mdtpnviMultiIn)
                             End If
 
@@ -369,9 +369,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
 
 #Region "wegen Resize"
     Private Sub pnlGeneralSettingsControls_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pnlGeneralSettingsControls.Resize
-        Dim nWidth As Integer = 0
 
-        nWidth = Me.pnlGeneralSettingsControls.Width - 501
     End Sub
 #End Region
 

@@ -491,7 +491,7 @@ Friend Class ctlWRF07ControlSettings
             ' GenerateInitialFetch = 1 requests the current values when monitoring starts, so
             ' the text boxes fill without waiting for the next change.
             CType(mnvmo, ILcaNvMonitorOptions).GenerateInitialFetch = 1 ' False or True
-            CType(mnvmo, ILcaNvMonitorOptions).PollInterval = 500 ' Milliseconds - Will Be rounded to nearest 500 ms
+            CType(mnvmo, ILcaNvMonitorOptions).PollInterval = modDefinitions.PollInterval ' Milliseconds - Will Be rounded to nearest 500 ms
             CType(mnvmo, ILcaNvMonitorOptions).ReportByException = 1 ' OnReportByException ; 0 not ok!!
             ' The options are written back to the set after all three settings are made.
             CType(mmst, ILcaMonitorSet).NvOptions = mnvmo

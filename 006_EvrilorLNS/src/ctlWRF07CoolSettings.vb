@@ -1054,7 +1054,7 @@ Friend Class ctlWRF07CoolSettings
       ' Fetch each value once at start, poll every 500, and report on change. The options are then
       ' assigned back to the set.
       mnvmo.GenerateInitialFetch = 1
-      mnvmo.PollInterval = 500
+      mnvmo.PollInterval = modDefinitions.PollInterval
       mnvmo.ReportByException = 1
       mmst.NvOptions = mnvmo
 

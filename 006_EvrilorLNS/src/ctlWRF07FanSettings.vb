@@ -283,7 +283,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
             ' The options are changed on the object read from the set and then assigned back to
             ' mmst.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex

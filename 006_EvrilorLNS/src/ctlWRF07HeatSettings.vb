@@ -651,7 +651,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
         Try
 
             mnvmo.GenerateInitialFetch = CType(1, Short)
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = CType(1, Short)
             mmst.NvOptions = mnvmo
         Catch ex As Exception

@@ -374,7 +374,7 @@ Partial Friend Class ctlWRF07Keys
             ' The options are edited on the copy and then assigned back in the next lines; the
             ' monitor set only gets them through that assignment.
             mnoMonitorOptions.GenerateInitialFetch = 1
-            mnoMonitorOptions.PollInterval = 500
+            mnoMonitorOptions.PollInterval = modDefinitions.PollInterval
             mnoMonitorOptions.ReportByException = 1
             gmstLearn.NvOptions = mnoMonitorOptions
         Catch ex As Exception

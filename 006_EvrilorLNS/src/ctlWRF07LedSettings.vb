@@ -216,7 +216,7 @@ Partial Friend Class ctlWRF07LedSettings
             ' The set fetches current values once when enabled, polls every 500 ms, and reports
             ' changes as they occur.
             mnvmo.GenerateInitialFetch = 1
-            mnvmo.PollInterval = 500 ' milliseconds
+            mnvmo.PollInterval = modDefinitions.PollInterval ' milliseconds
             mnvmo.ReportByException = 1
             mmst.NvOptions = mnvmo
         Catch ex As Exception

@@ -400,7 +400,7 @@ Friend Class ctlWRF07OccupSensor
             CType(mnvmo, ILcaNvMonitorOptions).GenerateInitialFetch = 1
             ' The set is polled at this interval and reports values only when they change. The
             ' initial fetch supplies a first value once monitoring is enabled.
-            CType(mnvmo, ILcaNvMonitorOptions).PollInterval = 500
+            CType(mnvmo, ILcaNvMonitorOptions).PollInterval = modDefinitions.PollInterval
             CType(mnvmo, ILcaNvMonitorOptions).ReportByException = 1
             ' The changed options object is assigned back to the monitor set so that the set uses
             ' these options.

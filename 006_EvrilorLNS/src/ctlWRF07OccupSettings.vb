@@ -440,7 +440,7 @@ Friend Class ctlWRF07OccupSettings
             ' An initial fetch fills the boxes as soon as monitoring starts. After that, points
             ' are polled every 500 and reported only when their value changes.
             mnvmo.GenerateInitialFetch = CShort(1)
-            mnvmo.PollInterval = CInt(500)
+            mnvmo.PollInterval = modDefinitions.PollInterval
             mnvmo.ReportByException = CShort(1)
             ' The options object is assigned back to the monitor set so that the changed settings
             ' are applied to it.

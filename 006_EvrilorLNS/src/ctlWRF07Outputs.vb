@@ -269,7 +269,7 @@ Friend Class ctlWRF07Outputs
 
         Try
             mpo.GenerateInitialFetch = 1
-            mpo.PollInterval = 500
+            mpo.PollInterval = modDefinitions.PollInterval
             mpo.ReportByException = 1
             ' The changed options are assigned back to the set.
             gmstLearn.NvOptions = mpo

@@ -276,7 +276,7 @@ Friend Class ctlWRF07SetptSettings
             ' Fetch each value once on enable, poll every 500 units and also report on change.
             mnvmo.GenerateInitialFetch = 1
 
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
 
             mnvmo.ReportByException = 1
 

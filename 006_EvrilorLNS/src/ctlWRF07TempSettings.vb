@@ -415,7 +415,7 @@ Friend Class ctlWRF07TempSettings
             '------------------------------------
             ' Polling nach 0.5 Sekunden
             '------------------------------------
-            mnvmo.PollInterval = 500
+            mnvmo.PollInterval = modDefinitions.PollInterval
             '------------------------------------------
             ' 0 = ask for values explicitly ("Fetch")
             ' 1 = don't ask for the values explicitly

@@ -83,7 +83,7 @@ Public Class frmLearnSensor
 
         Try
             strTag = CStr(CType(NvMonitorPoint, LcaNvMonitorPoint).Tag)
-            strValue = CStr(CType(DataPoint, LcaDataPoint).FormattedValue)
+            strValue = CType(DataPoint, LcaDataPoint).FormattedValue
         Catch ex As Exception
             Exit Sub
         End Try

@@ -180,7 +180,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
                 ' With an initial fetch, the value boxes fill as soon as monitoring starts instead
                 ' of waiting for the first change.
                 .GenerateInitialFetch = BooleanEnum.TRUE_
-                .PollInterval = 500
+                .PollInterval = modDefinitions.PollInterval
                 ' With report-by-exception, an update event is raised only when a polled value
                 ' differs from the last one.
                 .ReportByException = BooleanEnum.TRUE_

@@ -64,10 +64,10 @@ Module modControls
                         End If
                     Case "MaskedTextBox"
                         maskedTextBoxControl = CType(control, MaskedTextBox)
-                        maskedTextBoxControl.Text = CType(value, String)
+                        maskedTextBoxControl.Text = value
                     Case "TextBox"
                         textBoxControl = CType(control, TextBox)
-                        textBoxControl.Text = CType(value, String)
+                        textBoxControl.Text = value
                 End Select
             End If
         Catch objException

@@ -25,11 +25,9 @@ Module modDefinitions
     Public gobjStrings As Evrilor.General.Basic.StringFunctions
     Public Function GetStringResource(ByVal key As String, Optional ByVal formatted As Boolean = False, Optional ByVal control As Boolean = False) As String
         ' retrieves a string from the language resources
-        Dim resourceName As String = Nothing
         Dim fullKey As String = Nothing
         Dim returnValue As String = Nothing
-        resourceName = "DorveLio" & "."
-        fullKey = resourceName & key
+        fullKey = "DorveLio." & key
         Try
             If formatted Then
                 If control Then
@@ -49,7 +47,7 @@ Module modDefinitions
         ' constructs a prefix for device messages
         Dim returnValue As String = Nothing
         Try
-            returnValue = "handle: " & CType(device.AppDevice, ILcaAppDevice).Handle & " | "
+            returnValue = "handle: " & device.AppDevice.Handle & " | "
         Catch objException As System.Exception
             returnValue = "handle: unknown" & " | "
         End Try

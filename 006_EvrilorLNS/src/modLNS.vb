@@ -24,16 +24,16 @@ Module modLNS
 
         ' check and execute
         If networkVariable.Available Then
-            nvMonitorPoint = CType(nvMonitorPoints.Add(networkVariable.NetworkVariable.ProgrammaticName, CType(networkVariable.NetworkVariable, Object), Nothing), LcaNvMonitorPoint)
+            nvMonitorPoint = nvMonitorPoints.Add(networkVariable.NetworkVariable.ProgrammaticName, networkVariable.NetworkVariable, Nothing)
             Try
-                appDevice = CType(networkVariable.NetworkVariable.AppDevice, LcaAppDevice)
+                appDevice = networkVariable.NetworkVariable.AppDevice
             Catch objException
                 Return Nothing
             End Try
             tag = networkVariable.NetworkVariable.ProgrammaticName & "_" & CStr(appDevice.Handle)
             nvMonitorPoint.Tag = tag
             nvMonitorPoint.Enable(True)
-            dataPoint = CType(nvMonitorPoint.DataPoint, LcaDataPoint)
+            dataPoint = nvMonitorPoint.DataPoint
         End If
         Return tag
 

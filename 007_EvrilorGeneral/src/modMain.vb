@@ -2,13 +2,11 @@ Module modMain
     Public gclsLanguage As Language = Nothing
 
     Public Function GetStringResource(ByVal key As String, Optional ByVal formatted As Boolean = False, Optional ByVal control As Boolean = False) As String
-        Dim text As String = Nothing
         Dim strTemp As String = Nothing
 
-        text = "CyneTramain.frmPreview.C1PrintPreview."
         ' Callers pass only the last part of the key; the fixed prefix is always put in front of
         ' it.
-        strTemp = text & key
+        strTemp = "CyneTramain.frmPreview.C1PrintPreview." & key
 
         ' Any failure, such as gclsLanguage being Nothing or an unknown key, returns a fixed error
         ' text instead of throwing.

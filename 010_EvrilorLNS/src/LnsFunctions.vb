@@ -609,8 +609,8 @@ Public Class LnsFunctions
         If Err.Number <> 0 Then Exit Function
 
         ' No search is made from these classes.
-        If intClassId = 0 Then Exit Function 'ServerObject
-        If intClassId = 2 Then Exit Function 'ObjectServer
+        If intClassId = Interop.LnsConstClassIds.lnsClassIdObjectServer Then Exit Function
+        If intClassId = Interop.LnsConstClassIds.lnsClassIdNetworks Then Exit Function
 
         objObject = LnsObject
         Do

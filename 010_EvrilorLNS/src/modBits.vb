@@ -37,7 +37,7 @@ Module modBits
         FullMask = Bits And TopMask
 
         'Extract the bits.
-        ExtractBits = CInt(Value And FullMask)
+        ExtractBits = Value And FullMask
 
         'Shift back to right justification.
         ExtractBits = CInt(ExtractBits / (2 ^ FromBit))

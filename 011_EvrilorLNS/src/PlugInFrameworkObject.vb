@@ -193,7 +193,7 @@ Public Class PlugInFrameworkObject
 
                     Select Case objPluginAction.ComponentClassId
 
-                        Case 7 'Device
+                        Case Interop.LnsConstClassIds.lnsClassIdAppDevice
 
                             Try
                                 ' A non-device object makes the cast throw. It is logged and
@@ -372,21 +372,17 @@ Public Class PlugInFrameworkObject
                     Lca.Network.Close()
 
                     Lca.CurrentFormatLocale = objCurrentFormatLocale
-                    Dim objNetworks As LcaNetworks = Nothing
 
-                    objNetworks = Lca.Networks
                     ' Looks the network up by the name just passed to the base setter and
                     ' opens it. This replaces any mnwk set earlier by
                     ' InitializeLocalLnsObjects.
-                    mnwk = CType(objNetworks(NetworkName), LcaNetwork)
+                    mnwk = Lca.Networks(NetworkName)
                     mnwk.Open()
 
                     If Not Lca.RemoteFlag Then
                         ' Open server connection
-                        Dim objSystems As LcaSystems = Nothing
-                        objSystems = mnwk.Systems
                         ' Index 1 is the first system in the network's Systems collection.
-                        msys = CType(objSystems(1), LcaSystem)
+                        msys = mnwk.Systems(1)
                         msys.Open()
                     End If
                 Catch ex As Exception
@@ -404,7 +400,7 @@ Public Class PlugInFrameworkObject
                     objSystems = Lca.Network.Systems
                 End If
 
-                msys = CType(objSystems(1), LcaSystem)
+                msys = objSystems(1)
                 msys.Open()
 
                 If CBool(Lca.Flags And 16) Then

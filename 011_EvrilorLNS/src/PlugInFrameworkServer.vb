@@ -182,7 +182,6 @@ Public Class PlugInFrameworkServer
             lngCounter = 0
 
             Dim objCommand As Command
-            Dim objPlugInCommand2 As Echelon.LNS.Plugin.PluginCommand = Nothing
 
             For lngCounter = 0 To gobjPlugInConfiguration.Commands.Count - 1
 
@@ -190,7 +189,7 @@ Public Class PlugInFrameworkServer
 
                 ' Scope is passed as ComponentAppScope, so the scope values in the configuration
                 ' must correspond to members of that enum.
-                objPlugInCommand2 = New Echelon.LNS.Plugin.PluginCommand(objCommand.Name, _
+                gPlugInCommands(lngCounter) = New Echelon.LNS.Plugin.PluginCommand(objCommand.Name, _
                                            objCommand.Description, _
                                            objCommand.CommandId, _
                                            objCommand.ComponentClassId, _
@@ -198,8 +197,6 @@ Public Class PlugInFrameworkServer
                                            CType(objCommand.Scope, Echelon.LNS.Plugin.ComponentAppScope), _
                                            objCommand.ProgramId, _
                                            objCommand.DeviceTemplateName)
-
-                gPlugInCommands(lngCounter) = objPlugInCommand2
 
                 'Make some space in the log file
                 gclsLogger.WriteLog(New String("-"c, 40))
@@ -216,8 +213,6 @@ Public Class PlugInFrameworkServer
                 gclsLogger.WriteLog("    deviceTemplateName: " & objCommand.DeviceTemplateName)
                 gclsLogger.WriteLog("    programId:          " & objCommand.ProgramId)
             Next
-
-            objPlugInCommand2 = Nothing
 
         End If
 

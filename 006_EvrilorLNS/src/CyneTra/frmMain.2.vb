@@ -133,7 +133,7 @@ Partial Friend Class frmMain
         For i = mintSensorCount - 1 To 0 Step -1
             oTreeNode = tvwSensors.Nodes.Item(i)
             If i <= device.Sensors.Count - 1 Then
-                oTreeNode.Text = CType(device.Sensors.Item(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name
+                oTreeNode.Text = device.Sensors.Item(i).LonMarkObject.LonMarkObject.Name
                 ' The node's Tag must hold the matching settings control. This cast sits outside
                 ' the Try, so a wrong or empty Tag stops the whole initialisation.
                 ctlSensor = CType(oTreeNode.Tag, ctlEvrilorSensorSettings)
@@ -160,7 +160,7 @@ Partial Friend Class frmMain
         For i = mintTransmitterCount - 1 To 0 Step -1
             oTreeNode = tvwTransmitters.Nodes.Item(i)
             If i <= device.Transmitters.Count - 1 Then
-                oTreeNode.Text = CType(device.Transmitters.Item(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name
+                oTreeNode.Text = device.Transmitters.Item(i).LonMarkObject.LonMarkObject.Name
                 ctlTransmitter = CType(oTreeNode.Tag, ctlEvrilorTransmitterSettings)
                 ctlTransmitter.Device = device
                 Try
@@ -181,7 +181,7 @@ Partial Friend Class frmMain
         For i = mintSwitchCount - 1 To 0 Step -1
             oTreeNode = tvwSwitchs.Nodes.Item(i)
             If i <= device.Switchs.Count - 1 Then
-                oTreeNode.Text = CType(device.Switchs.Item(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name
+                oTreeNode.Text = device.Switchs.Item(i).LonMarkObject.LonMarkObject.Name
                 ctlSwitch = CType(oTreeNode.Tag, ctlEvrilorSwitchSettings)
                 ctlSwitch.Device = device
                 Try
@@ -202,7 +202,7 @@ Partial Friend Class frmMain
         For i = mintOpenLoopCount - 1 To 0 Step -1
             oTreeNode = tvwOpenLoops.Nodes.Item(i)
             If i <= device.OpenLoops.Count - 1 Then
-                oTreeNode.Text = CType(device.OpenLoops.Item(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name
+                oTreeNode.Text = device.OpenLoops.Item(i).LonMarkObject.LonMarkObject.Name
                 ctlOpenLoop = CType(oTreeNode.Tag, ctlThanosOpenLoopSettings)
                 ctlOpenLoop.Device = device
                 Try
@@ -223,7 +223,7 @@ Partial Friend Class frmMain
         For i = mintLedCount - 1 To 0 Step -1
             oTreeNode = tvwLeds.Nodes.Item(i)
             If i <= device.Leds.Count - 1 Then
-                oTreeNode.Text = CType(device.Leds.Item(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name
+                oTreeNode.Text = device.Leds.Item(i).LonMarkObject.LonMarkObject.Name
                 ctlLed = CType(oTreeNode.Tag, ctlWRF07LedSettings)
                 ctlLed.Device = device
                 Try
@@ -252,7 +252,7 @@ Partial Friend Class frmMain
                 Try
                     ' Unlike the other groups, the headline uses the LonMark object name, not the
                     ' node text.
-                    ctlSubMenue.lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlThanosBrarenexRoomSettings.lblHeadline.Text").Text, CType(device.SubMenues(i).LonMarkObject.LonMarkObject, Echelon.LNS.Interop.ILcaLonMarkObject).Name)
+                    ctlSubMenue.lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlThanosBrarenexRoomSettings.lblHeadline.Text").Text, device.SubMenues(i).LonMarkObject.LonMarkObject.Name)
                 Catch ex As Exception
                 End Try
             Else
@@ -296,9 +296,8 @@ Partial Friend Class frmMain
         Dim bmp As Image = Nothing
         eventhandler = AddressOf LanguageMenuItem_Click
         With tsmiLanguages.DropDownItems
-            ' The cast requires languages to be a SortedList, so menu items follow its key order.
-            ' A failed cast is outside the Try and throws.
-            For Each oDictionary In CType(languages, SortedList)
+            ' Languages is a SortedList, so menu items follow its key order.
+            For Each oDictionary In languages
                 oLanguage = CType(oDictionary.Value, Evrilor.General.Language)
                 Try
                     ' The current language is marked by loading its "selected" bitmap instead of

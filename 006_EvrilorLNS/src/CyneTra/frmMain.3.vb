@@ -528,7 +528,7 @@ Partial Friend Class frmMain
         lcaSubsystems = mobjDevice.AppDevice.Subsystems
         ' Item(1) picks the subsystem at index 1 of the device's subsystem collection. Its Path
         ' goes into the printed device information.
-        lcaSubsystem = DirectCast(lcaSubsystems.Item(1), LcaSubsystem)
+        lcaSubsystem = lcaSubsystems.Item(1)
 
         prtDlg.DeviceInformation = New Evrilor.General.DeviceInformation( _
                                         mobjDevice.AppDevice.Name, _

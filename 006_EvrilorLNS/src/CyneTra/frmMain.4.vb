@@ -280,7 +280,7 @@ Partial Friend Class frmMain
     Private Sub outbarObjects_PageClick(ByVal sender As Object, ByVal e As C1.Win.C1Command.PageClickEventArgs) Handles outbarObjects.PageClick
 
         ' Pages are matched by Name, so every outbar page needs a distinct name.
-        Select Case CType(e.Page, C1.Win.C1Command.C1OutPage).Name
+        Select Case e.Page.Name
             Case pgeNodeObject.Name
                 If tvwNodeObject.Nodes.Count > 0 Then
                     tvwNodeObject.SelectedNode = tvwNodeObject.Nodes(0)
@@ -387,7 +387,6 @@ Partial Friend Class frmMain
 
 
     Private Sub tsmiDocumentation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDocumentation.Click
-        Dim strFile As String = Nothing
 
         ' Any failure, such as a missing file or no device, is ignored without a message.
         Try
@@ -395,8 +394,7 @@ Partial Friend Class frmMain
 
             ' The help file path is the normalized application directory plus the device's Help
             ' value. Process.Start opens it with the program associated with its file type.
-            strFile = gobjStrings.NormPath(My.Application.Info.DirectoryPath) & mobjDevice.Help
-            Process.Start(strFile)
+            Process.Start(gobjStrings.NormPath(My.Application.Info.DirectoryPath) & mobjDevice.Help)
 
         Catch ex As Exception
 
