@@ -343,8 +343,8 @@ Partial Friend Class ctlEvrilorControlSettings
     End Function
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        ' Starts at -1 so that an on-net device whose state cannot be read counts as offline.
-        Dim DeviceState As LnsConstDeviceStates = -1
+        ' Starts at lnsStateInvalid so that an on-net device whose state cannot be read counts as offline.
+        Dim DeviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim EnableMonitoring As Boolean = False
         ' update device state information
         Select Case mgmtMode
@@ -464,27 +464,27 @@ Partial Friend Class ctlEvrilorControlSettings
         Select Case strTag
             Case mstrTagnviEnergyHoldOff
                 dtp = CType(DataPoint, LcaDataPoint)
-                Call modControls.UpdateControl(lblnviEnergyHoldOff, txtnviEnergyHoldOff, mobjLonMarkObject.nviEnergyHoldOff.Available, CStr(dtp.FormattedValue))
+                Call modControls.UpdateControl(lblnviEnergyHoldOff, txtnviEnergyHoldOff, mobjLonMarkObject.nviEnergyHoldOff.Available, dtp.FormattedValue)
             Case mstrTagnviApplicMode
                 dtp = CType(DataPoint, LcaDataPoint)
                 ' nviApplicMode values go through the same selection mapping as SCPThvacMode.
-                Call modControls.UpdateControl(lblnviApplicMode, cbonviApplicMode, mobjLonMarkObject.nviApplicMode.Available, SCPThvacMode_to_SCPThvacModeSelection(CStr(dtp.FormattedValue))) 'modifikation wegen combobox änderung
+                Call modControls.UpdateControl(lblnviApplicMode, cbonviApplicMode, mobjLonMarkObject.nviApplicMode.Available, SCPThvacMode_to_SCPThvacModeSelection(dtp.FormattedValue)) 'modifikation wegen combobox änderung
             Case mstrTagnviDewPtSensor
                 dtp = CType(DataPoint, LcaDataPoint)
-                Call modControls.UpdateControl(lblnviDewPtSensor, txtnviDewPtSensor, mobjLonMarkObject.nviDewPtSensor.Available, CStr(dtp.FormattedValue))
+                Call modControls.UpdateControl(lblnviDewPtSensor, txtnviDewPtSensor, mobjLonMarkObject.nviDewPtSensor.Available, dtp.FormattedValue)
 
 
             Case mstrTagnvoEnergyHoldOff
                 dtp = CType(DataPoint, LcaDataPoint)
-                Call modControls.UpdateControl(lblnvoEnergyHoldOff, txtnvoEnergyHoldOff, mobjLonMarkObject.nvoEnergyHoldOff.Available, CStr(dtp.FormattedValue))
+                Call modControls.UpdateControl(lblnvoEnergyHoldOff, txtnvoEnergyHoldOff, mobjLonMarkObject.nvoEnergyHoldOff.Available, dtp.FormattedValue)
 
             Case mstrTagnvoUnitStatus
                 dtp = CType(DataPoint, LcaDataPoint)
-                Call modControls.UpdateControl(lblnvoUnitStatus, txtnvoUnitStatus, mobjLonMarkObject.nvoUnitStatus.Available, CStr(dtp.FormattedValue))
+                Call modControls.UpdateControl(lblnvoUnitStatus, txtnvoUnitStatus, mobjLonMarkObject.nvoUnitStatus.Available, dtp.FormattedValue)
 
             Case mstrTagnvoDewPtSensor
                 dtp = CType(DataPoint, LcaDataPoint)
-                Call modControls.UpdateControl(lblnvoDewPtSensor, txtnvoDewPtSensor, mobjLonMarkObject.nvoDewPtSensor.Available, CStr(dtp.FormattedValue))
+                Call modControls.UpdateControl(lblnvoDewPtSensor, txtnvoDewPtSensor, mobjLonMarkObject.nvoDewPtSensor.Available, dtp.FormattedValue)
         End Select
     End Sub
 

@@ -120,10 +120,10 @@ Partial Friend Class ctlEvrilorFanSettings
     ''' </summary>
     Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
         Dim strValue As String = Nothing
+        Dim strLeadTime As String = Nothing
+        Dim strFollowUpTime As String = Nothing
         Dim strMinOnTime As String = Nothing
         Dim strMinOffTime As String = Nothing
-        Dim stringLeadTime As String = Nothing
-        Dim stringFollowUpTime As String = Nothing
         Dim objLonMarkObject As LnsController
 
         objLonMarkObject = objDevice.Controller
@@ -136,29 +136,29 @@ Partial Friend Class ctlEvrilorFanSettings
         End If
 
         If objLonMarkObject.UCPTfanTiming.Available Then
-            strMinOnTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 1, ";")
-            strMinOffTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 2, ";")
-            stringLeadTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 3, ";")
-            stringFollowUpTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 4, ";")
+            strLeadTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 1, ";")
+            strFollowUpTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 2, ";")
+            strMinOnTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 3, ";")
+            strMinOffTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 4, ";")
         End If
 
         ' The timing value has four ";"-separated fields, and this page edits only the third. The
         ' first, second and fourth fields are always written as 0.0, whatever the device held. The
         ' strings read just above are discarded here.
-        strMinOnTime = "0"
-        strMinOffTime = "0"
+        strLeadTime = "0"
+        strFollowUpTime = "0"
 
-        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, stringLeadTime) Then
+        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, strMinOnTime) Then
 
-            stringFollowUpTime = "0"
+            strMinOffTime = "0"
             ' Builds the four fields with "##0.0". For example, a control value of 12 gives
             ' "0.0;0.0;12.0;0.0". Format uses the current culture, so the decimal separator
             ' follows the user's locale.
             objLonMarkObject.UCPTfanTiming.FormattedValuePending = _
-                CStr(Format(CSng(strMinOnTime), "##0.0") & ";" & _
-                Format(CSng(strMinOffTime), "##0.0") & ";" & _
-                Format(CSng(stringLeadTime), "##0.0") & ";" & _
-                Format(CSng(stringFollowUpTime), "##0.0"))
+                Format(CSng(strLeadTime), "##0.0") & ";" & _
+                Format(CSng(strFollowUpTime), "##0.0") & ";" & _
+                Format(CSng(strMinOnTime), "##0.0") & ";" & _
+                Format(CSng(strMinOffTime), "##0.0")
 
             objLonMarkObject.UCPTfanTiming.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
@@ -182,9 +182,9 @@ Partial Friend Class ctlEvrilorFanSettings
                            ByRef objDeviceInformation As Evrilor.General.DeviceInformation)
 
         Dim strValue As String = Nothing
+        Dim strLeadTime As String = Nothing
         Dim strMinOnTime As String = Nothing
-        Dim stringLeadTime As String = Nothing
-        Dim stringFollowUpTime As String = Nothing
+        Dim strMinOffTime As String = Nothing
         Dim objLonMarkObject As LnsController
 
         objLonMarkObject = objDevice.Controller
@@ -200,7 +200,7 @@ Partial Friend Class ctlEvrilorFanSettings
                     (Me.cboUCPTfanSpdStages.Text)))
         End If
 
-        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, stringLeadTime) Then
+        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, strMinOnTime) Then
             objDeviceInformation.Parameters.Add( _
                 New Evrilor.General.Value( _
                     objDevice.AppDevice.Name, _
@@ -230,10 +230,10 @@ Partial Friend Class ctlEvrilorFanSettings
         ' device. Each of their controls is marked accordingly.
         Dim blnChanged As Boolean = False
         Dim strValue As String = Nothing
+        Dim strLeadTime As String = Nothing
+        Dim strFollowUpTime As String = Nothing
         Dim strMinOnTime As String = Nothing
         Dim strMinOffTime As String = Nothing
-        Dim stringLeadTime As String = Nothing
-        Dim stringFollowUpTime As String = Nothing
         Dim objLonMarkObject As LnsController
 
         blnChanged = False
@@ -256,28 +256,28 @@ Partial Friend Class ctlEvrilorFanSettings
         End If
 
         If objLonMarkObject.UCPTfanTiming.Available = True Then
-            strMinOnTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 1, ";")
-            strMinOffTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 2, ";")
-            stringLeadTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 3, ";")
-            stringFollowUpTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 4, ";")
+            strLeadTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 1, ";")
+            strFollowUpTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 2, ";")
+            strMinOnTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 3, ";")
+            strMinOffTime = gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValue, 4, ";")
         End If
 
-        strMinOnTime = "0"
-        strMinOffTime = "0"
+        strLeadTime = "0"
+        strFollowUpTime = "0"
 
-        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, stringLeadTime) Then
+        If ReadControl(Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, strMinOnTime) Then
 
-            stringFollowUpTime = "0"
+            strMinOffTime = "0"
             If mfrmMain.LoadFileFlag = True Then
 
             Else
                 ' Same four-field layout as in WriteValues: only the third field comes from the
                 ' control, and the others are 0. For example, 30 gives "0.0;0.0;30.0;0.0".
                 objLonMarkObject.UCPTfanTiming.FormattedValuePending = _
-                    CStr(Format(CSng(strMinOnTime), "##0.0") & ";" & _
-                    Format(CSng(strMinOffTime), "##0.0") & ";" & _
-                    Format(CSng(stringLeadTime), "##0.0") & ";" & _
-                    Format(CSng(stringFollowUpTime), "##0.0"))
+                    Format(CSng(strLeadTime), "##0.0") & ";" & _
+                    Format(CSng(strFollowUpTime), "##0.0") & ";" & _
+                    Format(CSng(strMinOnTime), "##0.0") & ";" & _
+                    Format(CSng(strMinOffTime), "##0.0")
             End If
 
             If objLonMarkObject.UCPTfanTiming.UpdateRequired Then
@@ -431,9 +431,9 @@ Partial Friend Class ctlEvrilorFanSettings
         Dim objDeviceState As Evrilor.LNS.Interop.LnsConstDeviceStates = Nothing
         Dim blnDeviceOnline As Boolean = False
 
-        ' If reading the device state throws, the -1 stays. The device is shown as online only
+        ' If reading the device state throws, lnsStateInvalid stays. The device is shown as online only
         ' when the read yields Online.
-        objDeviceState = -1
+        objDeviceState = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateInvalid
         blnDeviceOnline = False
 
         ' Only in management mode on-net is the device state read. Every other mode shows the device

@@ -41,8 +41,7 @@ Partial Friend Class ctlEvrilorGeneral
     ''' </summary>
     Public Sub UpdateControls(ByRef objDevice As Device, Optional ByVal PendingValue As Boolean = False)
         If objDevice Is Nothing Then Return
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
             ' Steuerelemente aktuallisieren.
             If Not PendingValue Then
                 ' Aktuelle Werte aktualisieren.
@@ -73,8 +72,7 @@ Partial Friend Class ctlEvrilorGeneral
     ''' values, not pending ones. Unlike UpdateControls, objDevice must not be Nothing here.
     ''' </summary>
     Public Sub ReadValues(ByRef objDevice As Device)
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
             .UCPTspMinValue.ReadValue()
             .UCPTspMaxValue.ReadValue()
             .UCPTfanSpdStages.ReadValue()
@@ -93,8 +91,7 @@ Partial Friend Class ctlEvrilorGeneral
     Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
         ' Objekt aktuallisieren.
         Dim value As String = Nothing
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
         If ReadControl(nudUCPTspMinValue, .UCPTspMinValue.Available, value) Then .UCPTspMinValue.FormattedValuePending = Format(CSng(value), "###0.00") : .UCPTspMinValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         If ReadControl(nudUCPTspMaxValue, .UCPTspMaxValue.Available, value) Then .UCPTspMaxValue.FormattedValuePending = Format(CSng(value), "###0.00") : .UCPTspMaxValue.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         If ReadControl(cboUCPTfanSpdStages, .UCPTfanSpdStages.Available, value) Then .UCPTfanSpdStages.FormattedValuePending = value : .UCPTfanSpdStages.WriteValue(WhenChangedOnly, WhenCheckedOnly)
@@ -114,8 +111,7 @@ Partial Friend Class ctlEvrilorGeneral
     Public Sub PrintValues(ByRef objDevice As Device, ByRef objDeviceInformation As Evrilor.General.DeviceInformation)
         ' Steuerung bedingt den Ausdruck von bedienrelevanten Informationen.
         Dim strValue As String = Nothing
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
             ' strValue only serves ReadControl. The printed text comes from the control itself:
             ' Value for numeric boxes, Text for combo boxes. The first five entries go under the
             ' sensor section and the last two under the receiver section.
@@ -137,8 +133,7 @@ Partial Friend Class ctlEvrilorGeneral
     Public Function TransferValues(ByRef objDevice As Device) As Boolean
         ' Steuerung bedingt die Übertragung von Inhalten in ermöglichte oder benötigte Controls.
         Dim value As String = Nothing, updateWasRequired As Boolean = False
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
             ' While mfrmMain.LoadFileFlag is set, pending values are left as they are and each
             ' control is only marked from UpdateRequired.
             If ReadControl(nudUCPTspMinValue, .UCPTspMinValue.Available, value) Then
@@ -193,8 +188,7 @@ Partial Friend Class ctlEvrilorGeneral
         objConfig = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(objConfig)
 
-        Dim nodeObject As LnsNodeObject = objDevice.NodeObject
-        With nodeObject
+        With objDevice.NodeObject
             ' Only Available decides here, so a property is listed even when its control holds no
             ' value read from the device.
             If .UCPTspMinValue.Available Then

@@ -136,10 +136,10 @@ Friend Class ctlEvrilorHeatSettings
     ''' WhenCheckedOnly are passed on to WriteValue unchanged.
     ''' </summary>
     Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
-        Dim strHeadline As String = Nothing
-        Dim strBand As String = Nothing
-        Dim strRating As String = Nothing
-        Dim strUnit As String = Nothing
+        Dim strValue As String = Nothing
+        Dim strField1 As String = Nothing
+        Dim strField2 As String = Nothing
+        Dim strField3 As String = Nothing
 
         Dim strSCPTsetPntsHeatOccup As String = Nothing
         Dim strSCPTsetPntsHeatStandBy As String = Nothing
@@ -150,9 +150,9 @@ Friend Class ctlEvrilorHeatSettings
         objLONMarkObject = objDevice.Controller
 
         If objLONMarkObject.SCPTsetPnts.Available = True Then
-            strBand = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 1, ";")
-            strRating = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 2, ";")
-            strUnit = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 3, ";")
+            strField1 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 1, ";")
+            strField2 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 2, ";")
+            strField3 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 3, ";")
             strSCPTsetPntsHeatOccup = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 4, ";")
             strSCPTsetPntsHeatStandBy = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 5, ";")
             strSCPTsetPntsHeatUnoccupied = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 6, ";")
@@ -167,49 +167,48 @@ Friend Class ctlEvrilorHeatSettings
                     ' Fields 1 to 3 keep the text of the current value. Fields 4 to 6 take the
                     ' control values, so 21.5, 19 and 17 become "21.50;19.00;17.00" after the
                     ' first three fields.
-                    objLONMarkObject.SCPTsetPnts.FormattedValuePending = Format(CSng(strBand), "###0.00") & ";" & Format(CSng(strRating), "###0.00") & ";" & Format(CSng(strUnit), "###0.00") & ";" _
+                    objLONMarkObject.SCPTsetPnts.FormattedValuePending = Format(CSng(strField1), "###0.00") & ";" & Format(CSng(strField2), "###0.00") & ";" & Format(CSng(strField3), "###0.00") & ";" _
                                                                          & Format(CSng(strSCPTsetPntsHeatOccup), "###0.00") & ";" & Format(CSng(strSCPTsetPntsHeatStandBy), "###0.00") & ";" & Format(CSng(strSCPTsetPntsHeatUnoccupied), "###0.00")
                     objLONMarkObject.SCPTsetPnts.WriteValue(WhenChangedOnly, WhenCheckedOnly)
                 End If
             End If
         End If
 
-        ' strHeadline is shared by every single-value property. ReadControl fills it before each
+        ' strValue is shared by every single-value property. ReadControl fills it before each
         ' use, and that text is what gets formatted.
-        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strHeadline) = True Then
-            objLONMarkObject.UCPTspAntiFreez.FormattedValuePending = Format(CSng(strHeadline), "##0.00")
+        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strValue) = True Then
+            objLONMarkObject.UCPTspAntiFreez.FormattedValuePending = Format(CSng(strValue), "##0.00")
             objLONMarkObject.UCPTspAntiFreez.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 
-        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strHeadline) = True Then
-            objLONMarkObject.UCPTheatMax.FormattedValuePending = Format(CSng(strHeadline), "##0.000")
+        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strValue) = True Then
+            objLONMarkObject.UCPTheatMax.FormattedValuePending = Format(CSng(strValue), "##0.000")
             objLONMarkObject.UCPTheatMax.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 
-        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strHeadline) = True Then
-            objLONMarkObject.UCPTheatMinDay.FormattedValuePending = Format(CSng(strHeadline), "##0.000")
+        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strValue) = True Then
+            objLONMarkObject.UCPTheatMinDay.FormattedValuePending = Format(CSng(strValue), "##0.000")
             objLONMarkObject.UCPTheatMinDay.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 
-        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strHeadline) = True Then
-            objLONMarkObject.UCPTheatXp.FormattedValuePending = Format(CSng(strHeadline), "##0.00")
+        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strValue) = True Then
+            objLONMarkObject.UCPTheatXp.FormattedValuePending = Format(CSng(strValue), "##0.00")
             objLONMarkObject.UCPTheatXp.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 
-        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strValue) = True Then
             ' Tn is written as the text from ReadControl, with no Format. Its control has no
             ' decimal places.
-            objLONMarkObject.UCPTheatTn.FormattedValuePending = strHeadline
+            objLONMarkObject.UCPTheatTn.FormattedValuePending = strValue
             objLONMarkObject.UCPTheatTn.WriteValue(WhenChangedOnly, WhenCheckedOnly)
         End If
 
-        ' This reuses strBand, strRating and strUnit for the fan stage value, so the setpoint
-        ' write above must stay before it. The variables named after the setpoints now carry fan
-        ' stage fields 4 to 6.
+        ' This reuses strField1 to strField3 and the three strSCPTsetPnts... variables for the fan
+        ' stage fields 1 to 6, so the setpoint write above must stay before it.
         If objLONMarkObject.UCPTfanStageLev.Available = True Then
-            strBand = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 1, ";")
-            strRating = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 2, ";")
-            strUnit = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 3, ";")
+            strField1 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 1, ";")
+            strField2 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 2, ";")
+            strField3 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 3, ";")
             strSCPTsetPntsHeatOccup = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 4, ";")
             strSCPTsetPntsHeatStandBy = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 5, ";")
             strSCPTsetPntsHeatUnoccupied = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 6, ";")
@@ -220,7 +219,7 @@ Friend Class ctlEvrilorHeatSettings
                 If ReadControl(nudUCPTfanStageLevHeatStg3, objLONMarkObject.UCPTfanStageLev.Available, strSCPTsetPntsHeatUnoccupied) = True Then
                     ' This uses three decimals, so 1.5 becomes "1.500". Fields 1 to 3 again come
                     ' unchanged from the current value.
-                    objLONMarkObject.UCPTfanStageLev.FormattedValuePending = Format(CSng(strBand), "##0.000") & ";" & Format(CSng(strRating), "##0.000") & ";" & Format(CSng(strUnit), "##0.000") & ";" _
+                    objLONMarkObject.UCPTfanStageLev.FormattedValuePending = Format(CSng(strField1), "##0.000") & ";" & Format(CSng(strField2), "##0.000") & ";" & Format(CSng(strField3), "##0.000") & ";" _
                                                                              & Format(CSng(strSCPTsetPntsHeatOccup), "##0.000") & ";" & Format(CSng(strSCPTsetPntsHeatStandBy), "##0.000") & ";" & Format(CSng(strSCPTsetPntsHeatUnoccupied), "##0.000")
                     objLONMarkObject.UCPTfanStageLev.WriteValue(WhenChangedOnly, WhenCheckedOnly)
                 End If
@@ -237,7 +236,7 @@ Friend Class ctlEvrilorHeatSettings
     ''' from the controls, not the device, so unsaved edits are printed.
     ''' </summary>
     Public Sub PrintValues(ByRef objDevice As Device, ByRef objDeviceInformation As DeviceInformation)
-        Dim strHeadline As String = Nothing
+        Dim strValue As String = Nothing
         Dim strStgLevLow As String = Nothing
         Dim strStgLevMed As String = Nothing
         Dim strStgLevHigh As String = Nothing
@@ -246,23 +245,23 @@ Friend Class ctlEvrilorHeatSettings
 
         objLONMarkObject = objDevice.Controller
         'Radiatorkreis
-        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strValue) = True Then
             objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblGeneralSettings.Text, lblUCPTheatXp.Text, nudUCPTheatXp.Value))
         End If
 
-        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strValue) = True Then
             objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblGeneralSettings.Text, lblUCPTheatTn.Text, nudUCPTheatTn.Value))
         End If
 
-        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strValue) = True Then
             objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblGeneralSettings.Text, lblUCPTheatMax.Text, nudUCPTheatMax.Value))
         End If
-        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strValue) = True Then
             objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblGeneralSettings.Text, lblUCPTheatMinDay.Text, nudUCPTheatMinDay.Value))
         End If
 
         'Lüftersteuerung
-        If ReadControl(nudUCPTfanStageLevHeatStg1, objLONMarkObject.UCPTfanStageLev.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTfanStageLevHeatStg1, objLONMarkObject.UCPTfanStageLev.Available, strValue) = True Then
             If ReadControl(nudUCPTfanStageLevHeatStg2, objLONMarkObject.UCPTfanStageLev.Available, strStgLevLow) = True Then
                 If ReadControl(nudUCPTfanStageLevHeatStg3, objLONMarkObject.UCPTfanStageLev.Available, strStgLevMed) = True Then
                     ' This is reached only when all three stage controls pass ReadControl, so the
@@ -277,7 +276,7 @@ Friend Class ctlEvrilorHeatSettings
             End If
         End If
 
-        If ReadControl(nudSCPTsetPntsHeatOccup, objLONMarkObject.SCPTsetPnts.Available, strHeadline) = True Then
+        If ReadControl(nudSCPTsetPntsHeatOccup, objLONMarkObject.SCPTsetPnts.Available, strValue) = True Then
             If ReadControl(nudSCPTsetPntsHeatStandBy, objLONMarkObject.SCPTsetPnts.Available, strStgLevLow) = True Then
                 If ReadControl(nudSCPTsetPntsHeatUnoccupied, objLONMarkObject.SCPTsetPnts.Available, strStgLevMed) = True Then
                     ' The same rule applies here: all three setpoints are printed, or none.
@@ -288,7 +287,7 @@ Friend Class ctlEvrilorHeatSettings
             End If
         End If
 
-        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strValue) = True Then
             objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblSetpointsSettings.Text, lblUCPTspAntiFreez.Text, nudUCPTspAntiFreez.Value))
         End If
 
@@ -300,10 +299,10 @@ Friend Class ctlEvrilorHeatSettings
     ''' update. No WriteValue is called here. Returns True if at least one property needs an update.
     ''' </summary>
     Public Function TransferValues(ByRef objDevice As Device) As Boolean
-        Dim strHeadline As String = Nothing
-        Dim strBand As String = Nothing
-        Dim strRating As String = Nothing
-        Dim strUnit As String = Nothing
+        Dim strValue As String = Nothing
+        Dim strField1 As String = Nothing
+        Dim strField2 As String = Nothing
+        Dim strField3 As String = Nothing
 
         Dim strSCPTsetPntsHeatOccup As String = Nothing
         Dim strSCPTsetPntsHeatStandBy As String = Nothing
@@ -316,9 +315,9 @@ Friend Class ctlEvrilorHeatSettings
         objLONMarkObject = objDevice.Controller
 
         If objLONMarkObject.SCPTsetPnts.Available = True Then
-            strBand = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 1, ";")
-            strRating = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 2, ";")
-            strUnit = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 3, ";")
+            strField1 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 1, ";")
+            strField2 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 2, ";")
+            strField3 = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 3, ";")
             strSCPTsetPntsHeatOccup = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 4, ";")
             strSCPTsetPntsHeatStandBy = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 5, ";")
             strSCPTsetPntsHeatUnoccupied = gobjStrings.GetString(objLONMarkObject.SCPTsetPnts.FormattedValue, 6, ";")
@@ -335,7 +334,7 @@ Friend Class ctlEvrilorHeatSettings
                         ' Fields 1 to 3 are copied back from the current value, so only the three
                         ' heat setpoints in fields 4 to 6 change. Each field is formatted with
                         ' "###0.00", so 21.5 becomes "21.50".
-                        objLONMarkObject.SCPTsetPnts.FormattedValuePending = Format(CSng(strBand), "###0.00") & ";" & Format(CSng(strRating), "###0.00") & ";" & Format(CSng(strUnit), "###0.00") & ";" _
+                        objLONMarkObject.SCPTsetPnts.FormattedValuePending = Format(CSng(strField1), "###0.00") & ";" & Format(CSng(strField2), "###0.00") & ";" & Format(CSng(strField3), "###0.00") & ";" _
                                                                              & Format(CSng(strSCPTsetPntsHeatOccup), "###0.00") & ";" & Format(CSng(strSCPTsetPntsHeatStandBy), "###0.00") & ";" & Format(CSng(strSCPTsetPntsHeatUnoccupied), "###0.00")
                     End If
                     ' The result turns True as soon as any property needs an update. Nothing in
@@ -348,55 +347,55 @@ Friend Class ctlEvrilorHeatSettings
             End If
         End If
 
-        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.Available, strValue) = True Then
             If mfrmMain.LoadFileFlag = True Then
             Else
-                objLONMarkObject.UCPTspAntiFreez.FormattedValuePending = Format(CSng(strHeadline), "#0.00")
+                objLONMarkObject.UCPTspAntiFreez.FormattedValuePending = Format(CSng(strValue), "#0.00")
             End If
             If objLONMarkObject.UCPTspAntiFreez.UpdateRequired = True Then TransferValues = True
             MarkControl(nudUCPTspAntiFreez, objLONMarkObject.UCPTspAntiFreez.UpdateRequired)
         End If
 
-        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.Available, strValue) = True Then
             If mfrmMain.LoadFileFlag = True Then
             Else
-                objLONMarkObject.UCPTheatMax.FormattedValuePending = Format(CSng(strHeadline), "#0.000")
+                objLONMarkObject.UCPTheatMax.FormattedValuePending = Format(CSng(strValue), "#0.000")
             End If
             If objLONMarkObject.UCPTheatMax.UpdateRequired = True Then TransferValues = True
             MarkControl(nudUCPTheatMax, objLONMarkObject.UCPTheatMax.UpdateRequired)
         End If
 
-        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.Available, strValue) = True Then
             If mfrmMain.LoadFileFlag = True Then
             Else
-                objLONMarkObject.UCPTheatMinDay.FormattedValuePending = Format(CSng(strHeadline), "#0.000")
+                objLONMarkObject.UCPTheatMinDay.FormattedValuePending = Format(CSng(strValue), "#0.000")
             End If
             If objLONMarkObject.UCPTheatMinDay.UpdateRequired = True Then TransferValues = True
             MarkControl(nudUCPTheatMinDay, objLONMarkObject.UCPTheatMinDay.UpdateRequired)
         End If
 
-        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.Available, strValue) = True Then
             If mfrmMain.LoadFileFlag = True Then
             Else
-                objLONMarkObject.UCPTheatXp.FormattedValuePending = Format(CSng(strHeadline), "#0.00")
+                objLONMarkObject.UCPTheatXp.FormattedValuePending = Format(CSng(strValue), "#0.00")
             End If
             If objLONMarkObject.UCPTheatXp.UpdateRequired = True Then TransferValues = True
             MarkControl(nudUCPTheatXp, objLONMarkObject.UCPTheatXp.UpdateRequired)
         End If
 
-        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strHeadline) = True Then
+        If ReadControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.Available, strValue) = True Then
             If mfrmMain.LoadFileFlag = True Then
             Else
-                objLONMarkObject.UCPTheatTn.FormattedValuePending = strHeadline
+                objLONMarkObject.UCPTheatTn.FormattedValuePending = strValue
             End If
             If objLONMarkObject.UCPTheatTn.UpdateRequired = True Then TransferValues = True
             MarkControl(nudUCPTheatTn, objLONMarkObject.UCPTheatTn.UpdateRequired)
         End If
 
         If objLONMarkObject.UCPTfanStageLev.Available = True Then
-            strBand = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 1, ";")
-            strRating = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 2, ";")
-            strUnit = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 3, ";")
+            strField1 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 1, ";")
+            strField2 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 2, ";")
+            strField3 = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 3, ";")
             strSCPTsetPntsHeatOccup = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 4, ";")
             strSCPTsetPntsHeatStandBy = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 5, ";")
             strSCPTsetPntsHeatUnoccupied = gobjStrings.GetString(objLONMarkObject.UCPTfanStageLev.FormattedValue, 6, ";")
@@ -407,7 +406,7 @@ Friend Class ctlEvrilorHeatSettings
                 If ReadControl(nudUCPTfanStageLevHeatStg3, objLONMarkObject.UCPTfanStageLev.Available, strSCPTsetPntsHeatUnoccupied) = True Then
                     If mfrmMain.LoadFileFlag = True Then
                     Else
-                        objLONMarkObject.UCPTfanStageLev.FormattedValuePending = Format(CSng(strBand), "###0.000") & ";" & Format(CSng(strRating), "###0.000") & ";" & Format(CSng(strUnit), "###0.000") & ";" _
+                        objLONMarkObject.UCPTfanStageLev.FormattedValuePending = Format(CSng(strField1), "###0.000") & ";" & Format(CSng(strField2), "###0.000") & ";" & Format(CSng(strField3), "###0.000") & ";" _
                                                                                  & Format(CSng(strSCPTsetPntsHeatOccup), "###0.000") & ";" & Format(CSng(strSCPTsetPntsHeatStandBy), "###0.000") & ";" & Format(CSng(strSCPTsetPntsHeatUnoccupied), "###0.000")
                     End If
                     If objLONMarkObject.UCPTfanStageLev.UpdateRequired = True Then TransferValues = True
@@ -684,14 +683,14 @@ Friend Class ctlEvrilorHeatSettings
     End Function
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Interop.LnsConstMgmtModes)
-        ' The starting value is -1, so a state that cannot be read falls into the offline branch.
-        Dim state As Interop.LnsConstDeviceStates = CType(-1, Interop.LnsConstDeviceStates)
+        ' The starting value is lnsStateInvalid, so a state that cannot be read falls into the offline branch.
+        Dim state As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim devConnected As Boolean = False
 
         Select Case mgmtMode
-            ' Only mode 0 counts as on-net. Every other mode shows off-net and offline without
+            ' Only lnsMgmtModePropagateConfigUpdates counts as on-net. Every other mode shows off-net and offline without
             ' reading the device state.
-            Case 0 ' Onnet
+            Case Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates ' Onnet
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)
 
@@ -701,8 +700,8 @@ Friend Class ctlEvrilorHeatSettings
 
                 End Try
 
-                ' Only state 4 is shown as online, and only then is monitoring allowed.
-                If state = 4 Then
+                ' Only lnsStateCnfgOnline is shown as online, and only then is monitoring allowed.
+                If state = Interop.LnsConstDeviceStates.lnsStateCnfgOnline Then
                     picDeviceState.Image = My.Resources.Online_24
                     lblDeviceStateText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblDeviceStateText.Online", True, True)
                     devConnected = True

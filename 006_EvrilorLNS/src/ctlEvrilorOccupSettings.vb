@@ -119,16 +119,16 @@ Friend Class ctlEvrilorOccupSettings
     End Sub
 
     Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
-        Dim sngValue As String = Nothing
+        Dim strValue As String = Nothing
         Dim strdummy1 As String = Nothing
         Dim strdummy2 As String = Nothing
         Dim strdummy3 As String = Nothing
 
         With objDevice.Controller
 
-            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, sngValue) Then
+            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, strValue) Then
                 ' Stored as the control text, as TransferValues stores it.
-                .SCPTbypassTime.FormattedValuePending = sngValue
+                .SCPTbypassTime.FormattedValuePending = strValue
                 .SCPTbypassTime.WriteValue(WhenChangedOnly, WhenCheckedOnly)
             End If
 
@@ -139,13 +139,13 @@ Friend Class ctlEvrilorOccupSettings
     End Sub
 
     Public Sub PrintValues(ByRef objDevice As Device, ByRef objDeviceInformation As DeviceInformation)
-        Dim sngValue As String = Nothing
+        Dim strValue As String = Nothing
         Dim strdummy1 As String = Nothing
         Dim strdummy2 As String = Nothing
         Dim strdummy3 As String = Nothing
 
         With objDevice.Controller
-            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, sngValue) Then
+            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, strValue) Then
                 ' The printed value is taken from the control, so unsaved edits are printed as
                 ' well.
                 objDeviceInformation.Parameters.Add(New Value(objDevice.AppDevice.Name, lblHeadline.Text, lblGeneralSettings.Text, lblSCPTbypassTime.Text, CStr(nudSCPTbypassTime.Value)))
@@ -160,7 +160,7 @@ Friend Class ctlEvrilorOccupSettings
     ''' </summary>
     Public Function TransferValues(ByRef objDevice As Device) As Boolean
         Dim ret As Boolean
-        Dim sngValue As String = Nothing
+        Dim strValue As String = Nothing
         Dim strdummy2 As String = Nothing
         Dim strdummy3 As String = Nothing
         Dim strdummy4 As String = Nothing
@@ -169,12 +169,12 @@ Friend Class ctlEvrilorOccupSettings
 
         With objDevice.Controller
 
-            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, sngValue) Then
+            If ReadControl(nudSCPTbypassTime, .SCPTbypassTime.Available, strValue) Then
                 ' While the main form loads a file the pending value is left as it is, so only its
                 ' update state is checked and marked.
                 If mfrmMain.LoadFileFlag Then
                 Else
-                    .SCPTbypassTime.FormattedValuePending = sngValue
+                    .SCPTbypassTime.FormattedValuePending = strValue
                 End If
                 If .SCPTbypassTime.UpdateRequired Then ret = True
                 MarkControl(nudSCPTbypassTime, .SCPTbypassTime.UpdateRequired)
@@ -420,15 +420,15 @@ Friend Class ctlEvrilorOccupSettings
         Select Case strTag
             Case mstrTagnviOccManCmd
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviOccManCmd, txtnviOccManCmd, mobjLonMarkObject.nviOccManCmd.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnviOccManCmd, txtnviOccManCmd, mobjLonMarkObject.nviOccManCmd.Available, dtp.FormattedValue)
 
             Case mstrTagnviOccSensor
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviOccSensor, txtnviOccSensor, mobjLonMarkObject.nviOccSensor.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnviOccSensor, txtnviOccSensor, mobjLonMarkObject.nviOccSensor.Available, dtp.FormattedValue)
 
             Case mstrTagnvoOccupEffect
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoOccupEffect, txtnvoOccupEffect, mobjLonMarkObject.nvoOccupEffect.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnvoOccupEffect, txtnvoOccupEffect, mobjLonMarkObject.nvoOccupEffect.Available, dtp.FormattedValue)
 
         End Select
 

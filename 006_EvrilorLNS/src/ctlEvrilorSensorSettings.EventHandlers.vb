@@ -330,7 +330,7 @@ Partial Friend Class ctlEvrilorSensorSettings
     End Sub
 
     ''' <summary>
-    ''' Key codes 48 to 57 are the top-row digits, 96 to 105 the keypad digits and 65 to 70 the
+    ''' Keys.D0 to D9 are the top-row digits, NumPad0 to NumPad9 the keypad digits and A to F the
     ''' letters A to F; together with the cursor keys these are the only keys let through. And
     ''' binds tighter than Or, so each pair forms one range.
     ''' </summary>
@@ -339,9 +339,9 @@ Partial Friend Class ctlEvrilorSensorSettings
     Handles mtbUCPTenoceanID.KeyDown
 
         'first check fo allowed keys
-        If (e.KeyCode >= 48 And e.KeyCode <= 57 Or _
-             e.KeyCode >= 96 And e.KeyCode <= 105 Or _
-             e.KeyCode >= 65 And e.KeyCode <= 70 Or _
+        If (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9 Or _
+             e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Or _
+             e.KeyCode >= Keys.A And e.KeyCode <= Keys.F Or _
             e.KeyCode = Keys.Home Or e.KeyCode = Keys.End Or _
             e.KeyCode = Keys.Left Or _
             e.KeyCode = Keys.Right) Then

@@ -71,7 +71,7 @@ Partial Class ctlEvrilorSensorSettings
                                 With Me.mmst
                                     ' Only after a successful save is the monitor point refreshed,
                                     ' so it is read with the new type.
-                                    modLNS.RefreshNvMonitorPoint(CType(.NvMonitorPoints, LcaNvMonitorPoints), Me.mobjLonMarkObject.nvoMultiOut_2, Nothing)
+                                    modLNS.RefreshNvMonitorPoint(.NvMonitorPoints, Me.mobjLonMarkObject.nvoMultiOut_2, Nothing)
                                 End With
                             End If
                         End If
@@ -114,7 +114,7 @@ Partial Class ctlEvrilorSensorSettings
         End If
 
         lfrmLearnSensor = New frmLearnSensor(Me.mobjDevice)
-        modDefinitions.gclsLanguage.LoadLanguageToForm(CType(lfrmLearnSensor, System.Windows.Forms.Form), "DorveLio", Nothing)
+        modDefinitions.gclsLanguage.LoadLanguageToForm(lfrmLearnSensor, "DorveLio", Nothing)
         lfrmLearnSensor.ObjectServer = Me.mlns
         lfrmLearnSensor.ShowDialog()
         lresult = lfrmLearnSensor.Result
@@ -216,15 +216,15 @@ Partial Class ctlEvrilorSensorSettings
 
     Private Sub mtbUCPTenoceanID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles mtbUCPTenoceanID.Leave
 
-        Dim lstrLearnValue As String = Nothing
+        Dim lstrEnoceanID As String = Nothing
 
-        lstrLearnValue = Me.mtbUCPTenoceanID.Text
+        lstrEnoceanID = Me.mtbUCPTenoceanID.Text
         ' Mask blanks become zeros and the text is filled with "0" to 11 characters, so "12 34"
         ' becomes "12034" plus six zeros. Assigning Text can raise TextChanged and therefore
         ' ValueChanged.
-        lstrLearnValue = lstrLearnValue.Replace(" ", "0")
-        lstrLearnValue = modDefinitions.gobjStrings.RightFill(lstrLearnValue, "0", 11)
-        Me.mtbUCPTenoceanID.Text = lstrLearnValue
+        lstrEnoceanID = lstrEnoceanID.Replace(" ", "0")
+        lstrEnoceanID = modDefinitions.gobjStrings.RightFill(lstrEnoceanID, "0", 11)
+        Me.mtbUCPTenoceanID.Text = lstrEnoceanID
     End Sub
 
     Private Sub pnlGeneralSettingsControls_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pnlGeneralSettingsControls.Resize

@@ -21,9 +21,9 @@ Partial Friend Class ctlEvrilorSensorSettings
 		' ReadControl is used here only for its True/False result; the printed texts come straight
 		' from the controls, and the values read into these variables are ignored.
 		Dim strReadValue As String = Nothing
-		Dim cboSelectedItemGroup1 As String = Nothing
-		Dim cboSelectedItemGroup2 As String = Nothing
-		Dim cboSelectedItemGroup3 As String = Nothing
+		Dim strByte1Function As String = Nothing
+		Dim strByte2Function As String = Nothing
+		Dim strByte3Function As String = Nothing
 
 		With objLonMarkObject
 
@@ -66,9 +66,9 @@ Partial Friend Class ctlEvrilorSensorSettings
 			If modControls.ReadControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.Available, strReadValue) = True Then
 				' The four key bytes are printed all or nothing: if any one of the four combos
 				' cannot be read, no key settings entry is added.
-				If modControls.ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, cboSelectedItemGroup1) = True Then
-					If modControls.ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, cboSelectedItemGroup2) = True Then
-						If modControls.ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, cboSelectedItemGroup3) = True Then
+				If modControls.ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, strByte1Function) = True Then
+					If modControls.ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, strByte2Function) = True Then
+						If modControls.ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, strByte3Function) = True Then
 							objDeviceInformation.Parameters.Add(New General.Value(.LonMarkObject.LonMarkObject.Name, lblHeadline.Text, lblKeySettings.Text, lblUCPTdiConfigByte0.Text, cboUCPTdiConfigByte0FunctionGroup.Text & " | " & cboUCPTdiConfigByte0Function.Text))
 							objDeviceInformation.Parameters.Add(New General.Value(.LonMarkObject.LonMarkObject.Name, lblHeadline.Text, lblKeySettings.Text, lblUCPTdiConfigByte1.Text, cboUCPTdiConfigByte1FunctionGroup.Text & " | " & cboUCPTdiConfigByte1Function.Text))
 							objDeviceInformation.Parameters.Add(New General.Value(.LonMarkObject.LonMarkObject.Name, lblHeadline.Text, lblKeySettings.Text, lblUCPTdiConfigByte2.Text, cboUCPTdiConfigByte2FunctionGroup.Text & " | " & cboUCPTdiConfigByte2Function.Text))
@@ -116,9 +116,9 @@ Partial Friend Class ctlEvrilorSensorSettings
 		TransferValues = False
 
 		Dim strReadValue As String = Nothing
-		Dim cboSelectedItemGroup1 As String = Nothing
-		Dim cboSelectedItemGroup2 As String = Nothing
-		Dim cboSelectedItemGroup3 As String = Nothing
+		Dim strByte1Function As String = Nothing
+		Dim strByte2Function As String = Nothing
+		Dim strByte3Function As String = Nothing
 
 		With objLonMarkObject
 
@@ -192,17 +192,17 @@ Partial Friend Class ctlEvrilorSensorSettings
 
 			' UCPTdiConfig
 			If modControls.ReadControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.Available, strReadValue) = True Then
-				' strReadValue holds byte 0, and the three group variables hold bytes 1 to 3. All
-				' four must be read, or nothing is written or marked.
-				If modControls.ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, cboSelectedItemGroup1) = True Then
-					If modControls.ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, cboSelectedItemGroup2) = True Then
-						If modControls.ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, cboSelectedItemGroup3) = True Then
+				' strReadValue holds byte 0, and strByte1Function to strByte3Function hold bytes 1
+				' to 3. All four must be read, or nothing is written or marked.
+				If modControls.ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, strByte1Function) = True Then
+					If modControls.ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, strByte2Function) = True Then
+						If modControls.ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, strByte3Function) = True Then
 							' Note: Only write values if a file is not loaded
 							If Not mfrmMain.LoadFileFlag Then
 								' The value is four uppercase hex bytes joined by commas, with no
 								' leading zeros, for example 16, 3, 0, 255 gives "10,3,0,FF". CInt
 								' throws if a combo value is not numeric.
-								.UCPTdiConfig.FormattedValuePending = Hex(CInt(strReadValue)) & "," & Hex(CInt(cboSelectedItemGroup1)) & "," & Hex(CInt(cboSelectedItemGroup2)) & "," & Hex(CInt(cboSelectedItemGroup3))
+								.UCPTdiConfig.FormattedValuePending = Hex(CInt(strReadValue)) & "," & Hex(CInt(strByte1Function)) & "," & Hex(CInt(strByte2Function)) & "," & Hex(CInt(strByte3Function))
 							End If
 							If .UCPTdiConfig.UpdateRequired = True Then TransferValues = True
 							modControls.MarkControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.UpdateRequired)
@@ -353,8 +353,8 @@ Partial Friend Class ctlEvrilorSensorSettings
 	''' </summary>
 	Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
 
-		' If reading the state throws, this stays -1 and the device is shown as offline.
-		Dim lngLnsState As LnsConstDeviceStates = -1
+		' If reading the state throws, this stays lnsStateInvalid and the device is shown as offline.
+		Dim lngLnsState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
 		Dim boolDeviceIsOnline As Boolean = False
 
 		Select Case mgmtMode

@@ -308,14 +308,14 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         cntDevice = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(cntDevice)
         With objDevice.Controller
-            If .SCPTminRnge.Available Then cntDevice.Parameters.Add(New Parameter(CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name, lblSCPTminRnge.Text & " " & CStr(nudSCPTminRnge.Value) & " [" & CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .SCPTminRnge))
-            If .SCPTmaxRnge.Available Then cntDevice.Parameters.Add(New Parameter(CType(.SCPTmaxRnge.ConfigProperty, ILcaConfigProperty).Name, lblSCPTmaxRnge.Text & " " & CStr(nudSCPTmaxRnge.Value) & " [" & CType(.SCPTmaxRnge.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .SCPTmaxRnge))
-            If .UCPTspEditDelta.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTspEditDelta.ConfigProperty, ILcaConfigProperty).Name, lblUCPTspEditDelta.Text & " " & CStr(nudUCPTspEditDelta.Value) & " [" & CType(.UCPTspEditDelta.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .UCPTspEditDelta))
-            If .UCPTstring40.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTstring40.ConfigProperty, ILcaConfigProperty).Name, lblUCPTstring40.Text & " " & txtUCPTstring40.Text & " [" & CType(.UCPTstring40.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .UCPTstring40))
-            If .UCPTstring41.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTstring41.ConfigProperty, ILcaConfigProperty).Name, lblUCPTstring41.Text & " " & txtUCPTstring41.Text & " [" & CType(.UCPTstring41.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .UCPTstring41))
+            If .SCPTminRnge.Available Then cntDevice.Parameters.Add(New Parameter(CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name, lblSCPTminRnge.Text & " " & CStr(nudSCPTminRnge.Value) & " [" & CType(.SCPTminRnge.ConfigProperty, ILcaConfigProperty).Name & "]", False, .SCPTminRnge))
+            If .SCPTmaxRnge.Available Then cntDevice.Parameters.Add(New Parameter(CType(.SCPTmaxRnge.ConfigProperty, ILcaConfigProperty).Name, lblSCPTmaxRnge.Text & " " & CStr(nudSCPTmaxRnge.Value) & " [" & CType(.SCPTmaxRnge.ConfigProperty, ILcaConfigProperty).Name & "]", False, .SCPTmaxRnge))
+            If .UCPTspEditDelta.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTspEditDelta.ConfigProperty, ILcaConfigProperty).Name, lblUCPTspEditDelta.Text & " " & CStr(nudUCPTspEditDelta.Value) & " [" & CType(.UCPTspEditDelta.ConfigProperty, ILcaConfigProperty).Name & "]", False, .UCPTspEditDelta))
+            If .UCPTstring40.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTstring40.ConfigProperty, ILcaConfigProperty).Name, lblUCPTstring40.Text & " " & txtUCPTstring40.Text & " [" & CType(.UCPTstring40.ConfigProperty, ILcaConfigProperty).Name & "]", False, .UCPTstring40))
+            If .UCPTstring41.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTstring41.ConfigProperty, ILcaConfigProperty).Name, lblUCPTstring41.Text & " " & txtUCPTstring41.Text & " [" & CType(.UCPTstring41.ConfigProperty, ILcaConfigProperty).Name & "]", False, .UCPTstring41))
             ' A single entry covers all four display combos because they share one property. Only
             ' combo 20's text appears in its caption.
-            If .UCPTdisplConfig20.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTdisplConfig20.ConfigProperty, ILcaConfigProperty).Name, lblUCPTdisplConfig20.Text & " " & cboUCPTdisplConfig20.Text & " [" & CType(.UCPTdisplConfig20.ConfigProperty, ILcaConfigProperty).Name & "]", CType(False, Boolean), .UCPTdisplConfig20))
+            If .UCPTdisplConfig20.Available Then cntDevice.Parameters.Add(New Parameter(CType(.UCPTdisplConfig20.ConfigProperty, ILcaConfigProperty).Name, lblUCPTdisplConfig20.Text & " " & cboUCPTdisplConfig20.Text & " [" & CType(.UCPTdisplConfig20.ConfigProperty, ILcaConfigProperty).Name & "]", False, .UCPTdisplConfig20))
         End With
     End Sub
 #End Region
@@ -346,7 +346,7 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
 
         Try
             ' A temporary monitor set is used, so it does not persist in the network database.
-            mmst = CType(mnwk.CreateTemporaryMonitorSet(), LcaMonitorSet)
+            mmst = mnwk.CreateTemporaryMonitorSet()
         Catch ex As Exception
             msys.CancelTransaction()
             Return False
@@ -372,7 +372,7 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         End Try
 
         Try
-            nvmps = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+            nvmps = mmst.NvMonitorPoints
             ' Each returned tag identifies its point in OnNvMonitorPointUpdateEvent. Only the two
             ' input points keep a data point, which the write buttons use. The output points pass
             ' Nothing and are display-only.
@@ -394,9 +394,9 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
     End Function
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        ' The default of -1 matches no device state, so a failed state read shows the device as
+        ' The default of lnsStateInvalid matches no device state, so a failed state read shows the device as
         ' offline.
-        Dim state As LnsConstDeviceStates = CType(-1, LnsConstDeviceStates)
+        Dim state As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim blnEnable As Boolean = False
         ' Monitoring and the write buttons are enabled only when the device is on-net and online.
         ' Every other management mode shows both icons as offline.
@@ -440,9 +440,9 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
                 ' The set is enabled before its points. The collection is 1-based, so the loop
                 ' runs from 1 to Count.
                 mmst.Enable(True)
-                nvmps = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+                nvmps = mmst.NvMonitorPoints
                 For i = 1 To nvmps.Count
-                    nvmp = CType(nvmps.Item(i), LcaNvMonitorPoint)
+                    nvmp = nvmps.Item(i)
                     nvmp.Enable(True)
                 Next
             Else

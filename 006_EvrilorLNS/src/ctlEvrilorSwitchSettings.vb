@@ -327,9 +327,9 @@ Friend Class ctlEvrilorSwitchSettings
         ' set the icons for setting the pending mgmt mode and the device state
 
         Dim blnEnableControls As Boolean = False
-        ' -1 marks "state unknown". If reading State fails, it stays -1, is not online, and the
+        ' lnsStateInvalid marks "state unknown". If reading State fails, it stays lnsStateInvalid, is not online, and the
         ' device is shown offline.
-        Dim enumDeviceState As LnsConstDeviceStates = CType(-1, LnsConstDeviceStates)
+        Dim enumDeviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
 
         Select Case mgmtMode
             Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
@@ -396,7 +396,7 @@ Friend Class ctlEvrilorSwitchSettings
 
                 ' The collection is indexed from 1 to Count.
                 For i = 1 To colNvMp.Count
-                    mnvmp = DirectCast(colNvMp(i), LcaNvMonitorPoint)
+                    mnvmp = colNvMp(i)
                     mnvmp.Enable(True)
                 Next
 

@@ -401,7 +401,7 @@ Partial Friend Class ctlEvrilorTempSettings
         Try
 
             ' The set is temporary, so it belongs to this session only.
-            mmst = CType(network.CreateTemporaryMonitorSet, LcaMonitorSet)
+            mmst = network.CreateTemporaryMonitorSet
 
         Catch exc
 
@@ -446,7 +446,7 @@ Partial Friend Class ctlEvrilorTempSettings
 
             ' The options object is assigned back because changing its properties is not assumed
             ' to affect the set until it is reassigned.
-            mmst.NvOptions = CObj(mnvmo)
+            mmst.NvOptions = mnvmo
 
         Catch exc
             system.CancelTransaction()
@@ -461,7 +461,7 @@ Partial Friend Class ctlEvrilorTempSettings
 
 
             ' ----create NV monitor points----
-            nvmps = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+            nvmps = mmst.NvMonitorPoints
             ' Create the following network variable fields
             mstrTagnviSpaceTemp = AddNvMonitorPoint(nvmps, objLonMarkObject.nviSpaceTemp, mdtpnviSpaceTemp)
             mstrTagnvoSpaceTemp = AddNvMonitorPoint(nvmps, objLonMarkObject.nvoSpaceTemp)
@@ -492,14 +492,14 @@ Partial Friend Class ctlEvrilorTempSettings
     ''' the device is on-net and online.
     ''' </summary>
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        ' devicestate starts at -1, which matches no state, so a failed State read counts as
+        ' devicestate starts at lnsStateInvalid, which matches no state, so a failed State read counts as
         ' offline.
         Dim ok As Boolean
         Dim devicestate As LnsConstDeviceStates
         Dim exc As System.Exception
 
         '* Set the device state of the device to an invalid state
-        devicestate = CType(-1, LnsConstDeviceStates)
+        devicestate = LnsConstDeviceStates.lnsStateInvalid
 
         '* We set ok to false, so the Read&Write part of the controls will be diabled
         '* We set it to true, whenever the device is online an relevant bouth to read and write to it
@@ -574,7 +574,7 @@ Partial Friend Class ctlEvrilorTempSettings
                 '-------- StartMonitoring---------
                 mmst.Enable(True)
 
-                nvmps = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+                nvmps = mmst.NvMonitorPoints
                 ' The monitor point collection is indexed from 1 to Count.
                 For iMonitorPoint = 1 To nvmps.Count
                     nvmp = nvmps.Item(iMonitorPoint)
@@ -630,10 +630,6 @@ Partial Friend Class ctlEvrilorTempSettings
             Exit Sub
         End If
 
-        If (mobjLonMarkObject IsNot Nothing) Then
-            Dim dummy As LnsController = mobjLonMarkObject
-            dummy = Nothing
-        End If
 
 	End Sub
 	
@@ -659,13 +655,13 @@ Partial Friend Class ctlEvrilorTempSettings
 		Select Case tag
             Case mstrTagnviSpaceTemp
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnviSpaceTemp, txtnviSpaceTemp, mobjLonMarkObject.nviSpaceTemp.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnviSpaceTemp, txtnviSpaceTemp, mobjLonMarkObject.nviSpaceTemp.Available, dtp.FormattedValue)
             Case mstrTagnvoSpaceTemp
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoSpaceTemp, txtnvoSpaceTemp, mobjLonMarkObject.nvoSpaceTemp.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnvoSpaceTemp, txtnvoSpaceTemp, mobjLonMarkObject.nvoSpaceTemp.Available, dtp.FormattedValue)
             Case mstrTagnvoSpaceHumidity
                 dtp = CType(DataPoint, LcaDataPoint)
-                UpdateControl(lblnvoSpaceHumidity, txtnvoSpaceHumidity, mobjLonMarkObject.nvoSpaceHumidity.Available, CStr(dtp.FormattedValue))
+                UpdateControl(lblnvoSpaceHumidity, txtnvoSpaceHumidity, mobjLonMarkObject.nvoSpaceHumidity.Available, dtp.FormattedValue)
 
         End Select
 	End Sub

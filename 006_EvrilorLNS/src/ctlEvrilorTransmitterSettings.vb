@@ -164,9 +164,9 @@ Partial Class ctlEvrilorTransmitterSettings
     Public Sub WriteValues(ByRef objLonMarkObject As LnsTransmitter, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
         'Declaration
         Dim strValue As String = Nothing
-        Dim intKeyFunction1 As String = Nothing
-        Dim intKeyFunction2 As String = Nothing
-        Dim intKeyFunction3 As String = Nothing
+        Dim strKeyFunction1 As String = Nothing
+        Dim strKeyFunction2 As String = Nothing
+        Dim strKeyFunction3 As String = Nothing
 
         With objLonMarkObject
 
@@ -193,14 +193,14 @@ Partial Class ctlEvrilorTransmitterSettings
             End If
             'Special: UCPTdiConfig
             If (ReadControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.Available, strValue) = True) _
-                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, intKeyFunction1) = True) _
-                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, intKeyFunction2) = True) _
-                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, intKeyFunction3) = True) Then
+                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, strKeyFunction1) = True) _
+                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, strKeyFunction2) = True) _
+                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, strKeyFunction3) = True) Then
                 ' The four key functions are stored as one string of hex fields separated by
                 ' commas, which is the layout UpdateControls splits into fields 1 to 4. Hex gives
                 ' upper case without padding, so functions 16, 1, 0 and 255 become "10,1,0,FF".
                 ' Nothing is written unless all four combos can be read.
-                .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(intKeyFunction1)) & "," & Hex(CInt(intKeyFunction2)) & "," & Hex(CInt(intKeyFunction3))
+                .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(strKeyFunction1)) & "," & Hex(CInt(strKeyFunction2)) & "," & Hex(CInt(strKeyFunction3))
                 .UCPTdiConfig.WriteValue(WhenChangedOnly, WhenCheckedOnly)
             End If
 
@@ -215,9 +215,9 @@ Partial Class ctlEvrilorTransmitterSettings
     Public Sub PrintValues(ByRef objLonMarkObject As LnsTransmitter, ByRef objDeviceInformation As DeviceInformation)
         'Declaration
         Dim strValue As String = Nothing
-        Dim intKeyFunction1 As String = Nothing
-        Dim intKeyFunction2 As String = Nothing
-        Dim intKeyFunction3 As String = Nothing
+        Dim strKeyFunction1 As String = Nothing
+        Dim strKeyFunction2 As String = Nothing
+        Dim strKeyFunction3 As String = Nothing
 
         With objLonMarkObject
 
@@ -244,12 +244,12 @@ Partial Class ctlEvrilorTransmitterSettings
 
             'Special: UCPTdiConfig
             If (ReadControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.Available, strValue) = True) _
-                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, intKeyFunction1) = True) _
-                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, intKeyFunction2) = True) _
-                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, intKeyFunction3) = True) Then
+                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, strKeyFunction1) = True) _
+                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, strKeyFunction2) = True) _
+                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, strKeyFunction3) = True) Then
                 ' Printing also overwrites the pending UCPTdiConfig value with the current key
                 ' selections, the same string WriteValues would build.
-                .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(intKeyFunction1)) & "," & Hex(CInt(intKeyFunction2)) & "," & Hex(CInt(intKeyFunction3))
+                .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(strKeyFunction1)) & "," & Hex(CInt(strKeyFunction2)) & "," & Hex(CInt(strKeyFunction3))
                 'Write, UCPTdiConfig
                 objDeviceInformation.Parameters.Add(New Value(.LonMarkObject.LonMarkObject.Name, lblHeadline.Text, lblKeySettings.Text, lblUCPTdiConfigByte0.Text, cboUCPTdiConfigByte0FunctionGroup.Text & " | " & cboUCPTdiConfigByte0Function.Text))
                 objDeviceInformation.Parameters.Add(New Value(.LonMarkObject.LonMarkObject.Name, lblHeadline.Text, lblKeySettings.Text, lblUCPTdiConfigByte1.Text, cboUCPTdiConfigByte1FunctionGroup.Text & " | " & cboUCPTdiConfigByte1Function.Text))
@@ -287,9 +287,9 @@ Partial Class ctlEvrilorTransmitterSettings
         'Declaration
         Dim blnRequiresUpdate As Boolean = False
         Dim strValue As String = Nothing
-        Dim intKeyFunction1 As String = Nothing
-        Dim intKeyFunction2 As String = Nothing
-        Dim intKeyFunction3 As String = Nothing
+        Dim strKeyFunction1 As String = Nothing
+        Dim strKeyFunction2 As String = Nothing
+        Dim strKeyFunction3 As String = Nothing
 
         'Initialization
         blnRequiresUpdate = False
@@ -323,10 +323,10 @@ Partial Class ctlEvrilorTransmitterSettings
             End If
             'Special: UCPTdiConfig
             If (ReadControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.Available, strValue) = True) _
-                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, intKeyFunction1) = True) _
-                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, intKeyFunction2) = True) _
-                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, intKeyFunction3) = True) Then
-                If (mfrmMain.LoadFileFlag = False) Then .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(intKeyFunction1)) & "," & Hex(CInt(intKeyFunction2)) & "," & Hex(CInt(intKeyFunction3))
+                AndAlso (ReadControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.Available, strKeyFunction1) = True) _
+                    AndAlso (ReadControl(cboUCPTdiConfigByte2Function, .UCPTdiConfig.Available, strKeyFunction2) = True) _
+                        AndAlso (ReadControl(cboUCPTdiConfigByte3Function, .UCPTdiConfig.Available, strKeyFunction3) = True) Then
+                If (mfrmMain.LoadFileFlag = False) Then .UCPTdiConfig.FormattedValuePending = Hex(CInt(strValue)) & "," & Hex(CInt(strKeyFunction1)) & "," & Hex(CInt(strKeyFunction2)) & "," & Hex(CInt(strKeyFunction3))
                 If (.UCPTdiConfig.UpdateRequired = True) Then blnRequiresUpdate = True
                 MarkControl(cboUCPTdiConfigByte0Function, .UCPTdiConfig.UpdateRequired)
                 MarkControl(cboUCPTdiConfigByte1Function, .UCPTdiConfig.UpdateRequired)
@@ -459,7 +459,7 @@ Partial Class ctlEvrilorTransmitterSettings
 
     Public Sub SetMgmtMode(ByRef targetDevice As Device, ByVal mgmtMode As LnsConstMgmtModes)
         'Declaration
-        Dim enuDeviceState As LnsConstDeviceStates = -1
+        Dim enuDeviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim blnControlEnabled As Boolean = False
 
         'Initialization
@@ -476,7 +476,7 @@ Partial Class ctlEvrilorTransmitterSettings
                 Catch ex As Exception
                     'Do nothing
                 End Try
-                ' A state that could not be read stays -1 and is shown as offline. Controls are
+                ' A state that could not be read stays lnsStateInvalid and is shown as offline. Controls are
                 ' enabled only for an on-net device in CsCnfgOnline.
                 If (enuDeviceState = LnsConstDeviceStates.lnsStateCnfgOnline) Then
                     picDeviceState.Image = My.Resources.Online_24
@@ -869,7 +869,7 @@ Partial Class ctlEvrilorTransmitterSettings
         End Select
     End Sub
 
-    Private Sub btnnviMultiOut_1_Fb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviMultiIn_1.Click
+    Private Sub btnnviMultiIn_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviMultiIn_1.Click
         Try
             ' The text is written as entered. Conversion errors and a missing data point before
             ' CreateMonitorSet are swallowed, so a failed write shows no message.
@@ -879,7 +879,7 @@ Partial Class ctlEvrilorTransmitterSettings
         End Try
     End Sub
 
-    Private Sub btnnviMultiOut_2_Fb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviMultiIn_2.Click
+    Private Sub btnnviMultiIn_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviMultiIn_2.Click
         Try
             mdtpnviMultiIn_2.FormattedValue = txtnviMultiIn_2.Text
         Catch ex As Exception
@@ -887,7 +887,7 @@ Partial Class ctlEvrilorTransmitterSettings
         End Try
     End Sub
 
-    Private Sub cboSNVTnvoMultiOut_1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSNVTnviMultiIn_1.SelectedIndexChanged
+    Private Sub cboSNVTnviMultiIn_1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSNVTnviMultiIn_1.SelectedIndexChanged
         'Declaration
         Dim objComboBoxItem As ComboBoxItem = Nothing
         Dim intSelection As Integer = 0
@@ -943,7 +943,7 @@ Partial Class ctlEvrilorTransmitterSettings
         End If
     End Sub
 
-    Private Sub cboSNVTnvoMultiOut_2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSNVTnviMultiIn_2.SelectedIndexChanged
+    Private Sub cboSNVTnviMultiIn_2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSNVTnviMultiIn_2.SelectedIndexChanged
         'Declaration
         Dim objComboBoxItem As ComboBoxItem = Nothing
         Dim intSelection As Integer = 0
@@ -1077,16 +1077,16 @@ Partial Class ctlEvrilorTransmitterSettings
 
         'Display and show the dialog
         If (CInt(mobjLonMarkObject.UCPTdeviceType.FormattedValue) = 32017) Then
-            Dim frmMain As New frmLearnSensor(mobjDevice)
-            gclsLanguage.LoadLanguageToForm(frmMain, "DorveLio", Nothing)
-            frmMain.ObjectServer = mlns
-            frmMain.ShowDialog()
-            enuResult = frmMain.Result
-            If (enuResult = DialogResult.OK) Then mtbUCPTenoceanID.Text = frmMain.EnoceanID
+            Dim lfrmLearnSensor As New frmLearnSensor(mobjDevice)
+            gclsLanguage.LoadLanguageToForm(lfrmLearnSensor, "DorveLio", Nothing)
+            lfrmLearnSensor.ObjectServer = mlns
+            lfrmLearnSensor.ShowDialog()
+            enuResult = lfrmLearnSensor.Result
+            If (enuResult = DialogResult.OK) Then mtbUCPTenoceanID.Text = lfrmLearnSensor.EnoceanID
 
             'Set the property "suppressLearnEvents" in order to ignore any new learn event during the cleanup
-            frmMain.SuppressLearnEvents = True
-            frmMain = Nothing
+            lfrmLearnSensor.SuppressLearnEvents = True
+            lfrmLearnSensor = Nothing
 
             If (enuResult = DialogResult.OK) Then
                 'Load the new values

@@ -428,7 +428,7 @@ Friend Class ctlEvrilorcoolSettings
         'Boolean used to return if the monitor is created successfully
         Dim retVal As Boolean
 
-        Dim objMonitorSet As LcaNvMonitorPoints = Nothing
+        Dim objMonitorPoints As LcaNvMonitorPoints = Nothing
         Dim objMonitorPoint As LcaNvMonitorPoint = Nothing
 
         ' These fields are set before the transaction starts, so they keep the new objects even
@@ -482,17 +482,17 @@ Friend Class ctlEvrilorcoolSettings
 
         'Add the Nv Monitor Point
         Try
-            objMonitorSet = mmst.NvMonitorPoints
+            objMonitorPoints = mmst.NvMonitorPoints
 
             ' The returned tags are stored so that mlns_OnNvMonitorPointUpdateEvent can route each
             ' update to its text box by tag.
-            mstrTagnviCoolPriSlave = AddNvMonitorPoint(objMonitorSet, objLonMarkObject.nviCoolPriSlave, mdtpnviCoolPriSlave)
+            mstrTagnviCoolPriSlave = AddNvMonitorPoint(objMonitorPoints, objLonMarkObject.nviCoolPriSlave, mdtpnviCoolPriSlave)
 
             ' The output points pass Nothing because they are only displayed. nviCoolPriSlave
             ' keeps its data point in mdtpnviCoolPriSlave because btnnviCoolPriSlave_Click writes
             ' through it.
-            mstrTagnvoCoolPrimary = AddNvMonitorPoint(objMonitorSet, objLonMarkObject.nvoCoolPrimary, Nothing)
-            mstrTagnvoCoolPWM = AddNvMonitorPoint(objMonitorSet, objLonMarkObject.nvoCoolPWM, Nothing)
+            mstrTagnvoCoolPrimary = AddNvMonitorPoint(objMonitorPoints, objLonMarkObject.nvoCoolPrimary, Nothing)
+            mstrTagnvoCoolPWM = AddNvMonitorPoint(objMonitorPoints, objLonMarkObject.nvoCoolPWM, Nothing)
 
         Catch ex As Exception
             system.CancelTransaction()
@@ -514,9 +514,9 @@ Friend Class ctlEvrilorcoolSettings
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
 
-        ' -1 matches no LnsConstDeviceStates value that is tested. If reading the state fails, the
+        ' lnsStateInvalid matches no LnsConstDeviceStates value that is tested. If reading the state fails, the
         ' device is therefore treated as offline.
-        Dim deviceState As LnsConstDeviceStates = -1
+        Dim deviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim online As Boolean = False
         Dim objException As Exception
 
@@ -561,17 +561,17 @@ Friend Class ctlEvrilorcoolSettings
         Dim iMonitor As Integer = 0
         Dim MonitorPoint As LcaNvMonitorPoint = Nothing
         Dim ex As Exception
-        Dim MonitorSet As LcaNvMonitorPoints = Nothing
+        Dim MonitorPoints As LcaNvMonitorPoints = Nothing
 
         ' ##################################################################################################
         Try
             If chkMonitoring.Checked = True Then
                 mmst.Enable(True)
-                MonitorSet = mmst.NvMonitorPoints
+                MonitorPoints = mmst.NvMonitorPoints
                 ' The monitor point collection is indexed from 1 to Count. Each point is enabled
                 ' individually after the set itself.
-                For iMonitor = 1 To MonitorSet.Count
-                    MonitorPoint = MonitorSet(iMonitor)
+                For iMonitor = 1 To MonitorPoints.Count
+                    MonitorPoint = MonitorPoints(iMonitor)
                     MonitorPoint.Enable(True)
                 Next iMonitor
             Else

@@ -386,7 +386,7 @@ Friend Class ctlWRF07ControlSettings
         Dim ctrRoot As Container = Nothing
         ' Each call adds one container under parentContainer for this device. Calling it twice
         ' adds two containers.
-        ctrRoot = New Container(rootName, rootName, False, CType(objDevice.Controller, ILNSData), ContainerType.LonMarkObject)
+        ctrRoot = New Container(rootName, rootName, False, objDevice.Controller, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(ctrRoot)
 
         Dim objLon As LnsController = objDevice.Controller
@@ -400,7 +400,7 @@ Friend Class ctlWRF07ControlSettings
                                            CType(.UCPTpwmCycleTime.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblUCPTpwmCycleTime.Text & " " & CStr(nudUCPTpwmCycleTime.Value) & " [" & CType(.UCPTpwmCycleTime.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.UCPTpwmCycleTime, ILNSData)))
+                                           .UCPTpwmCycleTime))
             End If
 
             If .SCPTmaxSendTime.Available Then
@@ -408,7 +408,7 @@ Friend Class ctlWRF07ControlSettings
                                            CType(.SCPTmaxSendTime.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblSCPTmaxSendTime.Text & " " & CStr(nudSCPTmaxSendTime.Value) & " [" & CType(.SCPTmaxSendTime.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.SCPTmaxSendTime, ILNSData)))
+                                           .SCPTmaxSendTime))
             End If
 
             If .SCPThvacMode.Available Then
@@ -416,14 +416,14 @@ Friend Class ctlWRF07ControlSettings
                                            CType(.SCPThvacMode.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblSCPThvacMode.Text & " " & cboSCPThvacMode.Text & " [" & CType(.SCPThvacMode.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.SCPThvacMode, ILNSData)))
+                                           .SCPThvacMode))
             End If
             If .SCPTnumValves.Available Then
                 ctrRoot.Parameters.Add(New Parameter( _
                                            CType(.SCPTnumValves.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblSCPTnumValves.Text & " " & cboSCPTnumValves.Text & " [" & CType(.SCPTnumValves.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.SCPTnumValves, ILNSData)))
+                                           .SCPTnumValves))
             End If
 
             If .UCPTvalveServiceTime.Available Then
@@ -431,14 +431,14 @@ Friend Class ctlWRF07ControlSettings
                                            CType(.UCPTvalveServiceTime.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblUCPTvalveServiceTime.Text & " " & CStr(nudUCPTvalveServiceTime.Value) & " [" & CType(.UCPTvalveServiceTime.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.UCPTvalveServiceTime, ILNSData)))
+                                           .UCPTvalveServiceTime))
             End If
             If .UCPTvalveServiceDuration.Available Then
                 ctrRoot.Parameters.Add(New Parameter( _
                                            CType(.UCPTvalveServiceDuration.ConfigProperty, ILcaConfigProperty).Name, _
                                            lblUCPTvalveServiceDuration.Text & " " & CStr(nudUCPTvalveServiceDuration.Value) & " [" & CType(.UCPTvalveServiceDuration.ConfigProperty, ILcaConfigProperty).Name & "]", _
                                            False, _
-                                           CType(.UCPTvalveServiceDuration, ILNSData)))
+                                           .UCPTvalveServiceDuration))
             End If
 
         End With
@@ -473,7 +473,7 @@ Friend Class ctlWRF07ControlSettings
 
         'Create Temporary MonitorSet Collection
         Try
-            mmst = CType(CType(network, ILcaNetwork).CreateTemporaryMonitorSet(), LcaMonitorSet)
+            mmst = CType(network, ILcaNetwork).CreateTemporaryMonitorSet()
         Catch Exp As Exception
             CType(system, ILcaSystem).CancelTransaction()
             Return False
@@ -503,7 +503,7 @@ Friend Class ctlWRF07ControlSettings
         Try
 
             'Add SensorNv Monitoring
-            mnvmps = CType(CType(mmst, ILcaMonitorSet).NvMonitorPoints, LcaNvMonitorPoints)
+            mnvmps = CType(mmst, ILcaMonitorSet).NvMonitorPoints
 
             'All Input Network Variables
             mstrTagnviDewPtSensor = AddNvMonitorPoint(mnvmps, objLonMarkObject.nviDewPtSensor, mdtpnviDewPtSensor)
@@ -535,8 +535,8 @@ Friend Class ctlWRF07ControlSettings
 
         Dim onNet As Boolean
         Dim intDevStat As Integer
-        ' -1 is never DevStateOnline, so a failed state read below counts as offline.
-        intDevStat = -1
+        ' lnsStateInvalid is never DevStateOnline, so a failed state read below counts as offline.
+        intDevStat = LnsConstDeviceStates.lnsStateInvalid
         onNet = False
 
         Dim manCode As LnsConstManufacturerCodes
@@ -551,7 +551,7 @@ Friend Class ctlWRF07ControlSettings
                                                             "frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", _
                                                             True, True)
                 Try
-                    ' A failure reading the state is swallowed and leaves intDevStat at -1.
+                    ' A failure reading the state is swallowed and leaves intDevStat at lnsStateInvalid.
                     intDevStat = CType(device.AppDevice, ILcaAppDevice).State
                 Catch ex As Exception
                 End Try
@@ -608,10 +608,10 @@ Friend Class ctlWRF07ControlSettings
                 ' The set is enabled first, then every point in it, so that all six variables
                 ' report.
                 CType(mmst, ILcaMonitorSet).Enable(True)
-                objMonitorPoints = CType(CType(mmst, ILcaMonitorSet).NvMonitorPoints, LcaNvMonitorPoints)
+                objMonitorPoints = CType(mmst, ILcaMonitorSet).NvMonitorPoints
                 ' The LNS collection is indexed from 1 to Count, not from 0.
                 For intCount = 1 To CType(objMonitorPoints, ILcaNvMonitorPoints).Count
-                    objNvMonitorPoint = CType(CType(objMonitorPoints, ILcaNvMonitorPoints).Item(intCount), LcaNvMonitorPoint)
+                    objNvMonitorPoint = CType(objMonitorPoints, ILcaNvMonitorPoints).Item(intCount)
                     CType(objNvMonitorPoint, ILcaNvMonitorPoint).Enable(True)
                 Next
 
@@ -651,13 +651,6 @@ Friend Class ctlWRF07ControlSettings
         If mobjDevice.AppDevice Is Nothing Then Exit Sub
         If CType(mobjDevice.AppDevice, ILcaAppDevice).Handle <> TargetDeviceHandle Then Exit Sub
 
-        If Not mobjLonMarkObject Is Nothing Then
-
-            Dim objLon As LnsController = mobjLonMarkObject
-
-            objLon = Nothing
-
-        End If
 
     End Sub
 

@@ -109,7 +109,7 @@ Friend Class ctlWRF07CoolSettings
             ' The localized headline has a placeholder for the object name. If formatting fails,
             ' the headline keeps its previous text.
             lblHeadline.Text = gobjStrings.PlaceHolder(gclsLanguage.Strings("DorveLio.frmMain.ctlEvrilorSensorSettings.lblHeadline.Text").Text, _
-                                                       CStr(.LonMarkObject.LonMarkObject.Name))
+                                                       .LonMarkObject.LonMarkObject.Name)
 
           Catch ex As Exception
             'probably caused when no name placeholder is available...
@@ -1101,7 +1101,7 @@ Friend Class ctlWRF07CoolSettings
     '---------------------------------------------------------------------------------------------------------------------
     Const ThisProcedure As String = "SetMgmtMode"
     '---------------------------------------------------------------------------------------------------------------------
-    Dim intDeviceState As LnsConstDeviceStates = -1
+    Dim intDeviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
     Dim blnRequestEnabled As Boolean = False
 
     With device

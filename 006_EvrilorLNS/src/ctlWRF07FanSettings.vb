@@ -268,7 +268,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
             Return False
         End Try
         Try
-            mmst = CType(network.CreateTemporaryMonitorSet(), LcaMonitorSet)
+            mmst = network.CreateTemporaryMonitorSet()
         Catch ex
             objSystem.CancelTransaction()
             Return False
@@ -292,7 +292,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
         End Try
         Try
             'Get new set of monitorpoints
-            objMonitorPoints = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+            objMonitorPoints = mmst.NvMonitorPoints
             ' Only the input points keep their data point, which the write buttons need. The
             ' output points are kept just by tag, for routing updates.
             mstrTagnviFanSpeedCmd = AddNvMonitorPoint(objMonitorPoints, objLonMarkObject.nviFanSpeedCmd, mdtpnviFanSpeedCmd)
@@ -361,10 +361,10 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
             ' message.
             If chkMonitoring.Checked = True Then
                 mmst.Enable(True)
-                objMonitorPoints = CType(mmst.NvMonitorPoints, LcaNvMonitorPoints)
+                objMonitorPoints = mmst.NvMonitorPoints
                 ' The monitor point collection is indexed from 1 to Count.
                 For i = 1 To objMonitorPoints.Count
-                    objMonitorPoint = CType(objMonitorPoints.Item(i), LcaNvMonitorPoint)
+                    objMonitorPoint = objMonitorPoints.Item(i)
                     objMonitorPoint.Enable(True)
                 Next
             Else
@@ -414,19 +414,19 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
             Case mstrTagnviFanSpeedCtrl
                 objDatapoint = CType(DataPoint, LcaDataPoint)
                 UpdateControl(lblnviFanSpeedCtrl, txtnviFanSpeedCtrl, mobjLonMarkObject.nviFanSpeedCtrl.Available,
-                (CType(objDatapoint.FormattedValue, String)), 0, 0, 0, Nothing)
+                objDatapoint.FormattedValue, 0, 0, 0, Nothing)
             Case mstrTagnviFanSpeedCmd
                 objDatapoint = CType(DataPoint, LcaDataPoint)
                 UpdateControl(lblnviFanSpeedCmd, txtnviFanSpeedCmd, mobjLonMarkObject.nviFanSpeedCmd.Available,
-                (CType(objDatapoint.FormattedValue, String)), 0, 0, 0, Nothing)
+                objDatapoint.FormattedValue, 0, 0, 0, Nothing)
             Case mstrTagnvoFanSpeedCtrl
                 objDatapoint = CType(DataPoint, LcaDataPoint)
                 UpdateControl(lblnvoFanSpeedCtrl, txtnvoFanSpeedCtrl, mobjLonMarkObject.nvoFanSpeedCtrl.Available,
-                (CType(objDatapoint.FormattedValue, String)), 0, 0, 0, Nothing)
+                objDatapoint.FormattedValue, 0, 0, 0, Nothing)
             Case mstrTagnvoFanSpeedCmd
                 objDatapoint = CType(DataPoint, LcaDataPoint)
                 UpdateControl(lblnvoFanSpeedCmd, txtnvoFanSpeedCmd, mobjLonMarkObject.nvoFanSpeedCmd.Available,
-                (CType(objDatapoint.FormattedValue, String)), 0, 0, 0, Nothing)
+                objDatapoint.FormattedValue, 0, 0, 0, Nothing)
         End Select
     End Sub
     ''' <summary>

@@ -336,7 +336,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
     ''' </summary>
     Public Function TransferValues(ByRef objDevice As Device) As Boolean
 
-        Dim StoredValue As Boolean = False
+        Dim blnUpdateRequired As Boolean = False
 
         Dim val As String = Nothing
         Dim val1 As String = Nothing
@@ -372,10 +372,10 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
                 objLonMarkObject.SCPTsetPnts.FormattedValuePending = Format(CSng(val1), "###0.00") & ";" & Format(CSng(val2), "###0.00") & ";" & Format(CSng(val3), "###0.00") & ";" & Format(CSng(val4), "###0.00") & ";" & Format(CSng(val5), "###0.00") & ";" & Format(CSng(val6), "###0.00")
             End If
 
-            ' StoredValue only ever changes from False to True, so the result is True when at
+            ' blnUpdateRequired only ever changes from False to True, so the result is True when at
             ' least one available property needs writing.
             If objLonMarkObject.SCPTsetPnts.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             ' The three setpoint controls share one property, so they all get the same mark.
@@ -399,7 +399,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTspAntiFreez.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTspAntiFreez, objLonMarkObject.UCPTspAntiFreez.UpdateRequired)
@@ -418,7 +418,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTheatMax.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTheatMax, objLonMarkObject.UCPTheatMax.UpdateRequired)
@@ -438,7 +438,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTheatMinDay.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTheatMinDay, objLonMarkObject.UCPTheatMinDay.UpdateRequired)
@@ -457,7 +457,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTheatMinNight.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTheatMinNight, objLonMarkObject.UCPTheatMinNight.UpdateRequired)
@@ -477,7 +477,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTheatXp.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTheatXp, objLonMarkObject.UCPTheatXp.UpdateRequired)
@@ -498,7 +498,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTheatTn.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTheatTn, objLonMarkObject.UCPTheatTn.UpdateRequired)
@@ -528,7 +528,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
             End If
 
             If objLonMarkObject.UCPTfanStageLev.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTfanStageLevHeatStg1, objLonMarkObject.UCPTfanStageLev.UpdateRequired)
@@ -548,7 +548,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
 
             If objLonMarkObject.UCPTreheatLevel.UpdateRequired = True Then
-                StoredValue = True
+                blnUpdateRequired = True
             End If
 
             MarkControl(nudUCPTreheatLevel, objLonMarkObject.UCPTreheatLevel.UpdateRequired)
@@ -557,7 +557,7 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
         objLonMarkObject = Nothing
 
-        Return StoredValue
+        Return blnUpdateRequired
     End Function
 
     ''' <summary>
@@ -688,8 +688,8 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Evrilor.LNS.Interop.LnsConstMgmtModes)
 
-        ' -1 is not NodeOnline, so if reading State throws, the device is shown as offline.
-        Dim DeviceState As Evrilor.LNS.Interop.LnsConstDeviceStates = -1
+        ' lnsStateInvalid is not NodeOnline, so if reading State throws, the device is shown as offline.
+        Dim DeviceState As Evrilor.LNS.Interop.LnsConstDeviceStates = Evrilor.LNS.Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim Online As Boolean = False
 
         ' Any mode other than on-net commissioning shows the device off-net and offline, and

@@ -324,7 +324,7 @@ Partial Friend Class ctlWRF07Keys
          ByVal rootName As String, ByRef parentContainer As Container)
         Dim lpcContainer As Container = Nothing
 
-        lpcContainer = New Container(rootName, rootName, False, DirectCast(objDevice.NodeObject, Object), ContainerType.LonMarkObject)
+        lpcContainer = New Container(rootName, rootName, False, objDevice.NodeObject, ContainerType.LonMarkObject)
         parentContainer.Containers.Add(lpcContainer)
         Dim nobNodeObject As LnsNodeObject = objDevice.NodeObject
         '@ Begin CreateParameterCopyEntries

@@ -253,7 +253,7 @@ Partial Friend Class ctlWRF07LedSettings
 
         ' If reading the device state throws, the images keep their previous state and bolOnline
         ' stays False, so monitoring and the write buttons end up disabled.
-        Dim deviceState As LnsConstDeviceStates = -1
+        Dim deviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim bolOnline As Boolean = False
 
         Select Case mgmtMode
@@ -378,7 +378,7 @@ Partial Friend Class ctlWRF07LedSettings
 
     End Sub
 
-    Private Sub btnmstrTagnviLED_sw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLED_sw.Click
+    Private Sub btnnviLED_sw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLED_sw.Click
         Try
             ' If monitoring was never set up, mdtpnviLED_sw is Nothing, and the write is dropped
             ' inside the Try without a message.
@@ -388,7 +388,7 @@ Partial Friend Class ctlWRF07LedSettings
         End Try
 
     End Sub
-    Private Sub btnmstrTagnviLED_occ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLED_occ.Click
+    Private Sub btnnviLED_occ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLED_occ.Click
         Try
             mdtpnviLED_occ.FormattedValue = Me.txtnviLED_occ.Text
         Catch exp As Exception

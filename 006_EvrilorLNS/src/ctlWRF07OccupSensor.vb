@@ -434,7 +434,7 @@ Friend Class ctlWRF07OccupSensor
 
 #Region "Modus ändern"
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        Dim objState As LnsConstDeviceStates = -1
+        Dim objState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim objOnline As Boolean = False
 
         ' The device state is queried only on-net. Every other mode shows the device as offline
@@ -447,7 +447,7 @@ Friend Class ctlWRF07OccupSensor
                 ' Status abfragen
                 Try
                     ' Reading the state can throw. In that case objState keeps its initial value
-                    ' of -1.
+                    ' of lnsStateInvalid.
                     objState = CType(device.AppDevice, ILcaAppDevice).State
                 Catch ex As Exception
                 End Try
@@ -541,10 +541,6 @@ Friend Class ctlWRF07OccupSensor
         End If
 
         ' Aktualisierung der Werte
-        If Not mobjLonMarkObject Is Nothing Then
-            Dim test As LnsOccupancy = mobjLonMarkObject
-            test = Nothing
-        End If
     End Sub
 #End Region
 

@@ -159,7 +159,7 @@ Friend Class ctlWRF07OccupSettings
     Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
         Dim objLonMarkObject As LnsController = objDevice.Controller
 
-        Dim int As Int32
+        Dim intUCPTgeneralCP1 As Int32
         Dim strUCPTgeneralCP100 As String = Nothing
         Dim strUCPTgeneralCP101 As String = Nothing
         Dim strUCPTgeneralCP110 As String = Nothing
@@ -193,7 +193,7 @@ Friend Class ctlWRF07OccupSettings
             ' give 0 or 1, because a larger number would carry into the next bit. Example: combos
             ' 100, 103 and 111 set to 1 give 1 + 8 + 2048 = 2057; with a device value of &H3000
             ' (12288) the result is 14345.
-            int = (SNVTstate_to_Integer(objLonMarkObject.UCPTgeneralCP1.FormattedValue) And &HF000) + _
+            intUCPTgeneralCP1 = (SNVTstate_to_Integer(objLonMarkObject.UCPTgeneralCP1.FormattedValue) And &HF000) + _
                 ((CInt(strUCPTgeneralCP100) * 1 + _
                 CInt(strUCPTgeneralCP101) * 2 + _
                 CInt(strUCPTgeneralCP102) * 4 + _
@@ -209,7 +209,7 @@ Friend Class ctlWRF07OccupSettings
 
             ' The packed value is staged as pending first. WriteValue then sends it, subject to
             ' the WhenChangedOnly and WhenCheckedOnly rules.
-            objLonMarkObject.UCPTgeneralCP1.FormattedValuePending = Integer_to_SNVTstate(int)
+            objLonMarkObject.UCPTgeneralCP1.FormattedValuePending = Integer_to_SNVTstate(intUCPTgeneralCP1)
             objLonMarkObject.UCPTgeneralCP1.WriteValue(WhenChangedOnly, WhenCheckedOnly)
 
         End If
@@ -296,7 +296,7 @@ Friend Class ctlWRF07OccupSettings
     Public Function TransferValues(ByRef objDevice As Device) As Boolean
         Dim objLonMarkObject As LnsController = objDevice.Controller
         Dim blnValuesChanged As Boolean = False
-        Dim int As Int32
+        Dim intUCPTgeneralCP1 As Int32
         Dim strUCPTgeneralCP100 As String = Nothing
         Dim strUCPTgeneralCP101 As String = Nothing
         Dim strUCPTgeneralCP102 As String = Nothing
@@ -330,7 +330,7 @@ Friend Class ctlWRF07OccupSettings
                 ' This uses the same bit layout as WriteValues, but bit 3 is taken from the forced
                 ' "0" above, not from combo box 103. The upper four bits again come from the
                 ' device value, not from the pending value.
-                int = (SNVTstate_to_Integer(objLonMarkObject.UCPTgeneralCP1.FormattedValue) And &HF000) + _
+                intUCPTgeneralCP1 = (SNVTstate_to_Integer(objLonMarkObject.UCPTgeneralCP1.FormattedValue) And &HF000) + _
                     ((CInt(strUCPTgeneralCP100) * 1 + _
                     CInt(strUCPTgeneralCP101) * 2 + _
                     CInt(strUCPTgeneralCP102) * 4 + _
@@ -348,7 +348,7 @@ Friend Class ctlWRF07OccupSettings
                 If mfrmMain.LoadFileFlag = True Then
                 Else
                     ' Nur, wenn keine DB geladen wird, wird der Formated Value In den Listen Übernommen
-                    objLonMarkObject.UCPTgeneralCP1.FormattedValuePending = Integer_to_SNVTstate(int)
+                    objLonMarkObject.UCPTgeneralCP1.FormattedValuePending = Integer_to_SNVTstate(intUCPTgeneralCP1)
                 End If
             End If
 
@@ -473,8 +473,8 @@ Friend Class ctlWRF07OccupSettings
     End Function
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As LnsConstMgmtModes)
-        ' Starting at -1 means a failed state read falls into the offline branch.
-        Dim state As LnsConstDeviceStates = CType(-1, Evrilor.LNS.Interop.LnsConstDeviceStates)
+        ' Starting at lnsStateInvalid means a failed state read falls into the offline branch.
+        Dim state As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
         Dim stateValid As Boolean = False
         Select Case mgmtMode
             Case LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates
@@ -553,10 +553,6 @@ Friend Class ctlWRF07OccupSettings
         If msys.Handle <> SystemHandle Then Exit Sub
         If mobjDevice.AppDevice Is Nothing Then Exit Sub
         If CType(mobjDevice.AppDevice, ILcaAppDevice).Handle <> TargetDeviceHandle Then Exit Sub
-        If mobjLonMarkObject IsNot Nothing Then
-            Dim objLonMarkObject As LnsController = CType(mobjLonMarkObject, LnsController)
-            objLonMarkObject = Nothing
-        End If
     End Sub
 
     ''' <summary>

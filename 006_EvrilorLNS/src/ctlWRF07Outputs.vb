@@ -126,10 +126,10 @@ Friend Class ctlWRF07Outputs
 	
 	Public Sub WriteValues(ByRef objDevice As Device, ByVal WhenChangedOnly As Boolean, ByVal WhenCheckedOnly As Boolean)
 		
-		Dim strDataPointUCPTOffset_DIGIT20 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT21 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT22 As String = Nothing
-        Dim strDataPointUCPTResetReason As String = Nothing
+		Dim strUCPTgeneralCP20 As String = Nothing
+		Dim strUCPTgeneralCP21 As String = Nothing
+		Dim strUCPTgeneralCP22 As String = Nothing
+        Dim strResetReason As String = Nothing
 		
 		Dim lngTemp As Integer
 		
@@ -137,16 +137,16 @@ Friend Class ctlWRF07Outputs
 		
 		' A value is written only when all three lists read successfully, because they share one
 		' configuration value.
-		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT20) = True Then
-			If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT21) = True Then
-				If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT22) = True Then
+		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
+			If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP21) = True Then
+				If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP22) = True Then
 					' The reset reason bit (weight 8) is always written as 0.
-					strDataPointUCPTResetReason = "0"
+					strResetReason = "0"
 					' Bits 4-7 of the current value are kept, and bits 0-3 are rebuilt as DO1,
 					' DO2, the analog function and reset reason (weights 1, 2, 4 and 8). Example:
 					' current 0x3F, with lists 1, 0, 1, gives 0x30 + 1 + 4 = 0x35. The shift by 0
 					' leaves the sum unchanged.
-					lngTemp = (SNVTstate_to_Integer(objLNSController.UCPTgeneralCP2.FormattedValue) And &HF0) + (CInt(strDataPointUCPTOffset_DIGIT20) * 1 + CInt(strDataPointUCPTOffset_DIGIT21) * 2 + CInt(strDataPointUCPTOffset_DIGIT22) * 4 + CInt(strDataPointUCPTResetReason) * 8 << 0)
+					lngTemp = (SNVTstate_to_Integer(objLNSController.UCPTgeneralCP2.FormattedValue) And &HF0) + (CInt(strUCPTgeneralCP20) * 1 + CInt(strUCPTgeneralCP21) * 2 + CInt(strUCPTgeneralCP22) * 4 + CInt(strResetReason) * 8 << 0)
 					objLNSController.UCPTgeneralCP2.FormattedValuePending = Integer_to_SNVTstate(lngTemp)
 					objLNSController.UCPTgeneralCP2.WriteValue(WhenChangedOnly, WhenCheckedOnly)
 				End If
@@ -162,21 +162,21 @@ Friend Class ctlWRF07Outputs
 	
 	Public Sub PrintValues(ByRef objDevice As Device, ByRef objDeviceInformation As General.DeviceInformation)
 		
-		Dim strDataPointUCPTOffset_DIGIT20 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT21 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT22 As String = Nothing
-		Dim strDataPointUCPTResetReason As String = Nothing
+		Dim strUCPTgeneralCP20 As String = Nothing
+		Dim strUCPTgeneralCP21 As String = Nothing
+		Dim strUCPTgeneralCP22 As String = Nothing
+		Dim strResetReason As String = Nothing
 		
 		Dim objLNSController As Evrilor.LNS.LnsController = objDevice.Controller
 		
-		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT20) = True Then
+		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblDigitalOutputSettings.Text, lblUCPTgeneralCP20.Text, cboUCPTgeneralCP20.Text))
 		End If
-		If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT20) = True Then
+		If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblDigitalOutputSettings.Text, lblUCPTgeneralCP21.Text, cboUCPTgeneralCP21.Text))
 		End If
 		
-		If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT20) = True Then
+		If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
 			' The analog list is printed under the analog heading, unlike the two digital lists.
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblAnalogOutputSettings.Text, lblUCPTgeneralCP22.Text, cboUCPTgeneralCP22.Text))
 		End If
@@ -187,10 +187,10 @@ Friend Class ctlWRF07Outputs
 	
 	Public Function TransferValues(ByRef objDevice As Device) As Boolean
 		
-		Dim strDataPointUCPTOffset_DIGIT20 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT21 As String = Nothing
-		Dim strDataPointUCPTOffset_DIGIT22 As String = Nothing
-		Dim strDataPointUCPTResetReason As String = Nothing
+		Dim strUCPTgeneralCP20 As String = Nothing
+		Dim strUCPTgeneralCP21 As String = Nothing
+		Dim strUCPTgeneralCP22 As String = Nothing
+		Dim strResetReason As String = Nothing
 		
 		Dim lngTemp As Integer
 		' Stays False if any list fails to read.
@@ -198,13 +198,13 @@ Friend Class ctlWRF07Outputs
 		
 		Dim objLNSController As Evrilor.LNS.LnsController = objDevice.Controller
 		
-		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT20) = True Then
-			If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT21) = True Then
-				If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strDataPointUCPTOffset_DIGIT22) = True Then
-					strDataPointUCPTResetReason = "0"
+		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
+			If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP21) = True Then
+				If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP22) = True Then
+					strResetReason = "0"
 					' Same packing as WriteValues: the upper nibble comes from the current value,
 					' and bits 0-3 come from the three lists plus the reset reason.
-					lngTemp = (SNVTstate_to_Integer(objLNSController.UCPTgeneralCP2.FormattedValue) And &HF0) + (CInt(strDataPointUCPTOffset_DIGIT20) * 1 + CInt(strDataPointUCPTOffset_DIGIT21) * 2 + CInt(strDataPointUCPTOffset_DIGIT22) * 4 + CInt(strDataPointUCPTResetReason) * 8 << 0)
+					lngTemp = (SNVTstate_to_Integer(objLNSController.UCPTgeneralCP2.FormattedValue) And &HF0) + (CInt(strUCPTgeneralCP20) * 1 + CInt(strUCPTgeneralCP21) * 2 + CInt(strUCPTgeneralCP22) * 4 + CInt(strResetReason) * 8 << 0)
 					' While a file is loading, the pending value is left as loaded. UpdateRequired
 					' is still checked below.
 					If mfrmMain.LoadFileFlag Then
@@ -256,7 +256,7 @@ Friend Class ctlWRF07Outputs
         Try
             ' gmstLearn is replaced here even if a later step fails and the transaction is
             ' cancelled.
-            gmstLearn = DirectCast(network.CreateTemporaryMonitorSet(), Echelon.LNS.Interop.LcaMonitorSet)
+            gmstLearn = network.CreateTemporaryMonitorSet()
         Catch ex As Exception
             system.CancelTransaction() : CreateMonitorSet = False : Exit Function
         End Try
@@ -278,7 +278,7 @@ Friend Class ctlWRF07Outputs
         End Try
 
         Try
-            mpts = DirectCast(gmstLearn.NvMonitorPoints, Echelon.LNS.Interop.LcaNvMonitorPoints)
+            mpts = gmstLearn.NvMonitorPoints
         Catch ex As Exception
             system.CancelTransaction() : CreateMonitorSet = False : Exit Function
         End Try

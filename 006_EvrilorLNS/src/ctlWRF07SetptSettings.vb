@@ -444,13 +444,6 @@ Friend Class ctlWRF07SetptSettings
 
         If mobjDevice.AppDevice.Handle <> TargetDeviceHandle Then Return
 
-        Dim lnsCtrl As LnsController
-
-        If Not mobjLonMarkObject Is Nothing Then
-
-            lnsCtrl = mobjLonMarkObject
-
-        End If
 
     End Sub
 

@@ -482,9 +482,9 @@ Friend Class ctlWRF07TempSettings
     ''' </summary>
     ''' <param name="device">Geräteobjekt</param>
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Interop.LnsConstMgmtModes)
-        ' -1 matches no device state, so if the state cannot be read the device is shown as
+        ' lnsStateInvalid matches no device state, so if the state cannot be read the device is shown as
         ' offline.
-        Dim OldDeviceState As Interop.LnsConstDeviceStates = (-1)       'Letzer Status des Gerätes
+        Dim OldDeviceState As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.lnsStateInvalid       'Letzer Status des Gerätes
         Dim Online As Boolean = False                           'Zeigt den Online-Status des Gerätes an
 
         Select Case mgmtMode
@@ -500,7 +500,7 @@ Friend Class ctlWRF07TempSettings
                 ' 2. Aktuellen Status abfragen
                 '--------------------------------------
                 Try
-                    ' A failure to read the state is swallowed and leaves the -1 set above.
+                    ' A failure to read the state is swallowed and leaves the lnsStateInvalid set above.
                     OldDeviceState = device.AppDevice.State
                 Catch ex As Exception
 
