@@ -1,5 +1,5 @@
 // Stand-in for ComponentOne's C1.Win.C1Command (out bar, tool bars, command holder, commands and links),
-// as 006's main window (CyneTra/frmMain) uses them, built on WinForms controls: the out bar shows one
+// as the main window (CyneTra/frmMain) uses them, built on WinForms controls: the out bar shows one
 // page at a time under a stack of page headers and switches page on a header click; a tool bar shows
 // its command links (a command's own control, or a button with the command's text and image).
 // Visual styles and button looks are kept as plain properties and not drawn.

@@ -1,4 +1,4 @@
-// Stand-in for ComponentOne's C1.Win.C1Gauge, as 006's busy window (frmBusy) uses it for the progress
+// Stand-in for ComponentOne's C1.Win.C1Gauge, as the busy window (frmBusy) uses it for the progress
 // of "write all": a WinForms control drawing its linear gauges, each a bar filled from Minimum to its
 // Value in the colour of its first range. Shapes, marks, labels, pointer and their borders, fillings,
 // gradients and shadows are kept as plain properties and not drawn.

@@ -1,4 +1,4 @@
-// Stand-in for ComponentOne's C1.C1Preview.Unit: a length with its unit, as 007's settings keep the
+// Stand-in for ComponentOne's C1.C1Preview.Unit: a length with its unit, as the print settings keep the
 // print margins ("25.4mm"). Read from and written to such strings through its type converter.
 namespace C1.C1Preview
 {

@@ -1,5 +1,5 @@
 // Stand-in for the Microsoft Scripting Runtime's FileSystemObject (COM, Windows only): the members
-// that 001 Logger and 008 FileFunctions call, doing the work with System.IO.
+// that the Logger and FileFunctions call, doing the work with System.IO.
 namespace Scripting
 {
     using System;

@@ -2,7 +2,7 @@ Imports Evrilor.LNS
 Imports Xunit
 
 ''' <summary>
-''' The parameter-copy entries the device pages build (009): the index checks of their lists.
+''' The parameter-copy entries the device pages build: the index checks of their lists.
 ''' </summary>
 Public Class ParameterCopyTests
 
