@@ -41,12 +41,12 @@ Public Class PlugInFrameworkObject
     ''' </summary>
     Public Const CommandId_Describe As Echelon.LNS.Plugin.EnumCommandIds = CType(10001, Echelon.LNS.Plugin.EnumCommandIds)
 
-    Private Shared ReadOnly _PluginInfo As Echelon.LNS.Plugin.PluginInfo = New Echelon.LNS.Plugin.PluginInfo("ACMEExampleVBPlugin", "Illustrates an LNS Device Plug-In implemented in VB.NET using Echelon's LNS Plug-In Framework", "3.23", "ACME Corporation", "ACME Example VB Device Plug-In", CType(2, Echelon.LNS.Plugin.ComponentAppScope), Assembly.GetExecutingAssembly().GetName().Version.ToString(2), CType(1, Echelon.LNS.Plugin.Feature), CType(1, Echelon.LNS.Plugin.Feature), CType(0, Echelon.LNS.Plugin.Feature))
+    Private Shared ReadOnly _PluginInfo As Echelon.LNS.Plugin.PluginInfo = New Echelon.LNS.Plugin.PluginInfo("ACMEExampleVBPlugin", "Illustrates an LNS Device Plug-In implemented in VB.NET using Echelon's LNS Plug-In Framework", "3.23", "ACME Corporation", "ACME Example VB Device Plug-In", Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem, Assembly.GetExecutingAssembly().GetName().Version.ToString(2), CType(1, Echelon.LNS.Plugin.Feature), CType(1, Echelon.LNS.Plugin.Feature), Echelon.LNS.Plugin.Feature.NotImplemented)
 
     Private Shared ReadOnly _PluginCommands As Echelon.LNS.Plugin.PluginCommand() = New Echelon.LNS.Plugin.PluginCommand() { _
-        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Test Device", "Tests the selected device(s).", CType(33, Echelon.LNS.Plugin.EnumCommandIds), CType(7, Echelon.LNS.Plugin.EnumClassIds), False, CType(2, Echelon.LNS.Plugin.ComponentAppScope)), _
-        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Describe Device", "Describes the selected device(s).", CommandId_Describe, CType(7, Echelon.LNS.Plugin.EnumClassIds), False, CType(2, Echelon.LNS.Plugin.ComponentAppScope)), _
-        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Describe LonMark Object", "Describes the selected LonMark Object(s).", CommandId_Describe, CType(28, Echelon.LNS.Plugin.EnumClassIds), False, CType(2, Echelon.LNS.Plugin.ComponentAppScope))}
+        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Test Device", "Tests the selected device(s).", CType(33, Echelon.LNS.Plugin.EnumCommandIds), CType(7, Echelon.LNS.Plugin.EnumClassIds), False, Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem), _
+        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Describe Device", "Describes the selected device(s).", CommandId_Describe, CType(7, Echelon.LNS.Plugin.EnumClassIds), False, Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem), _
+        New Echelon.LNS.Plugin.PluginCommand("evrilor (VB) Describe LonMark Object", "Describes the selected LonMark Object(s).", CommandId_Describe, CType(28, Echelon.LNS.Plugin.EnumClassIds), False, Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem)}
 
 #End Region
 
@@ -602,9 +602,10 @@ Public Class PlugInFrameworkObject
         ' scope test, every call creates a new instance.
         mobjLnsFunctions = New LnsFunctions
 
-        ' Scopes 1 and 2 are left to the base class. Other scopes are registered through
-        ' LnsFunctions, and only when both the server and the system references are set.
-        If plugInCommand.Scope = 1 Or plugInCommand.Scope = 2 Then
+        ' All apps in the object server or in the system are left to the base class. Other scopes
+        ' are registered through LnsFunctions, and only when both the server and the system
+        ' references are set.
+        If plugInCommand.Scope = Echelon.LNS.Plugin.ComponentAppScope.AllAppsInObjectserver Or plugInCommand.Scope = Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem Then
             Return MyBase.PreRegisterPluginCommand(plugInCommand)
         End If
 
@@ -635,9 +636,9 @@ Public Class PlugInFrameworkObject
         InitializeLocalLnsObjects()
         mobjLnsFunctions = New LnsFunctions
 
-        ' Same split as in PreRegisterPluginCommand: scopes 1 and 2 go to the base class, and
-        ' other scopes are removed through LnsFunctions.
-        If plugInCommand.Scope = 1 Or plugInCommand.Scope = 2 Then
+        ' Same split as in PreRegisterPluginCommand: all apps in the object server or in the
+        ' system go to the base class, and other scopes are removed through LnsFunctions.
+        If plugInCommand.Scope = Echelon.LNS.Plugin.ComponentAppScope.AllAppsInObjectserver Or plugInCommand.Scope = Echelon.LNS.Plugin.ComponentAppScope.AllAppsInSystem Then
             Return MyBase.PreUnregisterPluginCommand(plugInCommand)
         End If
 
