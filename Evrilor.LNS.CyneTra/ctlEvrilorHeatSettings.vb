@@ -683,13 +683,14 @@ Friend Class ctlEvrilorHeatSettings
     End Function
 
     Public Sub SetMgmtMode(ByRef device As Device, ByVal mgmtMode As Interop.LnsConstMgmtModes)
-        ' The starting value is lnsStateInvalid, so a state that cannot be read falls into the offline branch.
+        ' The starting value is lnsStateInvalid, so a state that cannot be read falls into the
+        ' offline branch.
         Dim state As Interop.LnsConstDeviceStates = Interop.LnsConstDeviceStates.lnsStateInvalid
         Dim devConnected As Boolean = False
 
         Select Case mgmtMode
-            ' Only lnsMgmtModePropagateConfigUpdates counts as on-net. Every other mode shows off-net and offline without
-            ' reading the device state.
+            ' Only lnsMgmtModePropagateConfigUpdates counts as on-net. Every other mode shows off-net
+            ' and offline without reading the device state.
             Case Interop.LnsConstMgmtModes.lnsMgmtModePropagateConfigUpdates ' Onnet
                 picMgmtMode.Image = My.Resources.Onnet_24
                 lblMgmtModeText.Text = GetStringResource("frmMain.ctlEvrilorSensorSettings.lblMgmtModeText.Onnet", True, True)

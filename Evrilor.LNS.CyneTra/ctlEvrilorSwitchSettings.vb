@@ -327,8 +327,8 @@ Friend Class ctlEvrilorSwitchSettings
         ' set the icons for setting the pending mgmt mode and the device state
 
         Dim blnEnableControls As Boolean = False
-        ' lnsStateInvalid marks "state unknown". If reading State fails, it stays lnsStateInvalid, is not online, and the
-        ' device is shown offline.
+        ' lnsStateInvalid marks "state unknown". If reading State fails, it stays lnsStateInvalid, is
+        ' not online, and the device is shown offline.
         Dim enumDeviceState As LnsConstDeviceStates = LnsConstDeviceStates.lnsStateInvalid
 
         Select Case mgmtMode

@@ -172,11 +172,11 @@ Friend Class ctlWRF07Outputs
 		If ReadControl(cboUCPTgeneralCP20, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblDigitalOutputSettings.Text, lblUCPTgeneralCP20.Text, cboUCPTgeneralCP20.Text))
 		End If
-		If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
+		If ReadControl(cboUCPTgeneralCP21, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP21) = True Then
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblDigitalOutputSettings.Text, lblUCPTgeneralCP21.Text, cboUCPTgeneralCP21.Text))
 		End If
 		
-		If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP20) = True Then
+		If ReadControl(cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, strUCPTgeneralCP22) = True Then
 			' The analog list is printed under the analog heading, unlike the two digital lists.
 			objDeviceInformation.Parameters.Add(New General.Value(DirectCast(objDevice.AppDevice, Echelon.LNS.Interop.ILcaAppDevice).Name, lblHeadline.Text, lblAnalogOutputSettings.Text, lblUCPTgeneralCP22.Text, cboUCPTgeneralCP22.Text))
 		End If

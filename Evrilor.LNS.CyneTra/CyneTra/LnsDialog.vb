@@ -1224,7 +1224,7 @@ Namespace CyneTra
             ' This is the share of the busy-form bar added after each write step: the eight calls
             ' every device makes, the five Thanos and ten 07 pages where the device has them, and
             ' one per sensor, transmitter, switch, open loop and LED.
-            sngProgressValue = 100 / (8 + If(mobjDevice.TvwDevice = "thanos_scc", 5, 0) + If(mobjDevice.TvwDevice = "07_scc_2di_2o" OrElse mobjDevice.TvwDevice = "07_scc_4di", 10, 0) _
+            sngProgressValue = 100 / (8 + If(device.TvwDevice = "thanos_scc", 5, 0) + If(device.TvwDevice = "07_scc_2di_2o" OrElse device.TvwDevice = "07_scc_4di", 10, 0) _
                 + device.Sensors.Count + device.Transmitters.Count + device.Switchs.Count + device.OpenLoops.Count + device.Leds.Count)
 
             mfrmMain.ctlEvrilorGeneral.WriteValues(device, WhenChangedOnly, WhenCheckedOnly)

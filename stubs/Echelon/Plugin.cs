@@ -249,8 +249,8 @@ namespace Echelon.LNS.Plugin
                 return;
             }
             var plugin = (PluginObjectBase)Activator.CreateInstance(this.initializers[0]);
-            plugin.NetworkName = args.Length > 2 ? args[2] : plugin.Lca.Networks[1].Name;
-            plugin.SendCommand(EnumCommandIds.Configure, EnumClassIds.AppDevice, args.Length > 1 ? args[1] : null);
+            plugin.NetworkName = network.Name;
+            plugin.SendCommand(EnumCommandIds.Configure, EnumClassIds.AppDevice, args[1]);
             if (plugin.PluginForm != null && !plugin.PluginForm.IsDisposed) Application.Run(plugin.PluginForm);
         }
 
