@@ -1117,6 +1117,8 @@ Public Class PlugInConfiguration
             ' discarded.
             SaveProperties = False
             Exit Function
+        Finally
+            If mywrtr IsNot Nothing Then mywrtr.Close()
         End Try
 
         SaveProperties = True
@@ -1141,6 +1143,8 @@ Public Class PlugInConfiguration
             ' properties.
             GetLanguageLCID = CInt(regKey.GetValue(languageEntry, Nothing))
         Catch ex As Exception
+        Finally
+            If regKey IsNot Nothing Then regKey.Close()
         End Try
 
     End Function
