@@ -388,7 +388,7 @@ Partial Friend Class frmMain
 
     Private Sub tsmiDocumentation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiDocumentation.Click
 
-        ' Any failure, such as a missing file or no device, is ignored without a message.
+        ' Any failure, such as a missing file or no device, is shown to the user in a message.
         Try
 
 
@@ -397,7 +397,7 @@ Partial Friend Class frmMain
             Process.Start(gobjStrings.NormPath(My.Application.Info.DirectoryPath) & mobjDevice.Help)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -226,9 +226,10 @@ Public Class WindowTests
         ProgramDriver.RunProgram({ProgramDriver.CopySample(), "SCC 4DI"},
             Sub(form)
                 strHelp = CType(form.GetType().GetField("mobjDevice", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), Evrilor.LNS.Device).Help
-                ' Without a PDF viewer (Mono) the command's own error path keeps the window open.
+                ' Without a PDF viewer (Mono) the command's own error path shows its message.
                 Main(form).tsmiDocumentation.PerformClick()
             End Sub,
+            ProgramDriver.Answer("OK"),
             ProgramDriver.CloseWindow("frmMain"))
 
         Assert.Equal("07_scc_4di_1033.pdf", strHelp)
