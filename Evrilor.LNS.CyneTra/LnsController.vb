@@ -1110,7 +1110,7 @@ Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDe
   ' language maps to its own file name.
   Device.Help = ControllerTemplate.Help & "_" & gclsLanguage.LCID & ".pdf"
   Device.TvwDevice = ControllerTemplate.TvwDevice
-  Return True
+  Return Not InitializeObject
 
 End Function
 
