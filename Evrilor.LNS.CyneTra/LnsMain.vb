@@ -309,7 +309,7 @@ Public Class LnsMain
 
         End With
 
-        Return True
+        Return Not error_
 
     End Function
 
