@@ -1177,7 +1177,7 @@ Public Class LnsNodeObject
         'Development remark:
         'Only Initialize Lonmark or NodeObject, do not try set a value on both!
         'Setting a value on both can result in a stack overflow ERROR!
-        InitFailed = False 'Reset failure flag; it is set when an item initialization fails. Fail will have no feedback to client.
+        InitFailed = False 'Reset failure flag; it is set when an item initialization fails. Fail is reported to client through the result.
         ' Every later step reads DeviceTemplate and its NodeObject, so the device's program ID
         ' must have a matching entry in DeviceTemplates.
         DeviceTemplate = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
@@ -1463,9 +1463,8 @@ Public Class LnsNodeObject
             Device.TvwDevice = DeviceTemplate.TvwDevice
 
         End With
-        ' InitFailed is not part of the result, so callers receive True even when one or more
-        ' GetObject calls returned False.
-        Return True
+        ' Callers receive False when one or more GetObject calls returned False.
+        Return Not InitFailed
     End Function
 
     ''' <summary>
