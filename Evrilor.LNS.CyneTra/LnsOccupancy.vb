@@ -119,7 +119,7 @@ Public Class LnsOccupancy
         Device.Help = dtExp.Help & "_" & gclsLanguage.LCID & ".pdf"
         Device.TvwDevice = dtExp.TvwDevice
 
-        Return True
+        Return Not blnError
     End Function
 
     ''' <summary>
