@@ -286,7 +286,9 @@ Public Class LnsSwitchs
             For Index = 0 To .Count - 1
                 ' Index is passed as ConsecutiveNumber, so the template order fixes each switch's
                 ' number.
-                Me.Add(New LnsSwitch(AppDevice, .Item(Index), Index, Device))
+                Dim NewSwitch As New LnsSwitch()
+                If Not NewSwitch.InitializeObject(AppDevice, .Item(Index), Index, Device) Then errFlag = True
+                Me.Add(NewSwitch)
             Next
         End With
 
