@@ -385,7 +385,9 @@ Public Class LnsTransmitters
                 ' Every transmitter gets the same AppDevice and Device. Its position in the
                 ' template is not passed on, so only the list order tells transmitters of one
                 ' device apart.
-                Me.Add(New LnsTransmitter(AppDevice, .Item(Index), Device))
+                Dim NewTransmitter As LnsTransmitter = New LnsTransmitter()
+                If Not NewTransmitter.InitializeObject(AppDevice, .Item(Index), Device) Then errFlag = True
+                Me.Add(NewTransmitter)
             Next
         End With
 
