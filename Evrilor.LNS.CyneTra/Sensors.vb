@@ -53,7 +53,9 @@ Public Class LnsOpenLoops
         ActDeviceTemplate = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
         With ActDeviceTemplate.OpenLoops
             For Zaehler = 0 To .Count - 1
-                Add(New LnsOpenLoop(AppDevice, .Item(Zaehler), Zaehler, Device))
+                Dim NewOpenLoop As New LnsOpenLoop
+                If Not NewOpenLoop.InitializeObject(AppDevice, .Item(Zaehler), Zaehler, Device) Then blnError = True
+                Add(NewOpenLoop)
             Next
         End With
 
@@ -590,7 +592,9 @@ Public Class LnsSensors
         ActDeviceTemplate = DeviceTemplates.ItemByProgramId(AppDevice.ProgramId)
         With ActDeviceTemplate.Sensors
             For Zaehler = 0 To .Count - 1
-                Add(New LnsSensor(AppDevice, .Item(Zaehler), Zaehler, Device))
+                Dim NewSensor As New LnsSensor
+                If Not NewSensor.InitializeObject(AppDevice, .Item(Zaehler), Zaehler, Device) Then blnError = True
+                Add(NewSensor)
             Next
         End With
 
