@@ -229,6 +229,10 @@ Imports System.Xml
             writer.Close()
         Catch ex As Exception
             Return False
+        Finally
+            If writer IsNot Nothing Then
+                writer.Close()
+            End If
         End Try
 
         Return True
