@@ -376,9 +376,9 @@ Partial Friend Class ctlEvrilorControlSettings
         chkMonitoring.Enabled = EnableMonitoring
 
         ' Needs CreateMonitorSet to have run first, because mobjLonMarkObject is set there. The
-        ' hold-off button follows the monitoring state only when nviHeatPriSlave is available.
+        ' hold-off button follows the monitoring state only when nviEnergyHoldOff is available.
         ' Otherwise its enabled state is left as it was.
-        If mobjLonMarkObject.nviHeatPriSlave.Available Then
+        If mobjLonMarkObject.nviEnergyHoldOff.Available Then
             btnnviEnergyHoldOff.Enabled = EnableMonitoring
         End If
 
@@ -508,14 +508,14 @@ Partial Friend Class ctlEvrilorControlSettings
 
     ''' <summary>
     ''' The text is written as a formatted value straight to the input's data point. Any error is
-    ''' swallowed and nothing is written, for example text the data point rejects or no data point
-    ''' yet.
+    ''' shown in a message box and nothing is written, for example text the data point rejects or
+    ''' no data point yet.
     ''' </summary>
     Private Sub btnnviEnergyHoldOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviEnergyHoldOff.Click
         Try
             mdtpnviEnergyHoldOff.FormattedValue = txtnviEnergyHoldOff.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -523,7 +523,7 @@ Partial Friend Class ctlEvrilorControlSettings
         Try
             mdtpnviDewPtSensor.FormattedValue = txtnviDewPtSensor.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -531,7 +531,7 @@ Partial Friend Class ctlEvrilorControlSettings
         Try
             mdtpnviApplicMode.FormattedValue = SCPThvacModeSelection_to_SCPThvacMode(CStr(CType(cbonviApplicMode.SelectedItem, ComboBoxItem).Value))
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
