@@ -86,7 +86,7 @@ Partial Friend Class ctlEvrilorFanSettings
             ' and WriteValues converts it back before writing.
             UpdateControl(Me.lblUCPTfanAccByCtr, Me.cboUCPTfanAccByCtr, objLonMarkObject.UCPTfanAccByCtr.Available, UCPTfanAccByCtr_to_UCPTfanAccByCtrSelection(objLonMarkObject.UCPTfanAccByCtr.FormattedValue), 0, 0, 1, Nothing)
         Else
-            UpdateControl(Me.lblUCPTfanSpdStages, Me.cboUCPTfanSpdStages, objLonMarkObject.UCPTfanSpdStages.Available, objLonMarkObject.UCPTfanSpdStages.FormattedValuePending, 0, 65535, 0, Nothing)
+            UpdateControl(Me.lblUCPTfanSpdStages, Me.cboUCPTfanSpdStages, objLonMarkObject.UCPTfanSpdStages.Available, objLonMarkObject.UCPTfanSpdStages.FormattedValuePending, 0, 0, 3, Nothing)
             UpdateControl(Me.lblUCPTfanTimingMinOnTime, Me.nudUCPTfanTimingMinOnTime, objLonMarkObject.UCPTfanTiming.Available, gobjStrings.GetString(objLonMarkObject.UCPTfanTiming.FormattedValuePending, 3, ";"), 0, 65535, 0, Nothing)
             UpdateControl(Me.lblUCPTfanAccByCtr, Me.cboUCPTfanAccByCtr, objLonMarkObject.UCPTfanAccByCtr.Available, UCPTfanAccByCtr_to_UCPTfanAccByCtrSelection(objLonMarkObject.UCPTfanAccByCtr.FormattedValuePending), 0, 0, 1, Nothing)
         End If
@@ -597,7 +597,7 @@ Partial Friend Class ctlEvrilorFanSettings
             ' mdtpnviFanSpeedCmd is set only by CreateMonitorSet.
             mdtpnviFanSpeedCmd.FormattedValue = Me.txtnviFanSpeedCmd.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -607,7 +607,7 @@ Partial Friend Class ctlEvrilorFanSettings
             ' CreateMonitorSet.
             mdtpnviFanSpeedCtrl.FormattedValue = Me.txtnviFanSpeedCtrl.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
