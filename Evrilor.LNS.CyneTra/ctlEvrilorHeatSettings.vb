@@ -121,7 +121,10 @@ Friend Class ctlEvrilorHeatSettings
 
         objLONMarkObject.SCPTsetPnts.ReadValue()
         objLONMarkObject.UCPTspAntiFreez.ReadValue()
-        objLONMarkObject.SCPTsetPnts.ReadValue()
+        objLONMarkObject.UCPTheatMax.ReadValue()
+        objLONMarkObject.UCPTheatXp.ReadValue()
+        objLONMarkObject.UCPTheatTn.ReadValue()
+        objLONMarkObject.UCPTheatMinDay.ReadValue()
 
         objLONMarkObject.UCPTfanStageLev.ReadValue()
 
@@ -424,11 +427,11 @@ Friend Class ctlEvrilorHeatSettings
         Try
             ' mdtpnviHeatPriSlave stays Nothing unless CreateMonitorSet has passed it to
             ' AddNvMonitorPoint. Any failure here, including text the data point rejects, is
-            ' swallowed and the user is not told.
+            ' shown in a message box.
             mdtpnviHeatPriSlave.FormattedValue = txtnviHeatPriSlave.Text
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
         End Try
     End Sub
 
