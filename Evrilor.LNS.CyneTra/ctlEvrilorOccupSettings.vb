@@ -452,11 +452,11 @@ Friend Class ctlEvrilorOccupSettings
     Private Sub btnnviOccSensor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviOccSensor.Click
         Try
             ' The text is passed to the network variable as entered. A rejected value or a missing
-            ' data point is dropped without a message.
+            ' data point is shown in a message box.
             mdtpnviOccSensor.FormattedValue = txtnviOccSensor.Text
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -466,7 +466,7 @@ Friend Class ctlEvrilorOccupSettings
             mdtpnviOccManCmd.FormattedValue = txtnviOccManCmd.Text
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
