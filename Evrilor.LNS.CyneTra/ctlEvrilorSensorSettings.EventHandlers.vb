@@ -228,6 +228,7 @@ Partial Friend Class ctlEvrilorSensorSettings
 
         'get the index of selected item
         itmSelected = CType(cboUCPTdeviceType.SelectedItem, ComboBoxItem)
+        If itmSelected Is Nothing Then Exit Sub
         ' Value is the device type code carried by the item, not its list position. All Select
         ' Case blocks below test that code.
         lngItemIndex = itmSelected.Value
@@ -432,13 +433,13 @@ Partial Friend Class ctlEvrilorSensorSettings
                 UpdateControl(lblnvoMultiOut_1, _
                                    cboSNVTnvoMultiOut_1, _
                                    .nvoMultiOut_1.Available, _
-                                   .nvoMultiOut_1.NetworkVariable.SnvtId, 0, _
+                                   If(.nvoMultiOut_1.Available, .nvoMultiOut_1.NetworkVariable.SnvtId, Nothing), 0, _
                                    255, 95, Nothing)
                 CheckStateOfNvoMultiOut_1(mobjLonMarkObject)
                 UpdateControl(lblnvoMultiOut_2, _
                                    cboSNVTnvoMultiOut_2, _
                                    .nvoMultiOut_2.Available, _
-                                   .nvoMultiOut_2.NetworkVariable.SnvtId, 0, _
+                                   If(.nvoMultiOut_2.Available, .nvoMultiOut_2.NetworkVariable.SnvtId, Nothing), 0, _
                                    255, 95, Nothing)
                 CheckStateOfNvoMultiOut_2(mobjLonMarkObject)
 
@@ -536,10 +537,11 @@ Partial Friend Class ctlEvrilorSensorSettings
 
         Try
             ' The text is handed to LNS as a formatted value to parse and send. An exception
-            ' is caught and nothing is shown, so the text box keeps the entered text.
+            ' is caught and its message is shown, so the text box keeps the entered text.
             mdtpnviMultiOut_1_Fb.FormattedValue = txtnviMultiOut_1_Fb.Text
 
         Catch excError As System.Exception
+            MsgBox(excError.Message)
         End Try
 
     End Sub
@@ -553,6 +555,7 @@ Partial Friend Class ctlEvrilorSensorSettings
             mdtpnviMultiOut_2_Fb.FormattedValue = txtnviMultiOut_2_Fb.Text
 
         Catch excError As System.Exception
+            MsgBox(excError.Message)
         End Try
 
     End Sub
