@@ -110,6 +110,7 @@ Partial Class ctlEvrilorSensorSettings
         ' dialog result.
         If Not Me.ControlLearnProcess(True, lstrErrorMessage) Then
             System.Windows.Forms.MessageBox.Show(modDefinitions.gobjStrings.PlaceHolder(modDefinitions.GetStringResource("frmMain.ctlEvrilorSensorSettings.GeneralSettings.Message03", True, False), lstrErrorMessage), Me.mfrmMain.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            If Not modLNS.gmstLearn Is Nothing Then Call modLNS.gmstLearn.Disable()
             Exit Sub
         End If
 
