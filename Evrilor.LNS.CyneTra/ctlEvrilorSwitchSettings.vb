@@ -471,10 +471,11 @@ Friend Class ctlEvrilorSwitchSettings
         ' send a new value to the LonMark function block
 
         Try
-            ' Any failure is swallowed without feedback. That includes text the data point rejects
+            ' Any failure is shown in a message box. That includes text the data point rejects
             ' and mdtpnviSwitchFb still being Nothing.
             Me.mdtpnviSwitchFb.FormattedValue = Me.txtnviSwitchFb.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
