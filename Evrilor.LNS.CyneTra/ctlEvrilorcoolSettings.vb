@@ -155,6 +155,11 @@ Friend Class ctlEvrilorcoolSettings
 
         objLonMarkObject.UCPTspEditDelta.ReadValue()
 
+        objLonMarkObject.UCPTcoolMax.ReadValue()
+        objLonMarkObject.UCPTcoolXp.ReadValue()
+        objLonMarkObject.UCPTcoolTn.ReadValue()
+        objLonMarkObject.UCPTcoolMinDay.ReadValue()
+
         objLonMarkObject.SCPTsetPnts.ReadValue()
         objLonMarkObject.UCPTfanStageLev.ReadValue()
 
@@ -660,9 +665,10 @@ Friend Class ctlEvrilorcoolSettings
     Private Sub btnnviCoolPriSlave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviCoolPriSlave.Click
         Try
             ' The text is passed to the data point unchanged. Any exception, including a missing
-            ' data point, is discarded without notice.
+            ' data point, is shown in a message box.
             mdtpnviCoolPriSlave.FormattedValue = txtnviCoolPriSlave.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
