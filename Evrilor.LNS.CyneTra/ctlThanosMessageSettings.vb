@@ -597,56 +597,64 @@ Friend Class ctlThanosMessageSettings
     End Sub
 
     ''' <summary>
-    ''' The assignment to the data point is the only write step. Any exception is dropped without
-    ''' feedback, including the one for a data point that was never set because CreateMonitorSet did
+    ''' The assignment to the data point is the only write step. Any exception is shown in a message
+    ''' box, including the one for a data point that was never set because CreateMonitorSet did
     ''' not run.
     ''' </summary>
     Private Sub btnnviMessage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage1.Click
         Try
             mdtpnviMessage1.FormattedValue = txtnviMessage1.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage2.Click
         Try
             mdtpnviMessage2.FormattedValue = txtnviMessage2.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage3.Click
         Try
             mdtpnviMessage3.FormattedValue = txtnviMessage3.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage4.Click
         Try
             mdtpnviMessage4.FormattedValue = txtnviMessage4.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage5.Click
         Try
             mdtpnviMessage5.FormattedValue = txtnviMessage5.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage6.Click
         Try
             mdtpnviMessage6.FormattedValue = txtnviMessage6.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage7.Click
         Try
             mdtpnviMessage7.FormattedValue = txtnviMessage7.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviMessage8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMessage8.Click
         Try
             mdtpnviMessage8.FormattedValue = txtnviMessage8.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
