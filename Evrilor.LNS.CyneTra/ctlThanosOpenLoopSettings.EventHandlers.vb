@@ -90,6 +90,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
         ' previous block's error handling.
         cbi = cboSNVTnvoSetpt_Offset.SelectedItem
         nSnvtIDnvoSetpt_Offset = cbi.Value
+        bError = False
 
 
         '#########################################################################################################
@@ -153,6 +154,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
         ' The selection is read again after the nvoSetpt_Effect block.
         cbi = cboSNVTnvoSetpt_Offset.SelectedItem
         nSnvtIDnvoSetpt_Offset = cbi.Value
+        bError = False
 
         '#########################################################################################################
         If Not mmst Is Nothing Then
@@ -209,6 +211,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
         ' The selection is read again after the nviSetpt_Offset block.
         cbi = cboSNVTnvoSetpt_Offset.SelectedItem
         nSnvtIDnvoSetpt_Offset = cbi.Value
+        bError = False
 
 
         '#########################################################################################################
