@@ -291,6 +291,10 @@ Friend Class ctlWRF07CoolSettings
       .SCPTsetPnts.ReadValue()
       .UCPTfanStageLev.ReadValue()
 
+      .UCPTcoolMax.ReadValue()
+      .UCPTcoolXp.ReadValue()
+      .UCPTcoolTn.ReadValue()
+      .UCPTcoolMinDay.ReadValue()
       .UCPTcoolMinNight.ReadValue()
 
       UpdateControls(objDevice, False)
@@ -1384,7 +1388,7 @@ Friend Class ctlWRF07CoolSettings
 
   ''' <summary>
   ''' Writes the typed text to the input variable through the data point kept when the monitor set
-  ''' was built. Invalid text, or a data point that was never set, is silently ignored.
+  ''' was built. Invalid text, or a data point that was never set, is shown to the user.
   ''' </summary>
   Private Sub btnnviCoolPriSlave_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) _
@@ -1394,6 +1398,7 @@ Friend Class ctlWRF07CoolSettings
       mdtpnviCoolPriSlave.FormattedValue = _
       txtnviCoolPriSlave.Text
     Catch exc As Exception
+      MsgBox(exc.Message)
     End Try
 
   End Sub
