@@ -64,7 +64,13 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
                 '------------------------------------------------------------------------------------------
                 'CPT_FAN_TIMING
                 '------------------------------------------------------------------------------------------
+                UpdateControl(lblUCPTfanTimingLeadTime, nudUCPTfanTimingLeadTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValue, 1, ";"),
+                              0, 65535, 0, Nothing)
+                UpdateControl(lblUCPTfanTimingFollowUpTime, nudUCPTfanTimingFollowUpTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValue, 2, ";"),
+                              0, 65535, 0, Nothing)
                 UpdateControl(lblUCPTfanTimingMinOnTime, nudUCPTfanTimingMinOnTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValue, 3, ";"),
+                              0, 65535, 0, Nothing)
+                UpdateControl(lblUCPTfanTimingMinOffTime, nudUCPTfanTimingMinOffTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValue, 4, ";"),
                               0, 65535, 0, Nothing)
             Else
                 '------------------------------------------------------------------------------------------
@@ -72,11 +78,17 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
                 '0 = Automatik, 1 = Aus, 2 = Kleine Stufe, 3 = Große Stufe
                 '------------------------------------------------------------------------------------------
                 UpdateControl(lblUCPTfanSpdStages, cboUCPTfanSpdStages, .UCPTfanSpdStages.Available, .UCPTfanSpdStages.FormattedValuePending,
-                              0, 65535, 0, Nothing)
+                              0, 0, 3, Nothing)
                 '------------------------------------------------------------------------------------------
                 'CPT_FAN_TIMING
                 '------------------------------------------------------------------------------------------
+                UpdateControl(lblUCPTfanTimingLeadTime, nudUCPTfanTimingLeadTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValuePending, 1, ";"),
+                              0, 65535, 0, Nothing)
+                UpdateControl(lblUCPTfanTimingFollowUpTime, nudUCPTfanTimingFollowUpTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValuePending, 2, ";"),
+                              0, 65535, 0, Nothing)
                 UpdateControl(lblUCPTfanTimingMinOnTime, nudUCPTfanTimingMinOnTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValuePending, 3, ";"),
+                              0, 65535, 0, Nothing)
+                UpdateControl(lblUCPTfanTimingMinOffTime, nudUCPTfanTimingMinOffTime, .UCPTfanTiming.Available, gobjStrings.GetString(.UCPTfanTiming.FormattedValuePending, 4, ";"),
                               0, 65535, 0, Nothing)
             End If
         End With
@@ -450,10 +462,11 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
     Private Sub btnnviFanSpeedCmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviFanSpeedCmd.Click
         Try
             ' The text is assigned unchanged as the data point's formatted value. Any exception,
-            ' including text that cannot be parsed or no data point yet, is dropped without a
-            ' message.
+            ' including text that cannot be parsed or no data point yet, is shown in a message
+            ' box.
             mdtpnviFanSpeedCmd.FormattedValue = txtnviFanSpeedCmd.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviFanSpeedCtrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviFanSpeedCtrl.Click
@@ -461,6 +474,7 @@ Friend Class ctlWRF07FanSettings : Inherits System.Windows.Forms.UserControl
             ' Same as the command button, for nviFanSpeedCtrl.
             mdtpnviFanSpeedCtrl.FormattedValue = txtnviFanSpeedCtrl.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub New(ByRef objMainForm As CyneTra.frmMain)

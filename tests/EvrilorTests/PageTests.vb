@@ -123,6 +123,22 @@ Public Class PageTests
         Assert.False(blnChanged)
     End Sub
 
+    ''' <summary>The 07 fan page shows every field of the device's fan timing, so a write sends them back unchanged.</summary>
+    <Fact>
+    Public Sub Open07FanPage_ShowsEveryFanTimingField()
+        Dim strDatabase As String = ProgramDriver.CopySample()
+        File.WriteAllText(strDatabase, File.ReadAllText(strDatabase).Replace("0.0;0.0;30.0;0.0", "5.0;10.0;30.0;20.0"))
+        Dim decShown As Decimal() = Nothing
+        ProgramDriver.RunProgram({strDatabase, "SCC 2DI 2O"},
+            Sub(form)
+                With Main().ctlWRF07FanSettings
+                    decShown = {.nudUCPTfanTimingLeadTime.Value, .nudUCPTfanTimingFollowUpTime.Value, .nudUCPTfanTimingMinOnTime.Value, .nudUCPTfanTimingMinOffTime.Value}
+                End With
+            End Sub,
+            Sub(form) Main().Dispose())
+        Assert.Equal({5D, 10D, 30D, 20D}, decShown)
+    End Sub
+
     <Fact>
     Public Sub Mark_AChangedFieldTurnsRedAndBack()
         Dim strColors As String = Nothing
