@@ -147,7 +147,8 @@ Friend Class ctlWRF07HeatSettings
 
             .UCPTspAntiFreez.ReadValue()
 
-            .SCPTsetPnts.ReadValue()
+            .UCPTheatXp.ReadValue()
+            .UCPTheatTn.ReadValue()
             .UCPTfanStageLev.ReadValue()
             .UCPTreheatLevel.ReadValue()
             .UCPTheatMinDay.ReadValue()
@@ -880,11 +881,11 @@ ReadControl(nudUCPTfanStageLevHeatStg3, objLonMarkObject.UCPTfanStageLev.Availab
 
         Try
 
-            ' Any exception here is dropped without a message, including when mdtpnviHeatPriSlave
+            ' Any exception here is shown in a message box, including when mdtpnviHeatPriSlave
             ' was never set.
             mdtpnviHeatPriSlave.FormattedValue = txtnviHeatPriSlave.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
