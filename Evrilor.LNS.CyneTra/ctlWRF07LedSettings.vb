@@ -76,7 +76,7 @@ Partial Friend Class ctlWRF07LedSettings
             If Not PendingValue Then
                 UpdateControl(Me.lblUCPTledConfig, Me.cboUCPTledConfig, .UCPTledConfig.Available, .UCPTledConfig.FormattedValue)
             Else
-                UpdateControl(Me.lblUCPTledConfig, Me.cboUCPTledConfig, .UCPTledConfig.Available, .UCPTledConfig.FormattedValue)
+                UpdateControl(Me.lblUCPTledConfig, Me.cboUCPTledConfig, .UCPTledConfig.Available, .UCPTledConfig.FormattedValuePending)
             End If
 
         End With
@@ -380,11 +380,11 @@ Partial Friend Class ctlWRF07LedSettings
 
     Private Sub btnnviLED_sw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLED_sw.Click
         Try
-            ' If monitoring was never set up, mdtpnviLED_sw is Nothing, and the write is dropped
-            ' inside the Try without a message.
+            ' If monitoring was never set up, mdtpnviLED_sw is Nothing, and the resulting
+            ' exception message is shown to the user.
             mdtpnviLED_sw.FormattedValue = Me.txtnviLED_sw.Text
         Catch exp As Exception
-            'Hide
+            MsgBox(exp.Message)
         End Try
 
     End Sub
@@ -392,7 +392,7 @@ Partial Friend Class ctlWRF07LedSettings
         Try
             mdtpnviLED_occ.FormattedValue = Me.txtnviLED_occ.Text
         Catch exp As Exception
-            'Hide
+            MsgBox(exp.Message)
         End Try
 
     End Sub
