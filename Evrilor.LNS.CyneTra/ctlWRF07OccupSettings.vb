@@ -619,10 +619,10 @@ Friend Class ctlWRF07OccupSettings
         Try
             ' The typed text is passed to the data point as a formatted value. Any failure,
             ' including text that cannot be parsed or a data point that was never created, is
-            ' ignored silently and the box keeps what was typed.
+            ' shown to the user and the box keeps what was typed.
             mdtpnviOccManCmd.FormattedValue = Me.txtnviOccManCmd.Text
         Catch objException As Exception
-
+            MsgBox(objException.Message)
         End Try 'Write the value
 
     End Sub
@@ -631,11 +631,11 @@ Friend Class ctlWRF07OccupSettings
         ' Add +Schreiben Button for nviOccManCmd, nviOccSensor
 
         Try
-            ' Same behaviour as for nviOccManCmd: text the data point rejects is dropped without a
+            ' Same behaviour as for nviOccManCmd: text the data point rejects is reported with a
             ' message.
             mdtpnviOccSensor.FormattedValue = Me.txtnviOccSensor.Text
         Catch objException As Exception
-
+            MsgBox(objException.Message)
         End Try 'Write the value
 
     End Sub
