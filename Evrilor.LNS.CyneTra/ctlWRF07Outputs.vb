@@ -98,9 +98,11 @@ Friend Class ctlWRF07Outputs
 			UpdateControl(lblUCPTgeneralCP22, cboUCPTgeneralCP22, objLNSController.UCPTgeneralCP2.Available, CStr((SNVTstate_to_Integer(objLNSController.UCPTgeneralCP2.FormattedValuePending) >> 2) And 1), 0D, 65535D, 1D, Nothing)
 			
 		End If
-		' This only hides the hint. The method never makes it visible again.
+		' The hint is hidden when UCPTgeneralCP2 is unavailable, and shown otherwise.
 		If objLNSController.UCPTgeneralCP2.Available = False Then
 			lblHint.Visible = False
+		Else
+			lblHint.Visible = True
 		End If
 		
 		objLNSController = Nothing
