@@ -137,7 +137,7 @@ Friend Class ctlWRF07TempSettings
         ' Unlike UpdateControls, this does not check for Nothing, so objDevice must be set.
         Dim lctrlLnsController As LnsController = objDevice.Controller
 
-        lctrlLnsController.SCPTmaxSendTime.ReadValue()
+        lctrlLnsController.SCPTminSendTime.ReadValue()
         lctrlLnsController.SCPTminDeltaTemp.ReadValue()
         lctrlLnsController.SCPToffsetTemp.ReadValue()
         lctrlLnsController.SCPTminDeltaTemp.ReadValue()
@@ -689,10 +689,10 @@ Ende:
     Private Sub btnnviSpaceTemp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSpaceTemp.Click
         Try
             ' The text is passed on as typed. Any error, such as a rejected value or no data point
-            ' yet, is swallowed with no message.
+            ' yet, is shown in a message box.
             mdtpnviSpaceTemp.FormattedValue = Me.txtnviSpaceTemp.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
