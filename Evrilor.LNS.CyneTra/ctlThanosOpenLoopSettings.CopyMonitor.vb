@@ -319,7 +319,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
         With objLonMarkObject
             If .nviMultiIn.Available Then
                 If .nviMultiIn.NetworkVariable.SnvtTypeIsModifiable = False Or .nviMultiIn.Bound = True Then
-                    lblnvoSetpt_Effect.Enabled = False
+                    lblnviMultiIn.Enabled = False
                     cboSNVTnviMultiIn.Enabled = False
                 End If
             End If
@@ -394,13 +394,13 @@ Partial Friend Class ctlThanosOpenLoopSettings
             If Not mobjLonMarkObject Is Nothing Then
 
                 UpdateControl(lblnvoSetpt_Offset, cboSNVTnvoSetpt_Offset, _
-                              .nvoSetpt_Offset.Available, .nvoSetpt_Offset.NetworkVariable.SnvtId, _
+                              .nvoSetpt_Offset.Available, If(.nvoSetpt_Offset.Available, .nvoSetpt_Offset.NetworkVariable.SnvtId, Nothing), _
                               0, 255, 95, Nothing)
                 CheckStateOfNvoSetpt_Offset(mobjLonMarkObject)
 
 
                 UpdateControl(lblnviMultiIn, cboSNVTnviMultiIn, _
-                          .nviMultiIn.Available, .nviMultiIn.NetworkVariable.SnvtId, _
+                          .nviMultiIn.Available, If(.nviMultiIn.Available, .nviMultiIn.NetworkVariable.SnvtId, Nothing), _
                           0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn(mobjLonMarkObject)
 
@@ -465,25 +465,27 @@ Partial Friend Class ctlThanosOpenLoopSettings
     End Sub
 
     ''' <summary>
-    ''' The text is parsed by the data point. Rejected text, or a missing data point, is ignored
-    ''' without telling the user.
+    ''' The text is parsed by the data point. Rejected text, or a missing data point, is shown in a
+    ''' message box.
     ''' </summary>
     Private Sub btnnviMultiIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviMultiIn.Click
         Try
             mdtpnviMultiIn.FormattedValue = txtnviMultiIn.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Same rule as the other write buttons: failures are swallowed and the box keeps the typed
-    ''' text.
+    ''' Same rule as the other write buttons: failures are shown in a message box and the box
+    ''' keeps the typed text.
     ''' </summary>
     Private Sub btnnviSetpt_Offset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetpt_Offset.Click
 
         Try
             mdtpnviSetpt_Offset.FormattedValue = txtnviSetpt_Offset.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -492,6 +494,7 @@ Partial Friend Class ctlThanosOpenLoopSettings
         Try
             mdtpnviSetpt_Basic.FormattedValue = txtnviSetpt_Basic.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
