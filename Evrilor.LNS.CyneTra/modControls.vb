@@ -22,6 +22,7 @@ Module modControls
         ' temporary values:
         Dim decimalMinimum As Decimal = Nothing
         Dim decimalMaximum As Decimal = Nothing
+        Dim conversionFailed As Boolean = False
         ' make control visible
         Try
             label.Visible = available
@@ -44,21 +45,33 @@ Module modControls
                         ' backup:
                         decimalMinimum = numericControl.Minimum
                         decimalMaximum = numericControl.Maximum
-                        ' set temporary maximum & minimum
-                        numericControl.Minimum = minValue
-                        numericControl.Maximum = maxValue
-                        ' result:
-                        numericControl.Value = CType(value, Decimal)
-                        ' now ensure minimum and maximum
-                        If numericControl.Value < decimalMinimum Or numericControl.Value > decimalMaximum Then
+                        Try
+                            ' set temporary maximum & minimum
+                            numericControl.Minimum = minValue
+                            numericControl.Maximum = maxValue
+                            ' result:
+                            numericControl.Value = CType(value, Decimal)
+                            ' now ensure minimum and maximum
+                            If numericControl.Value < decimalMinimum Or numericControl.Value > decimalMaximum Then
+                                numericControl.Value = fallbackValue
+                            End If
+                        Catch objException
+                            conversionFailed = True
+                        Finally
+                            ' re-set minimum & maximum:
+                            numericControl.Minimum = decimalMinimum
+                            numericControl.Maximum = decimalMaximum
+                        End Try
+                        If conversionFailed Then
                             numericControl.Value = fallbackValue
                         End If
-                        ' re-set minimum & maximum:
-                        numericControl.Minimum = decimalMinimum
-                        numericControl.Maximum = decimalMaximum
                     Case "ComboBox"
                         comboBoxControl = CType(control, ComboBox)
-                        SetComboBoxValue(comboBoxControl, CInt(value))
+                        Try
+                            SetComboBoxValue(comboBoxControl, CInt(value))
+                        Catch objException
+                            comboBoxControl.SelectedIndex = -1
+                        End Try
                         If comboBoxControl.SelectedIndex = -1 Then
                             SetComboBoxValue(comboBoxControl, CInt(fallbackValue))
                         End If
