@@ -66,9 +66,14 @@ Public Class FileFunctions
         lstrFileInfoStruc.Name = lobjFileInfo.Name
         ' Only the text after the last dot counts as the extension, so "report.v2.txt" gives
         ' Extension "txt".
-        lstrFileInfoStruc.Extension = mStringFunctions.GetStringFromBack(lobjFileInfo.Name, 1, ".")
-        ' The extra 1 also removes the dot, so "report.v2.txt" gives PureName "report.v2".
-        lstrFileInfoStruc.PureName = Microsoft.VisualBasic.Left(lstrFileInfoStruc.Name, Microsoft.VisualBasic.Len(lstrFileInfoStruc.Name) - Microsoft.VisualBasic.Len(lstrFileInfoStruc.Extension) - 1)
+        If Microsoft.VisualBasic.InStr(lobjFileInfo.Name, ".") > 0 Then
+            lstrFileInfoStruc.Extension = mStringFunctions.GetStringFromBack(lobjFileInfo.Name, 1, ".")
+            ' The extra 1 also removes the dot, so "report.v2.txt" gives PureName "report.v2".
+            lstrFileInfoStruc.PureName = Microsoft.VisualBasic.Left(lstrFileInfoStruc.Name, Microsoft.VisualBasic.Len(lstrFileInfoStruc.Name) - Microsoft.VisualBasic.Len(lstrFileInfoStruc.Extension) - 1)
+        Else
+            lstrFileInfoStruc.Extension = ""
+            lstrFileInfoStruc.PureName = lstrFileInfoStruc.Name
+        End If
 
         Return (lstrFileInfoStruc)
 
@@ -339,6 +344,11 @@ Public Class FileFunctions
 
         Do
             lstrLevelDirectory = mStringFunctions.GetString(directoryPath, lintLevel, "\")
+            ' An empty first segment means there is no drive to check.
+            If lintLevel = 1 AndAlso lstrLevelDirectory = Nothing Then
+                llngResult = True
+                Exit Do
+            End If
             ' VB compares an empty string equal to Nothing. An empty segment, such as the one
             ' after a trailing "\", therefore ends the walk just like running past the last
             ' segment.
@@ -447,6 +457,7 @@ Public Class FileFunctions
             End Try
             If Not llng_FileLength > 0 Then
                 lblnErrorOccured = True
+                lfst_FileToLoad.Close()
                 Return (Nothing)
             End If
 
@@ -458,10 +469,11 @@ Public Class FileFunctions
             Try
                 'load the file into the data array
                 lfst_FileToLoad.Read(larr_ReturnData, 0, CInt(llng_FileLength))
-                'close (well - it is not unloaded - but close!)
-                lfst_FileToLoad.Close()
             Catch Exception As Exception
                 lblnErrorOccured = True
+            Finally
+                'close (well - it is not unloaded - but close!)
+                lfst_FileToLoad.Close()
             End Try
             Return larr_ReturnData
         End If
