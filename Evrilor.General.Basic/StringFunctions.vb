@@ -105,9 +105,9 @@ Public Class StringFunctions
 
         Do Until lngPntNo > 5
             lngFoundPos = InStr(CInt(lngCounterLastPos + 1), text, ",", CompareMethod.Text)
-            lngLastPos = InStr(CInt(lngFoundPos + 1), text, ",", CompareMethod.Text)
+            lngLastPos = lngFoundPos
             If lngLastPos = 0 Then
-                lngLastPos = Len(text)
+                lngLastPos = Math.Max(Len(text), lngCounterLastPos) + 1
             End If
 
             Select Case lngPntNo
@@ -255,6 +255,7 @@ Public Class StringFunctions
         Dim lintPlaceHolderNumber As Long
         Dim varElement As Object
         Dim strLine As String
+        Dim lstrTag As String
 
         'init
         strLine = PlaceHolderString
@@ -271,8 +272,8 @@ Public Class StringFunctions
                 Do
                     'search for the next apearence of "%n" after the 
                     'respective start search position (starting position = 1)
-                    lintPercentPos = InStr(lintSeekReference, strLine, _
-                            "%" & LTrim(Str(lintPlaceHolderNumber)))
+                    lstrTag = "%" & LTrim(Str(lintPlaceHolderNumber))
+                    lintPercentPos = InStr(lintSeekReference, strLine, lstrTag)
                     ' A missing "%n" ends the whole substitution, so later arguments are not
                     ' applied even if their placeholders exist.
                     If lintPercentPos = 0 Then Exit For 'nothing found --> stop replacing
@@ -307,16 +308,17 @@ Public Class StringFunctions
                     '...we will check below if the found part happens to be
                     'a literal % within the string library.other wise the place
                     'holder will be replaced
-                    If ((lintPercentPos - lintFirstPercentPos) Mod 2) = 0 Then
+                    If ((lintPercentPos - lintFirstPercentPos) Mod 2) = 0 And _
+                     Not (Microsoft.VisualBasic.Mid$(strLine, lintPercentPos + Len(lstrTag), 1) Like "#") Then
                         'replacing PlaceHolder
                         strLine = Microsoft.VisualBasic.Left$(strLine, lintPercentPos - 1) & _
-                         varElement & Microsoft.VisualBasic.Mid$(strLine, lintPercentPos + 2)
+                         varElement & Microsoft.VisualBasic.Mid$(strLine, lintPercentPos + Len(lstrTag))
                         Exit Do
                     Else
                         'there is not a pair of preceding %-signs, so 
                         'the substitution string will be searched for after the
                         'occurance of %n
-                        lintSeekReference = lintPercentPos + 2
+                        lintSeekReference = lintPercentPos + Len(lstrTag)
                     End If
                 Loop
                 lintPlaceHolderNumber = lintPlaceHolderNumber + 1
