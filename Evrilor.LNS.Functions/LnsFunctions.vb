@@ -202,6 +202,7 @@ Public Class LnsFunctions
                     'rename the device template still having the program id
                     lnsDeviceTemplate.Name = strObjectName
                 End If
+                goon = True
             Else
                 'device template has not been found, search for the xif file
                 Dim searchDirectoryXifFiles() As String = Nothing
@@ -297,6 +298,9 @@ Public Class LnsFunctions
                     ' missing is ignored.
                     Try
                         Kill(xifPath & Mid(xifPureName, 1, Len(xifPureName)) & ".xfo")
+                    Catch ex
+                    End Try
+                    Try
                         Kill(xifPath & Mid(xifPureName, 1, Len(xifPureName)) & ".xfb")
                     Catch ex
                     End Try
@@ -309,7 +313,7 @@ Public Class LnsFunctions
                 End If
 
                 Try
-                    lnsDeviceTemplate = lnsDeviceTemplates.Add(.DeviceTemplateName, LcaDeviceGroupCode.LcaDeviceGroupCodeUser)
+                    lnsDeviceTemplate = lnsDeviceTemplates.Add(strObjectName, LcaDeviceGroupCode.LcaDeviceGroupCodeUser)
                 Catch ex
                 End Try
 
@@ -342,6 +346,7 @@ Public Class LnsFunctions
                             RaiseEvent Dialog(sender:=Me, e:=msgArgs)
                         Case Else
                             strMessage = New String() {.DeviceTemplateName, .ProgramId, path, CStr(comEx.ErrorCode), comEx.Message}
+                            msgArgs = New LnsMessageBoxEventArgs(DialogResult.None, strMessage, LnsMessageBoxEventArgs.enmLnsMessageBoxType.LnsMessageBoxErrGeneral)
                             msgArgs.LnsMessageBoxType = LnsMessageBoxEventArgs.enmLnsMessageBoxType.LnsMessageBoxErrGeneral
                             RaiseEvent Dialog(sender:=Me, e:=msgArgs)
                     End Select
@@ -354,7 +359,7 @@ Public Class LnsFunctions
                     RaiseEvent Dialog(sender:=Me, e:=msgArgs)
                     ' The template added at the start of import is removed again by its name,
                     ' so a half-imported template is not left in the database.
-                    lnsDeviceTemplates.Remove(.DeviceTemplateName)
+                    lnsDeviceTemplates.Remove(strObjectName)
                     goon = False
                 Else
                     goon = True
@@ -442,6 +447,8 @@ Public Class LnsFunctions
             ' error is swallowed.
             strLonWorksPath = reg.GetValue("LonWorks Path")
         Catch e
+        Finally
+            If reg IsNot Nothing Then reg.Close()
         End Try
 
         Return strLonWorksPath
@@ -484,6 +491,7 @@ Public Class LnsFunctions
             Next
 
             If boFound = False Then
+                lnsComponentApp = Nothing
                 If Len(plugInCommand.Name) = 0 Then
                     goon = False
                 Else

@@ -35,6 +35,19 @@ Public Class LnsFunctionsTests
         Assert.Equal("Other", objFunctions.CreateObjectName("Other", objApps, "(", ")"))
     End Sub
 
+    ''' <summary>A template of another program id that holds the name already: the new one is imported under the next free name.</summary>
+    <Fact>
+    Public Sub GetComponentApps_ImportsTheTemplateUnderAFreeName()
+        Dim strFolder As String = Nothing
+        Dim objLca As LcaClass = OpenDatabase(strFolder, "<DeviceTemplate Name=""dev"" ProgramId=""9FFFFF0500040402""/>")
+        WriteXif(Path.Combine(strFolder, "dev.xif"), "9F:FF:FF:05:00:04:04:01:0C:2D")
+        File.WriteAllText(Path.Combine(strFolder, "dev.xfb"), "<Xfb ProgramId=""" & ProgramId & """><Interface/></Xfb>")
+        Dim objCommand As New PluginCommand("Cmd", "Cmd", EnumCommandIds.Configure, EnumClassIds.AppDevice, True, ComponentAppScope.AppsInTemplate, ProgramId, "dev")
+
+        Assert.NotNull(New LnsFunctions().GetComponentApps(objLca, objLca.System, objCommand, strFolder))
+        Assert.Equal(ProgramId, objLca.System.TemplateLibrary.DeviceTemplates("dev1").ProgramId)
+    End Sub
+
     <Fact>
     Public Sub XifFileHasProgramId_ReadsTheFifthLine()
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "evrilor-" & Guid.NewGuid.ToString("N") & ".xif")
