@@ -251,7 +251,8 @@ Public Class PlugInFrameworkServer
 
         blnLanguage = False
 
-        If objAllLanguages.LoadLanguages Then
+        Dim blnLanguagesLoaded As Boolean = objAllLanguages.LoadLanguages
+        If blnLanguagesLoaded Then
 
             ' First of four passes over the same list. The search order is the LCID read from the
             ' registry, then the file flagged as default, then 1033, then the first entry. Each
@@ -329,9 +330,9 @@ Public Class PlugInFrameworkServer
 
 
         ' Covers a language list that loaded but held no entries, so none of the four searches
-        ' found one. It also runs after LoadLanguages returned False, because blnLanguage is never
-        ' set on that path.
-        If blnLanguage = False Then
+        ' found one. It does not run after LoadLanguages returned False, because that path has
+        ' already reported the error.
+        If blnLanguagesLoaded AndAlso blnLanguage = False Then
 
             blnFatalError = True
             'Make some space in the log file
