@@ -220,7 +220,9 @@ Public Class LnsLeds
             ' cnt here therefore matches index cnt in DeviceTemplate.Leds and the LED's
             ' ConsecutiveNumber. An empty template list yields an empty collection.
             For cnt = 0 To .Count - 1
-                Me.Add(New LnsLed(AppDevice, .Item(cnt), cnt, Device))
+                Dim NewLed As New LnsLed()
+                If Not NewLed.InitializeObject(AppDevice, .Item(cnt), cnt, Device) Then error_ = True
+                Me.Add(NewLed)
             Next cnt
 
 
