@@ -678,10 +678,11 @@ Public Class LnsSubMenues
         With dtemp.SubMenues
             For iSM = 0 To .Count - 1
                 ' ConsecutiveNumber is the zero-based position in the template. For example, a
-                ' template with three submenus yields 0, 1 and 2. The LnsSubMenue constructor
-                ' does not pass on its own InitializeObject result, so failures inside a
-                ' single submenu do not change what this method returns.
-                Me.Add(New LnsSubMenue(AppDevice, .Item(iSM), iSM, Device))
+                ' template with three submenus yields 0, 1 and 2. A failure inside a single
+                ' submenu makes this method return False.
+                Dim NewSubMenue As New LnsSubMenue()
+                If Not NewSubMenue.InitializeObject(AppDevice, .Item(iSM), iSM, Device) Then ErrorOccured = True
+                Me.Add(NewSubMenue)
             Next
         End With
 
