@@ -820,9 +820,9 @@ Partial Class ctlEvrilorTransmitterSettings
 
         If (mobjLonMarkObject IsNot Nothing) Then
             With mobjLonMarkObject
-                UpdateControl(lblnviMultiIn_1, cboSNVTnviMultiIn_1, .nviMultiIn_1.Available, .nviMultiIn_1.NetworkVariable.SnvtId, 0, 255, 95, Nothing)
+                UpdateControl(lblnviMultiIn_1, cboSNVTnviMultiIn_1, .nviMultiIn_1.Available, If(.nviMultiIn_1.Available, .nviMultiIn_1.NetworkVariable.SnvtId, Nothing), 0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn_1(mobjLonMarkObject)
-                UpdateControl(lblnviMultiIn_2, cboSNVTnviMultiIn_2, .nviMultiIn_2.Available, .nviMultiIn_2.NetworkVariable.SnvtId, 0, 255, 95, Nothing)
+                UpdateControl(lblnviMultiIn_2, cboSNVTnviMultiIn_2, .nviMultiIn_2.Available, If(.nviMultiIn_2.Available, .nviMultiIn_2.NetworkVariable.SnvtId, Nothing), 0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn_2(mobjLonMarkObject)
             End With
         End If
@@ -872,10 +872,10 @@ Partial Class ctlEvrilorTransmitterSettings
     Private Sub btnnviMultiIn_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviMultiIn_1.Click
         Try
             ' The text is written as entered. Conversion errors and a missing data point before
-            ' CreateMonitorSet are swallowed, so a failed write shows no message.
+            ' CreateMonitorSet are shown in a message box.
             mdtpnviMultiIn_1.FormattedValue = txtnviMultiIn_1.Text
         Catch ex As Exception
-            'No error handling required
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -883,7 +883,7 @@ Partial Class ctlEvrilorTransmitterSettings
         Try
             mdtpnviMultiIn_2.FormattedValue = txtnviMultiIn_2.Text
         Catch ex As Exception
-            'No error handling required
+            MsgBox(ex.Message)
         End Try
     End Sub
 
