@@ -676,7 +676,7 @@ Partial Friend Class ctlEvrilorTempSettings
 	
 	''' <summary>
 	''' Writes the typed text straight to the nviSpaceTemp data point. A rejected value or a missing
-	''' data point is swallowed without feedback.
+	''' data point is shown in a message box.
 	''' </summary>
 	Private Sub btnnviSpaceTemp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviSpaceTemp.Click
 
@@ -684,7 +684,7 @@ Partial Friend Class ctlEvrilorTempSettings
 
             mdtpnviSpaceTemp.FormattedValue = txtnviSpaceTemp.Text
 		Catch ex As Exception
-
+		    MsgBox(ex.Message)
 		End Try
 
 	End Sub
