@@ -125,7 +125,7 @@ Friend Class ctlThanosBrarenexRoomSettings
                 UpdateControl(lblUCPTdiConfig3, cboUCPTdiConfig3, .UCPTdiConfigKey3.Available, Val("&H" & gobjStrings.GetString(.UCPTdiConfigKey3.FormattedValue, 1, ",")), 0D, 255D, 2D, Nothing)
             Else
 
-                UpdateControl(lblUCPTfanSpdStages, cboUCPTfanSpdStages, .UCPTfanSpdStages.Available, .UCPTfanSpdStages.FormattedValuePending, 0D, 65535D, 0D, Nothing)
+                UpdateControl(lblUCPTfanSpdStages, cboUCPTfanSpdStages, .UCPTfanSpdStages.Available, .UCPTfanSpdStages.FormattedValuePending, 0D, 0D, 3D, Nothing)
 
                 UpdateControl(lblSCPTsetpoint, nudSCPTsetpoint, .SCPTsetpoint.Available, .SCPTsetpoint.FormattedValuePending, -327.66D, 327.67D, 0D, Nothing)
                 UpdateControl(lblSCPTminRnge, nudSCPTminRnge, .SCPTminRnge.Available, .SCPTminRnge.FormattedValuePending, -327.66D, 327.67D, 0D, Nothing)
@@ -808,10 +808,10 @@ Friend Class ctlThanosBrarenexRoomSettings
     Private Sub btnnviFanSpeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviFanSpeed.Click
         Try
             ' The text is written to the live input through its monitor data point. Invalid text,
-            ' or a missing data point, raises no message because the exception is swallowed.
+            ' or a missing data point, is shown in a message box.
             mdtpnviFanSpeed.FormattedValue = txtnviFanSpeed.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviSetptOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetptOffset.Click
@@ -820,7 +820,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' it reports no errors.
             mdtpnviSetptOffset.FormattedValue = txtnviSetptOffset.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviSetptBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetptBase.Click
@@ -829,7 +829,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' it reports no errors.
             mdtpnviSetptBase.FormattedValue = txtnviSetptBase.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviLight1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviLight1.Click
@@ -838,7 +838,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' reports no errors.
             mdtpnviLight1.FormattedValue = txtnviLight1.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviUniversal1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviUniversal1.Click
@@ -847,7 +847,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' it reports no errors.
             mdtpnviUniversal1.FormattedValue = txtnviUniversal1.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub btnnviSymbolsSub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSymbolsSub.Click
@@ -856,7 +856,7 @@ Friend Class ctlThanosBrarenexRoomSettings
             ' it reports no errors.
             mdtpnviSymbolsSub.FormattedValue = txtnviSymbolsSub.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
