@@ -758,7 +758,7 @@ Friend Class ctlThanosBrarenexTempSettings
 
     ''' <summary>
     ''' Writes the typed text straight to the device through the data point from CreateMonitorSet.
-    ''' Conversion and network errors are ignored, and so is a missing data point.
+    ''' Conversion and network errors, and a missing data point, are shown in a message box.
     ''' </summary>
     Private Sub btnnviOutTemp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviOutTemp.Click
         'immediately send value to device
@@ -766,6 +766,7 @@ Friend Class ctlThanosBrarenexTempSettings
         Try
             mdtpnviOutTemp.FormattedValue = txtnviOutTemp.Text
         Catch Ex As Exception
+            MsgBox(Ex.Message)
         End Try
     End Sub
 
@@ -775,6 +776,7 @@ Friend Class ctlThanosBrarenexTempSettings
         Try
             mdtpnviSymbols.FormattedValue = txtnviSymbols.Text
         Catch Ex As Exception
+            MsgBox(Ex.Message)
         End Try
     End Sub
 
@@ -784,6 +786,7 @@ Friend Class ctlThanosBrarenexTempSettings
         Try
             mdtpnviOccupancy.FormattedValue = txtnviOccupancy.Text
         Catch Ex As Exception
+            MsgBox(Ex.Message)
         End Try
     End Sub
 
@@ -793,6 +796,7 @@ Friend Class ctlThanosBrarenexTempSettings
         Try
             mdtpnviCleaner.FormattedValue = txtnviCleaner.Text
         Catch Ex As Exception
+            MsgBox(Ex.Message)
         End Try
     End Sub
 
