@@ -245,10 +245,12 @@ Friend Class ctlThanosCommon
     End Sub
 
     Private Sub btnnviWriteConfig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnnviWriteConfig.Click
-        ' The text is sent as entered; a rejected value or a missing data point is dropped.
+        ' The text is sent as entered; a rejected value or a missing data point is shown in a
+        ' message box.
         Try
             mdtpnviWriteConfig.FormattedValue = txtnviWriteConfig.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
