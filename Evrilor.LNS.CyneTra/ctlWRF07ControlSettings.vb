@@ -584,9 +584,9 @@ Friend Class ctlWRF07ControlSettings
 
         ' Monitoring is possible only when the device is on-net and online.
         chkMonitoring.Enabled = onNet
-        ' The button follows the online state only when nviHeatPriSlave is available.
+        ' The button follows the online state only when nviEnergyHoldOff is available.
         ' Otherwise its Enabled value is left as it was.
-        If mobjLonMarkObject.nviHeatPriSlave.Available Then btnnviEnergyHoldOff.Enabled = onNet
+        If mobjLonMarkObject.nviEnergyHoldOff.Available Then btnnviEnergyHoldOff.Enabled = onNet
         ' Unchecking raises CheckedChanged, which disables the monitor set and clears the live
         ' fields.
         If onNet = False Then chkMonitoring.Checked = False
@@ -732,11 +732,11 @@ Friend Class ctlWRF07ControlSettings
 
     Private Sub btnnviEnergyHoldOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviEnergyHoldOff.Click
         Try
-            ' Writes the text straight to the network variable. Exceptions are swallowed, so
-            ' text the data point rejects, or a data point not yet assigned, has no visible
-            ' effect.
+            ' Writes the text straight to the network variable. Exceptions, such as text the
+            ' data point rejects or a data point not yet assigned, are shown in a message box.
             mdtpnviEnergyHoldOff.FormattedValue = txtnviEnergyHoldOff.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -744,6 +744,7 @@ Friend Class ctlWRF07ControlSettings
         Try
             mdtpnviDewPtSensor.FormattedValue = txtnviDewPtSensor.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -752,6 +753,7 @@ Friend Class ctlWRF07ControlSettings
             ' The chosen entry's value is sent as the HVAC mode it stands for, as for SCPThvacMode.
             mdtpnviApplicMode.FormattedValue = SCPThvacModeSelection_to_SCPThvacMode(CStr(CType(cbonviApplicMode.SelectedItem, ComboBoxItem).Value))
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
