@@ -532,20 +532,20 @@ Friend Class ctlWRF07SetptSettings
 
     Private Sub btnnviSetpoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetpoint.Click
         Try
-            ' Any exception from this assignment is ignored and the user gets no message.
+            ' Any exception from this assignment is shown in a message box.
             mdtpnviSetpoint.FormattedValue = txtnviSetpoint.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
 
     Private Sub btnnviSetptOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetptOffset.Click
         Try
-            ' Any exception from this assignment is ignored and the user gets no message.
+            ' Any exception from this assignment is shown in a message box.
             mdtpnviSetptOffset.FormattedValue = txtnviSetptOffset.Text
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
