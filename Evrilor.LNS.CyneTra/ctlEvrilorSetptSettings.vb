@@ -542,10 +542,11 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
     Private Sub btnnviSetpoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnviSetpoint.Click
         Try
             ' The text box content is written as the formatted value of the input. Errors are
-            ' ignored silently, including an invalid entry or a data point that was never created,
-            ' and the box keeps its text.
+            ' shown in a message box, including an invalid entry or a data point that was never
+            ' created, and the box keeps its text.
             CType(mdtpnviSetpoint, ILcaDataPoint).FormattedValue = txtnviSetpoint.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -553,6 +554,7 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
         Try
             CType(mdtpnviSetptOffset, ILcaDataPoint).FormattedValue = txtnviSetptOffset.Text
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
