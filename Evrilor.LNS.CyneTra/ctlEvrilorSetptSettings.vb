@@ -99,7 +99,8 @@ Partial Class ctlEvrilorSetptSettings : Inherits System.Windows.Forms.UserContro
                 If PendingValue = False Then
                     ' All four combos share the one property UCPTdisplConfig20, so they all test
                     ' its availability. Each one gets a single masked bit. For example, a value of
-                    ' 13 gives 1, 0, 4 and 8 for the combos 20 to 23.
+                    ' 13 gives 1, 0, 4 and 8 for the combos 20 to 23. A mask matches no item of the
+                    ' Off (0) / On (1) combo, so the fallback 1 selects On.
                     Call UpdateControl(lblUCPTdisplConfig20, cboUCPTdisplConfig20, .UCPTdisplConfig20.Available, SNVTstate_to_Integer(.UCPTdisplConfig20.FormattedValue) And 1, 0D, 65535D, 1D, Nothing)
                     Call UpdateControl(lblUCPTdisplConfig21, cboUCPTdisplConfig21, .UCPTdisplConfig20.Available, SNVTstate_to_Integer(.UCPTdisplConfig20.FormattedValue) And 2, 0D, 65535D, 1D, Nothing)
                     Call UpdateControl(lblUCPTdisplConfig22, cboUCPTdisplConfig22, .UCPTdisplConfig20.Available, SNVTstate_to_Integer(.UCPTdisplConfig20.FormattedValue) And 4, 0D, 65535D, 1D, Nothing)

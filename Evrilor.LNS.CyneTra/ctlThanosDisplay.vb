@@ -72,7 +72,8 @@ Friend Class ctlThanosDisplay
 
                     ' Each option is cut out of the same state word with its own mask (1, 2, 4, …
                     ' 32768). The value passed on is 0 or the mask itself, not 0 or 1. With a word
-                    ' of 5, the mask 4 gives 4 and the mask 2 gives 0.
+                    ' of 5, the mask 4 gives 4 and the mask 2 gives 0. A mask matches no item of the
+                    ' Off (0) / On (1) combo, so the fallback 1 selects On.
                     Call UpdateControl(Me.lblUCPTdisplConfig00, Me.cboUCPTdisplConfig00, .UCPTdisplConfig0.Available, SNVTstate_to_Integer(.UCPTdisplConfig0.FormattedValue) And 1, 0, 65535, 1, Nothing)
                     Call UpdateControl(Me.lblUCPTdisplConfig01, Me.cboUCPTdisplConfig01, .UCPTdisplConfig0.Available, SNVTstate_to_Integer(.UCPTdisplConfig0.FormattedValue) And 2, 0, 65535, 1, Nothing)
                     Call UpdateControl(Me.lblUCPTdisplConfig02, Me.cboUCPTdisplConfig02, .UCPTdisplConfig0.Available, SNVTstate_to_Integer(.UCPTdisplConfig0.FormattedValue) And 4, 0, 65535, 1, Nothing)
