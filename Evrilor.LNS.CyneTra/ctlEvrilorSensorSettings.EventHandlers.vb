@@ -433,13 +433,13 @@ Partial Friend Class ctlEvrilorSensorSettings
                 UpdateControl(lblnvoMultiOut_1, _
                                    cboSNVTnvoMultiOut_1, _
                                    .nvoMultiOut_1.Available, _
-                                   If(.nvoMultiOut_1.Available, .nvoMultiOut_1.NetworkVariable.SnvtId, Nothing), 0, _
+                                   .nvoMultiOut_1.SnvtId, 0, _
                                    255, 95, Nothing)
                 CheckStateOfNvoMultiOut_1(mobjLonMarkObject)
                 UpdateControl(lblnvoMultiOut_2, _
                                    cboSNVTnvoMultiOut_2, _
                                    .nvoMultiOut_2.Available, _
-                                   If(.nvoMultiOut_2.Available, .nvoMultiOut_2.NetworkVariable.SnvtId, Nothing), 0, _
+                                   .nvoMultiOut_2.SnvtId, 0, _
                                    255, 95, Nothing)
                 CheckStateOfNvoMultiOut_2(mobjLonMarkObject)
 

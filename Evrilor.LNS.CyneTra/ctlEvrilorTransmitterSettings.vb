@@ -820,9 +820,9 @@ Partial Class ctlEvrilorTransmitterSettings
 
         If (mobjLonMarkObject IsNot Nothing) Then
             With mobjLonMarkObject
-                UpdateControl(lblnviMultiIn_1, cboSNVTnviMultiIn_1, .nviMultiIn_1.Available, If(.nviMultiIn_1.Available, .nviMultiIn_1.NetworkVariable.SnvtId, Nothing), 0, 255, 95, Nothing)
+                UpdateControl(lblnviMultiIn_1, cboSNVTnviMultiIn_1, .nviMultiIn_1.Available, .nviMultiIn_1.SnvtId, 0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn_1(mobjLonMarkObject)
-                UpdateControl(lblnviMultiIn_2, cboSNVTnviMultiIn_2, .nviMultiIn_2.Available, If(.nviMultiIn_2.Available, .nviMultiIn_2.NetworkVariable.SnvtId, Nothing), 0, 255, 95, Nothing)
+                UpdateControl(lblnviMultiIn_2, cboSNVTnviMultiIn_2, .nviMultiIn_2.Available, .nviMultiIn_2.SnvtId, 0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn_2(mobjLonMarkObject)
             End With
         End If

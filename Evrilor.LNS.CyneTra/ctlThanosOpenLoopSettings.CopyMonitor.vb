@@ -394,13 +394,13 @@ Partial Friend Class ctlThanosOpenLoopSettings
             If Not mobjLonMarkObject Is Nothing Then
 
                 UpdateControl(lblnvoSetpt_Offset, cboSNVTnvoSetpt_Offset, _
-                              .nvoSetpt_Offset.Available, If(.nvoSetpt_Offset.Available, .nvoSetpt_Offset.NetworkVariable.SnvtId, Nothing), _
+                              .nvoSetpt_Offset.Available, .nvoSetpt_Offset.SnvtId, _
                               0, 255, 95, Nothing)
                 CheckStateOfNvoSetpt_Offset(mobjLonMarkObject)
 
 
                 UpdateControl(lblnviMultiIn, cboSNVTnviMultiIn, _
-                          .nviMultiIn.Available, If(.nviMultiIn.Available, .nviMultiIn.NetworkVariable.SnvtId, Nothing), _
+                          .nviMultiIn.Available, .nviMultiIn.SnvtId, _
                           0, 255, 95, Nothing)
                 CheckStateOfNviMultiIn(mobjLonMarkObject)
 
