@@ -62,15 +62,6 @@ Public Class LnsLed
     End Sub
 
 
-    ''' <summary>
-    ''' Konstruktor mit Objektinitialisierung
-    ''' </summary>
-    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
-        If Not InitializeObject(AppDevice, Led, ConsecutiveNumber, Device) Then
-        End If
-    End Sub
-
-
     Public Function InitializeObject(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Led As Evrilor.LNS.Led, ByVal ConsecutiveNumber As Integer, ByRef Device As Device) As Boolean
         Dim error_ As Boolean
 

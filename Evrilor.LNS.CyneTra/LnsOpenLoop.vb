@@ -238,16 +238,6 @@ Public Class LnsOpenLoop
     Sub New()
 
     End Sub
-    ''' <summary>
-    ''' ConsecutiveNumber is stored on the LonMark object, so several open-loop blocks of one
-    ''' device can each keep their own number.
-    ''' </summary>
-    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef OpenLoop As OpenLoop, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
-        MyBase.New()
-
-        InitializeObject(AppDevice, OpenLoop, ConsecutiveNumber, Device)
-
-    End Sub
 
     ''' <summary>
     ''' Loads the LonMark object and every item named in the OpenLoop definition. Each step runs

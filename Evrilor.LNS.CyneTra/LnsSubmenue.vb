@@ -338,21 +338,6 @@ Public Class LnsSubMenue
     End Sub
 
     ''' <summary>
-    ''' Binds immediately. The Boolean result of InitializeObject is not kept, so callers of
-    ''' this constructor cannot learn whether binding failed.
-    ''' </summary>
-    Public Sub New( _
-                        ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, _
-                        ByRef SubMenue As SubMenue, _
-                        ByVal ConsecutiveNumber As Integer, _
-                        ByRef Device As Device _
-                                    )
-        MyBase.New()
-        InitializeObject(AppDevice, SubMenue, ConsecutiveNumber, Device)
-    End Sub
-
-
-    ''' <summary>
     ''' Binds this submenu, each of its network variables and each configuration property to the
     ''' device. Every GetObject call runs even after an earlier one fails, so all members that
     ''' can be bound are bound. The result is False if any single one failed. ConsecutiveNumber

@@ -101,14 +101,6 @@ Public Class LnsSwitch
 #Region "Constructors"
     Sub New()
     End Sub
-
-    ''' <summary>
-    ''' The Boolean from InitializeObject is discarded, so the object is created even when a lookup
-    ''' fails.
-    ''' </summary>
-    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef [Switch] As Switch, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
-        InitializeObject(AppDevice, [Switch], ConsecutiveNumber, Device)
-    End Sub
 #End Region
 
 #Region "InitializeObject"

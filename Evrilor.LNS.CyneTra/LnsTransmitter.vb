@@ -149,14 +149,6 @@ Public Class LnsTransmitter
 #Region "Constructors"
     Sub New()
     End Sub
-
-    ''' <summary>
-    ''' The Boolean from InitializeObject is discarded, so the object is created even when a lookup
-    ''' fails. No consecutive number is passed, so LonMarkObject.ConsecutiveNumber is not set here.
-    ''' </summary>
-    Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef [Transmitter] As Transmitter, ByRef Device As Device)
-        InitializeObject(AppDevice, [Transmitter], Device)
-    End Sub
 #End Region
 
 #Region "InitializeObject"

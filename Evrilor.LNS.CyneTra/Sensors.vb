@@ -294,13 +294,6 @@ Public Class LnsSensor
 
     End Sub
     ''' <summary>
-    ''' Lookup failures from InitializeObject are not passed on by this constructor. Callers
-    ''' that need the result must call InitializeObject themselves.
-    ''' </summary>
-    Public Sub New(ByRef AppDevice As Echelon.LNS.Interop.LcaAppDevice, ByRef Sensor As Sensor, ByVal ConsecutiveNumber As Integer, ByRef Device As Device)
-        InitializeObject(AppDevice, Sensor, ConsecutiveNumber, Device)
-    End Sub
-    ''' <summary>
     ''' Binds the LonMark object and each data point and setting of this sensor to the device.
     ''' Every lookup runs even after an earlier one fails, so one missing point does not leave
     ''' the later ones unbound. Returns False if any lookup failed.
