@@ -684,7 +684,7 @@ Partial Friend Class ctlEvrilorTempSettings
 
             mdtpnviSpaceTemp.FormattedValue = txtnviSpaceTemp.Text
 		Catch ex As Exception
-		    MsgBox(ex.Message)
+			MsgBox(ex.Message)
 		End Try
 
 	End Sub

@@ -99,11 +99,7 @@ Friend Class ctlWRF07Outputs
 			
 		End If
 		' The hint is hidden when UCPTgeneralCP2 is unavailable, and shown otherwise.
-		If objLNSController.UCPTgeneralCP2.Available = False Then
-			lblHint.Visible = False
-		Else
-			lblHint.Visible = True
-		End If
+		lblHint.Visible = objLNSController.UCPTgeneralCP2.Available
 		
 		objLNSController = Nothing
 		
