@@ -97,7 +97,7 @@ Public Class PlugInFrameworkObject
             MessageBox.Show("creating plug-in instance failed: " & ex.Message)
         End Try
 
-        mobjLnsDialog.ShowInTaskbar = True
+        If Not mobjLnsDialog Is Nothing Then mobjLnsDialog.ShowInTaskbar = True
 
         Try
             ' PluginForm is the window the base class manages; it stays hidden until
