@@ -175,7 +175,7 @@ Public Class PlugInFrameworkObject
                 mclsLogger.WriteLog("LNS System not set!", False, True)
             End If
 
-            mclsLogger.WriteLog("CurrentFormatLocale: " & .LnsObjectServer.CurrentFormatLocale.Name, False, False)
+            If Not .LnsObjectServer Is Nothing Then mclsLogger.WriteLog("CurrentFormatLocale: " & .LnsObjectServer.CurrentFormatLocale.Name, False, False)
         End With
 
 
