@@ -386,7 +386,8 @@ Public Class PlugInFrameworkObject
                         msys.Open()
                     End If
                 Catch ex As Exception
-
+                    mclsLogger.WriteLog("setting network name failed: " & ex.Message)
+                    MessageBox.Show("setting network name failed: " & ex.Message)
                 End Try
             End If
 
