@@ -190,13 +190,13 @@ Public Class StringFunctions
         For lint_Counter = 1 To position
             lintStringPosition = lint_CharPosition - 1
             lint_CharPosition = lintStringPosition
-            While Not Mid(text, CInt(lint_CharPosition), 1) = separator And Not _
-                    lint_CharPosition = 0
+            While Not lint_CharPosition = 0 AndAlso Not _
+                    Mid(text, CInt(lint_CharPosition), 1) = separator
                 lint_CharPosition = lint_CharPosition - 1
                 If lint_CharPosition < 1 Then
-                    ' The jump leaves the loop before its condition runs again. Mid throws on a
-                    ' start of 0, and VB's And would still evaluate it even though the position
-                    ' test already fails.
+                    ' Mid throws on a start of 0, so the jump leaves the loop here, and the
+                    ' condition tests the position before it calls Mid: a text that starts with
+                    ' the separator comes to position 0 for its leading empty field.
                     GoTo 35
                 End If
             End While

@@ -110,6 +110,8 @@ Public Class GeneralTests
         Assert.Equal("a", objStrings.GetString("a:b:c", 0))
         Assert.Equal("tar", objStrings.GetStringFromBack("archive.tar.gz", 2, "."))
         Assert.Equal("whole", objStrings.GetStringFromBack("whole", 1, "."))
+        ' The leading empty field of a text that starts with the separator.
+        Assert.Equal("", objStrings.GetStringFromBack(":a", 2))
         Assert.Equal("C:\a\", objStrings.NormPath("C:\a"))
         Assert.Equal("C:\a\", objStrings.NormPath("C:\a\"))
         Assert.Equal("x is 50% of y", objStrings.PlaceHolder("%1 is 50%% of %2", "x", "y"))
