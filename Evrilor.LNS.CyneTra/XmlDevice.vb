@@ -226,7 +226,6 @@ Imports System.Xml
             writer = New System.IO.StreamWriter(file)
             xml.Serialize(writer, Me)
             writer.Flush()
-            writer.Close()
         Catch ex As Exception
             Return False
         Finally
